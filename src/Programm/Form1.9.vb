@@ -1,0 +1,98 @@
+Imports System
+Imports System.IO
+Imports System.Math
+
+
+Namespace Programm
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Formats a number into a three-character field. The limits 9.5 and 99.5 match rounding to
+    ''' whole numbers, so 9.6 gets two digits (" 10") and 99.7 gets three ("100"); -12.3 gives
+    ''' "-12". Later tests override earlier ones.
+    ''' </summary>
+    Public Function fo30(x)
+        Dim d30 As Single
+        d30 = Abs(x)
+        If d30 < 9.5 And x >= 0 Then fo30 = Format(d30, "  0")
+        If d30 < 9.5 And x < 0 Then fo30 = Format(d30, " -0")
+        If d30 >= 9.5 And x >= 0 Then fo30 = Format(d30, " 00")
+        If d30 >= 9.5 And x < 0 Then fo30 = Format(d30, "-00")
+        If d30 >= 99.5 And x >= 0 Then fo30 = Format(d30, "000")
+    End Function
+
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        If Lastfall = "P" Then
+            Hilf = Hilf + 1
+            ' Hilf alternates between 1 and 0: odd clicks show the second diagram, even clicks the
+            ' first.
+            If Hilf = 1 Then PictureBox1.Image = Image.FromFile(Programmdatei & "Pumpenzufluss_2.jpg") Else PictureBox1.Image = Image.FromFile(Programmdatei & "Pumpenzufluss.jpg")
+            PictureBox1.Visible = True
+            ' Resetting after the second click keeps Hilf at 0 or 1.
+            If Hilf = 2 Then Hilf = 0
+        End If
+    End Sub
+
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
+        TextBox130.Text = ""
+        ' Sub-windows open only after a calculation has been started.
+        If StartOK = 0 Then
+            TextBox130.Text = "Bitte erst STARTEN!"
+            Beep()
+            Exit Sub
+        End If
+        Dim neu_sp As New Form2
+        neu_sp.TextBox321.Text = Objektbezeichnung
+        neu_sp.Objektbezeichnung = Objektbezeichnung
+        neu_sp.Show()
+    End Sub
+
+    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
+        TextBox130.Text = ""
+        If Not File.Exists(Programmdatei & "Sicherheitsventile.dat") Then
+            Programmdatei = Environment.CurrentDirectory.ToString
+            ' Programmdatei is used as a plain prefix, so the trimmed path must end with a
+            ' separator. The current directory path must be longer than three characters.
+            Programmdatei = Programmdatei.Remove(Programmdatei.Length - 3)
+        End If
+        Dim neu_sp As New Form3
+        neu_sp.TextBox321.Text = Programmdatei & "Sicherheitsventile.dat"
+        neu_sp.Programmdatei = Programmdatei
+        neu_sp.Show()
+    End Sub
+
+    Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
+        TextBox130.Text = ""
+        If StartOK = 0 Then
+            TextBox130.Text = "Bitte erst STARTEN!"
+            Beep()
+            Exit Sub
+        End If
+        Dim neu_sp As New Form4
+        neu_sp.TextBox321.Text = Objektbezeichnung
+        neu_sp.Objektbezeichnung = Objektbezeichnung
+        neu_sp.Programmdatei = Programmdatei
+        neu_sp.Show()
+
+    End Sub
+
+    Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
+        TextBox130.Text = ""
+        If StartOK = 0 Then
+            TextBox130.Text = "Bitte erst STARTEN!"
+            Beep()
+            Exit Sub
+        End If
+        Dim neu_sp As New Form5
+        neu_sp.TextBox321.Text = Objektbezeichnung
+        neu_sp.Objektbezeichnung = Objektbezeichnung
+        neu_sp.Programmdatei = Programmdatei
+        neu_sp.Show()
+    End Sub
+
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+
+    End Sub
+End Class
+End Namespace
