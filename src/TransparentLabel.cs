@@ -3,6 +3,7 @@ using System.Windows.Forms;
 using System.Drawing;
 using System.Xml.Serialization;
 
+namespace Miteza {
 public class TransparentLabel : System.Windows.Forms.Control
 {
     private System.Drawing.ContentAlignment m_TextAlign = ContentAlignment.TopLeft;
@@ -159,4 +160,5 @@ public class TransparentLabel : System.Windows.Forms.Control
         LabelG.Dispose();
     }
 
+}
 }

@@ -44,7 +44,7 @@ namespace Miteza
                         // If the ID typed for a new device was never saved (no database row,
                         // result 0), it is removed from the list again. That keeps unsaved IDs out
                         // of the selection.
-                        if (MainForm.myMitezaDB.DBFindZalsazoGeraete_ID(akt_ident_nr) == 0)
+                        if (MainForm.myMitezaDB.DBFindBenn700Geraete_ID(akt_ident_nr) == 0)
                         {
                             if (this.comboBox_ident_nr.Items.Contains(akt_ident_nr))
                             {
@@ -84,7 +84,7 @@ namespace Miteza
                 // A database error is swallowed, and the list then keeps the ID.
                 try
                 {
-                    if (MainForm.myMitezaDB.DBFindZalsazoGeraete_ID(akt_ident_nr) == 0)
+                    if (MainForm.myMitezaDB.DBFindBenn700Geraete_ID(akt_ident_nr) == 0)
                     {
                         if (this.comboBox_ident_nr.Items.Contains(akt_ident_nr))
                         {
@@ -107,7 +107,7 @@ namespace Miteza
                 {
                     try
                     {
-                        if (MainForm.myMitezaDB.DBFindZalsazoGeraete_ID(akt_ident_nr) == 0)
+                        if (MainForm.myMitezaDB.DBFindBenn700Geraete_ID(akt_ident_nr) == 0)
                         {
                             if (this.comboBox_ident_nr.Items.Contains(akt_ident_nr))
                             {
@@ -622,7 +622,7 @@ namespace Miteza
             if ((!flag && ((((aktuelle_geraetedat.pr_ablauf & 0x20UL) == 0x20UL) || ((aktuelle_geraetedat.pr_ablauf & 0x40UL) == 0x40UL)) || (((aktuelle_geraetedat.pr_ablauf & 0x80UL) == 0x80UL) || ((aktuelle_geraetedat.pr_ablauf & 0x100UL) == 0x100UL)))))
             {
                 MainForm.myDaten.SetTestKenner(MainForm.myDaten.StringToByteArray("IPE"));
-                this.SetPruefOptIPE(aktuelle_geraetedat.pr_ablauf);
+                SetPruefOptIPE(aktuelle_geraetedat.pr_ablauf);
                 if (((MainForm.myDaten.CheckHerstEinstellung(1) && MainForm.myDaten.CheckSysEinstellung(1)) && ((aktuelle_geraetedat.pr_ablauf & 0x80UL) != 0x80UL)))
                 {
                     MainForm.myDaten.SetSlStatus(8);

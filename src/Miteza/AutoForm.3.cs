@@ -29,7 +29,7 @@ namespace Miteza
 
                     // The record is looked up again by name, street and postcode. If nothing is
                     // found, the fields are blanked but the index stays moved.
-                    if (MainForm.myMitezaDB.DBGetBenn700KundenByAnschrift(ref kdn_tbl, Convert.ToString(dataRow["Kunden_Name"]), Convert.ToString(dataRow["Kunden_Strasse"]), Convert.ToString(dataRow["Kunden_PLZ"])) > 0)
+                    if (MainForm.myMitezaDB.DBGetVeltevex700KundenByAnschrift(ref kdn_tbl, Convert.ToString(dataRow["Kunden_Name"]), Convert.ToString(dataRow["Kunden_Strasse"]), Convert.ToString(dataRow["Kunden_PLZ"])) > 0)
                     {
                         MainForm.myDaten.SetKundenDat(kdn_tbl);
                         textBox_kunde_name.Text = kdn_tbl.name;
@@ -88,7 +88,7 @@ namespace Miteza
                     dataRow = MainForm.myMitezaDB.DBGetKundenRowsIndexByName(MainForm.myMitezaDB.DBCountKundenRow, comboBox_kunde.Text);
 
                     // If nothing is found, the fields are blanked but the index stays moved.
-                    if (MainForm.myMitezaDB.DBGetBenn700KundenByAnschrift(ref kdn_tbl, Convert.ToString(dataRow["Kunden_Name"]), Convert.ToString(dataRow["Kunden_Strasse"]), Convert.ToString(dataRow["Kunden_PLZ"])) > 0)
+                    if (MainForm.myMitezaDB.DBGetVeltevex700KundenByAnschrift(ref kdn_tbl, Convert.ToString(dataRow["Kunden_Name"]), Convert.ToString(dataRow["Kunden_Strasse"]), Convert.ToString(dataRow["Kunden_PLZ"])) > 0)
                     {
                         MainForm.myDaten.SetKundenDat(kdn_tbl);
                         textBox_kunde_name.Text = kdn_tbl.name;
@@ -158,7 +158,7 @@ namespace Miteza
 
                 kunde_row = MainForm.myMitezaDB.DBGetKundenRowsIndexByName(IniConfig.DatenbankCountKundenRow, IniConfig.DatenbankKundenName);
 
-                MainForm.myMitezaDB.DBSetComboBoxAbteilung(ref comboBox_abteilung, comboBox_datenbank.Text, IniConfig.DatenbankAbteilung, kunde_row);
+                MainForm.myMitezaDB.DBSetComboBoxAbteilung(ref comboBox_abteilung, comboBox_datenbank.Text, IniConfig.DatenbankAbteilung, kunde_row, 0, true, false);
                 SetGrundstellungIdentAuswahl();
             }
 
@@ -757,7 +757,7 @@ namespace Miteza
                     // Kunden Anschrift Name, Strasse, PLZ ermitteln
                     kunde_row = MainForm.myMitezaDB.DBGetKundenRowsByName(comboBox_kunde.Text);
 
-                    if (MainForm.myMitezaDB.DBGetBenn700KundenByAnschrift(ref kdn_tbl, Convert.ToString(kunde_row["Kunden_Name"]), Convert.ToString(kunde_row["Kunden_Strasse"]), Convert.ToString(kunde_row["Kunden_PLZ"])) > 0)
+                    if (MainForm.myMitezaDB.DBGetVeltevex700KundenByAnschrift(ref kdn_tbl, Convert.ToString(kunde_row["Kunden_Name"]), Convert.ToString(kunde_row["Kunden_Strasse"]), Convert.ToString(kunde_row["Kunden_PLZ"])) > 0)
                     {
                         MainForm.myDaten.SetKundenDat(kdn_tbl);
                     }
@@ -770,7 +770,7 @@ namespace Miteza
                     // The handler is detached while the department list is refilled, so filling it
                     // does not trigger a device list reload.
                     comboBox_abteilung.SelectedIndexChanged -= new EventHandler(comboBox_abteilung_SelectedIndexChanged);
-                    MainForm.myMitezaDB.DBSetComboBoxAbteilung(ref comboBox_abteilung, comboBox_datenbank.Text, IniConfig.DatenbankAbteilung, kunde_row);
+                    MainForm.myMitezaDB.DBSetComboBoxAbteilung(ref comboBox_abteilung, comboBox_datenbank.Text, IniConfig.DatenbankAbteilung, kunde_row, 0, true, false);
                     comboBox_abteilung.SelectedIndexChanged += new EventHandler(comboBox_abteilung_SelectedIndexChanged);
                 }
                 else // mehrere Datensätze
@@ -782,7 +782,7 @@ namespace Miteza
 
                     // In the multi-record case, IniConfig is updated and the panel opened only
                     // when the address lookup succeeds.
-                    if (MainForm.myMitezaDB.DBGetBenn700KundenByAnschrift(ref kdn_tbl, Convert.ToString(kunde_row["Kunden_Name"]), Convert.ToString(kunde_row["Kunden_Strasse"]), Convert.ToString(kunde_row["Kunden_PLZ"])) > 0)
+                    if (MainForm.myMitezaDB.DBGetVeltevex700KundenByAnschrift(ref kdn_tbl, Convert.ToString(kunde_row["Kunden_Name"]), Convert.ToString(kunde_row["Kunden_Strasse"]), Convert.ToString(kunde_row["Kunden_PLZ"])) > 0)
                     {
                         MainForm.myDaten.SetKundenDat(kdn_tbl);
 
@@ -824,11 +824,11 @@ namespace Miteza
                 // Otherwise the date of the next-test picker is used.
                 if (IniConfig.SystemAlleAnzeigen == true)
                 {
-                    records = MainForm.myMitezaDB.DBSetComboBoxIdentNr(ref comboBox_ident_nr, comboBox_datenbank.Text, comboBox_abteilung.Text, akt_ident_nr, DateTime.MinValue, DateTime.MinValue, kunde_row, textBox_suchfeld.Text);
+                    records = MainForm.myMitezaDB.DBSetComboBoxIdentNr(ref comboBox_ident_nr, comboBox_datenbank.Text, comboBox_abteilung.Text, akt_ident_nr, DateTime.MinValue, DateTime.MinValue, kunde_row, textBox_suchfeld.Text, 0, true, false);
                 }
                 else
                 {
-                    records = MainForm.myMitezaDB.DBSetComboBoxIdentNr(ref comboBox_ident_nr, comboBox_datenbank.Text, comboBox_abteilung.Text, akt_ident_nr, dateTimePicker_next_test.Value.Date, DateTime.MinValue, kunde_row, textBox_suchfeld.Text);
+                    records = MainForm.myMitezaDB.DBSetComboBoxIdentNr(ref comboBox_ident_nr, comboBox_datenbank.Text, comboBox_abteilung.Text, akt_ident_nr, dateTimePicker_next_test.Value.Date, DateTime.MinValue, kunde_row, textBox_suchfeld.Text, 0, true, false);
                 }
                 // anz_pruefl is the number of entries listed. anz_pruefl_ges is the record count
                 // returned by the query.
@@ -867,11 +867,11 @@ namespace Miteza
                 comboBox_ident_nr.SelectedIndexChanged -= new EventHandler(comboBox_ident_nr_SelectedIndexChanged);
                 if (IniConfig.SystemAlleAnzeigen == true)
                 {
-                    records = MainForm.myMitezaDB.DBSetComboBoxIdentNr(ref comboBox_ident_nr, comboBox_datenbank.Text, comboBox_abteilung.Text, null, DateTime.MinValue, DateTime.MinValue, i_row, textBox_suchfeld.Text);
+                    records = MainForm.myMitezaDB.DBSetComboBoxIdentNr(ref comboBox_ident_nr, comboBox_datenbank.Text, comboBox_abteilung.Text, null, DateTime.MinValue, DateTime.MinValue, i_row, textBox_suchfeld.Text, 0, true, false);
                 }
                 else
                 {
-                    records = MainForm.myMitezaDB.DBSetComboBoxIdentNr(ref comboBox_ident_nr, comboBox_datenbank.Text, comboBox_abteilung.Text, null, dateTimePicker_next_test.Value.Date, DateTime.MinValue, i_row, textBox_suchfeld.Text);
+                    records = MainForm.myMitezaDB.DBSetComboBoxIdentNr(ref comboBox_ident_nr, comboBox_datenbank.Text, comboBox_abteilung.Text, null, dateTimePicker_next_test.Value.Date, DateTime.MinValue, i_row, textBox_suchfeld.Text, 0, true, false);
                 }
                 comboBox_ident_nr.SelectedIndexChanged += new EventHandler(comboBox_ident_nr_SelectedIndexChanged);
 

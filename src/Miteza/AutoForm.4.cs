@@ -25,10 +25,10 @@ namespace Miteza
                 MainForm.WaitCursorOn();
                 // Every dependent form gets a flag so it rereads its lists from the newly opened
                 // database.
-                if (MainForm.myMitezaDB.DBBenn700Open(this.comboBox_datenbank.Text, true))
+                if (MainForm.myMitezaDB.DBVeltevex700Open(this.comboBox_datenbank.Text, true))
                 {
                     PrueflingsAuswahl.db_neu_eingelesen = true;
-                    this.db_neu_eingelesen = true;
+                    db_neu_eingelesen = true;
                     SetupForm.db_neu_eingelesen = true;
                     // A failure to fill the customer list shows msg_str_20. Exceptions are
                     // swallowed, but finally still moves focus and clears the wait cursor.
@@ -144,7 +144,7 @@ namespace Miteza
                 mygeraeteDat.pr_ablauf = MainForm.myMitezaDB.DBGetPruefAblauf(this.comboBox_ger_pr_ablauf.Text);
                 mygeraeteDat.pr_optionen = MainForm.eingabe_zusatzdat.zusatz_pruef;
                 MainForm.myDaten.SetGeraeteDat(mygeraeteDat);
-                this.akt_ident_nr = mygeraeteDat.ident_nr;
+                akt_ident_nr = mygeraeteDat.ident_nr;
                 SetupForm.akt_ident_nr = mygeraeteDat.ident_nr;
                 if (MainForm.myMitezaDB.DBAddNewGeraetDB(this.comboBox_ident_nr, this.comboBox_datenbank.Text, MainForm.myMitezaDB.DBCountKundenRow, this.comboBox_kunde.Text, mygeraeteDat))
                 {
@@ -447,7 +447,7 @@ namespace Miteza
             kunden_row = MainForm.myMitezaDB.DBGetKundenRowsIndexByName(MainForm.myMitezaDB.DBCountKundenRow, this.comboBox_kunde.Text);
             // The choice lists are refilled only after a new database read or when asked, and
             // db_neu_eingelesen is cleared afterwards so later blank forms reuse the lists.
-            if (this.db_neu_eingelesen || set_iniconfig)
+            if (db_neu_eingelesen || set_iniconfig)
             {
                 MainForm.myMitezaDB.DBSetComboBoxBezeichnung(ref this.comboBox_ger_bezeichnung, this.comboBox_datenbank.Text, Program.Texte.GetString("auto_frm_alle_anzeigen"), IniConfig.DatenbankBezeichnung, kunden_row, false, false);
                 MainForm.myMitezaDB.DBSetComboBoxHersteller(ref this.comboBox_ger_hersteller, this.comboBox_datenbank.Text, Program.Texte.GetString("auto_frm_alle_anzeigen"), IniConfig.DatenbankHersteller, kunden_row, false, false);
@@ -461,7 +461,7 @@ namespace Miteza
                 {
                     MainForm.myMitezaDB.DBSetComboBoxAbteilung(ref this.comboBox_ger_abteilung, this.comboBox_datenbank.Text, this.comboBox_abteilung.Text, kunden_row, 0, false, true);
                 }
-                this.db_neu_eingelesen = false;
+                db_neu_eingelesen = false;
             }
             if (this.comboBox_abteilung.Text != Program.Texte.GetString("auto_frm_alle_anzeigen"))
             {

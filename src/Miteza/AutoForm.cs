@@ -439,7 +439,7 @@ namespace Miteza
                     // opens when the customer row is missing or a field cannot be read; in that
                     // case the customer data is not replaced.
                     KundenDat = default(KundenDat);
-                    if (MainForm.myMitezaDB.DBGetZalsazoKundenByAnschrift(ref KundenDat,
+                    if (MainForm.myMitezaDB.DBGetVeltevex700KundenByAnschrift(ref KundenDat,
                        Convert.ToString(kunden_row["Kunden_Name"]),
                        Convert.ToString(kunden_row["Kunden_Strasse"]),
                        Convert.ToString(kunden_row["Kunden_PLZ"])) > 0)

@@ -48,12 +48,12 @@ namespace Miteza
 				if (Flash_MessContr())
 				{
 					transparentLabel_warnung.Visible = false;
-					MainForm.myMessageBox.Show(Program.Texte.GetString("msg_str_40"), Program.Texte.GetString("msg_str_caption_1"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
+					MainForm.myMessageBox.Show(Program.Texte.GetString("msg_str_40"), Program.Texte.GetString("msg_str_caption_1"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1);
 					Application.DoEvents();
 				}
 				else
 				{
-					MainForm.myMessageBox.Show(Program.Texte.GetString("msg_str_41"), Program.Texte.GetString("msg_str_caption_1"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
+					MainForm.myMessageBox.Show(Program.Texte.GetString("msg_str_41"), Program.Texte.GetString("msg_str_caption_1"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1);
 					this.DialogResult = DialogResult.Abort;
 				}
 				// The port's flash flag is cleared whether the update succeeded or failed.
@@ -218,18 +218,18 @@ namespace Miteza
 						}
 						else
 						{
-							MainForm.myMessageBox.Show(Program.Texte.GetString("msg_str_64"), Program.Texte.GetString("msg_str_caption_1"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
+							MainForm.myMessageBox.Show(Program.Texte.GetString("msg_str_64"), Program.Texte.GetString("msg_str_caption_1"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1);
 						}
 					}
 				}
 				else
 				{
-					MainForm.myMessageBox.Show(Program.Texte.GetString("msg_str_17"), Program.Texte.GetString("msg_str_caption_3"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+					MainForm.myMessageBox.Show(Program.Texte.GetString("msg_str_17"), Program.Texte.GetString("msg_str_caption_3"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1);
 				}
 			}
 			catch (Exception)
 			{
-				MainForm.myMessageBox.Show(Program.Texte.GetString("msg_str_64"), Program.Texte.GetString("msg_str_caption_1"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
+				MainForm.myMessageBox.Show(Program.Texte.GetString("msg_str_64"), Program.Texte.GetString("msg_str_caption_1"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1);
 			}
 			return retval;
 		}

@@ -5,7 +5,7 @@ using System.Windows.Forms;
 
 namespace Miteza
 {
-    public class Daten : IDisposable
+    public partial class Daten : IDisposable
     {
         private bool disposed = false;
 

@@ -2,7 +2,6 @@ using System;
 
 
 using InTheHand.Net;
-using InTheHand.Windows.Forms;
 using System.IO.Ports;
 using System.Xml.Serialization;
 using System.Drawing;
@@ -14,7 +13,7 @@ namespace Miteza
 	/// Holds the fixed settings of the tester; Dispose only sets a flag and suppresses
 	/// finalization, because the class owns nothing to release.
 	/// </summary>
-	class Konstanten:IDisposable
+	partial class Konstanten:IDisposable
 	{
 		private bool disposed = false;
 
@@ -136,14 +135,14 @@ namespace Miteza
 
 		
 		/// <summary>
-		/// CodeBase is the full path of the running assembly, so this is the folder holding the
+		/// Location is the full path of the running assembly, so this is the folder holding the
 		/// program.
 		/// </summary>
-		public static string ApplicationPath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase.ToString());
+		public static string ApplicationPath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location);
 
 
 		public static string LW_FFSDISK = "\\FFSDISK\\";
-		public static string LW_StorageCard = "SDCard";
+		public static string LW_StorageCard = ApplicationPath + "/SDCard";
 		
 		/// <summary>
 		/// Static field initializers run in textual order, so DB_LW must stay declared before
@@ -156,20 +155,20 @@ namespace Miteza
 		public static string DB_PR_FestName = "Pruefablauf_fest";
 		public static string DB_PR_VarName = "Pruefablauf_var";
 		//---------------------
-		public static string DB_LeerPathName = ApplicationPath + @"\";
+		public static string DB_LeerPathName = ApplicationPath + "/";
 		/// <summary>
-		/// Example: with LW_StorageCard "SDCard" this gives "SDCard\".
+		/// Example: with LW_StorageCard "<ApplicationPath>/SDCard" this gives "<ApplicationPath>/SDCard/".
 		/// </summary>
-		public static string DB_PathName = DB_LW + @"\";
+		public static string DB_PathName = DB_LW + "/";
 		public static int DB_BACKUPCOUNT = 5;
 
-		public static string AppPathName = ApplicationPath + @"\";
+		public static string AppPathName = ApplicationPath + "/";
 		/// <summary>
-		/// Example: "&lt;ApplicationPath&gt;\Pruefablauf_fest.sdf"; both fixed databases live
+		/// Example: "&lt;ApplicationPath&gt;/Pruefablauf_fest.sdf"; both fixed databases live
 		/// beside the program, not on the card.
 		/// </summary>
-		public static string DB_PruefablaufFest = ApplicationPath + @"\" + DB_PR_FestName + DB_Ext;
-		public static string DB_PruefablaufVar = ApplicationPath + @"\" + DB_PR_VarName + DB_Ext;
+		public static string DB_PruefablaufFest = ApplicationPath + "/" + DB_PR_FestName + DB_Ext;
+		public static string DB_PruefablaufVar = ApplicationPath + "/" + DB_PR_VarName + DB_Ext;
 
 		public static string HEX_LW = LW_StorageCard;
 		public static string HEX_Ext = ".hex";
@@ -181,18 +180,18 @@ namespace Miteza
 		public static string Log_FileName = "Update";
 		public static string Log_Ext = ".log";
 		//------------------
-		public static string HEX_Path = HEX_LW + @"\";
+		public static string HEX_Path = HEX_LW + "/";
 		public static string HEX_File_1 = HEX_Path + HEX_FileName_1 + HEX_Ext;
 		public static string HEX_File_TN_1 = HEX_Path + HEX_FileName_TN_1 + HEX_Ext;
 		public static string HEX_File_2 = HEX_Path + HEX_FileName_2 + HEX_Ext;
 		public static string HEX_File_TN_2 = HEX_Path + HEX_FileName_TN_2 + HEX_Ext;
 		
 		//----------------------
-		public static string PathXSDSchemaIniST750 = ApplicationPath + @"\IniST750.xsd";
-		public static string PathXMLIniST750 = ApplicationPath + @"\IniST750.xml";
+		public static string PathXSDSchemaIniST750 = ApplicationPath + "/IniST750.xsd";
+		public static string PathXMLIniST750 = ApplicationPath + "/IniST750.xml";
 
-		public static string PathXSDSchemaIniConfig = ApplicationPath + @"\IniConfig.xsd";
-		public static string PathXMLIniConfig = ApplicationPath + @"\IniConfig.xml";
+		public static string PathXSDSchemaIniConfig = ApplicationPath + "/IniConfig.xsd";
+		public static string PathXMLIniConfig = ApplicationPath + "/IniConfig.xml";
 
 		//******************************************************
 		// Parameter für Port (PC)

@@ -56,6 +56,7 @@ namespace Miteza
     public static bool akku_check_aktive = false;
 
     public static bool main_form_aktive = false;
+    public static bool benutzer_paswort_ok = false;
 
     public static bool msg_sdcard_out = false;
 
@@ -871,7 +872,7 @@ namespace Miteza
 
             if (akt_db_name != null)
             {
-              myMitezaDB.DBBenn700Open(akt_db_name, true);
+              myMitezaDB.DBVeltevex700Open(akt_db_name, true);
 
               ret = 0;
             }

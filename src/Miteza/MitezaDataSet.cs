@@ -3,9 +3,6 @@ namespace Miteza
         /// <summary>
         ///Represents a strongly typed in-memory cache of data.
         ///</summary>
-        [global::System.ComponentModel.DesignerCategoryAttribute("code")]
-        [global::System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedDataSetSchema")]
-        [global::System.Xml.Serialization.XmlRootAttribute("MitezaDataSet")]
         public partial class MitezaDataSet : global::System.Data.DataSet {
 
             /// <summary>

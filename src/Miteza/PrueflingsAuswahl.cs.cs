@@ -241,7 +241,7 @@ namespace Miteza
 					kundendata = new KundenDat();
 					// The customer lookup may fail, for example with a null row or missing
 					// columns. The global customer data is then simply left unchanged.
-					if(MainForm.myMitezaDB.DBGetZalsazoKundenByAnschrift(ref kundendata,
+					if(MainForm.myMitezaDB.DBGetVeltevex700KundenByAnschrift(ref kundendata,
 						Convert.ToString(myDataRow["Kunden_Name"]), Convert.ToString(myDataRow["Kunden_Strasse"]),
 						Convert.ToString(myDataRow["Kunden_PLZ"])) > 0)
 						MainForm.myDaten.SetKundenDat(kundendata);
@@ -510,7 +510,7 @@ namespace Miteza
 
 				try
 				{
-					if(MainForm.myMitezaDB.DBFindZalsazoGeraete_ID(akt_ident_nr) == 0 &&
+					if(MainForm.myMitezaDB.DBFindBenn700Geraete_ID(akt_ident_nr) == 0 &&
 						comboBox_ident_nr.Items.Contains(akt_ident_nr))
 					{
 						comboBox_ident_nr.Items.Remove(akt_ident_nr);
@@ -567,7 +567,7 @@ namespace Miteza
 					myDataRow = MainForm.myMitezaDB.DBGetKundenRowsIndexByName(
 								MainForm.myMitezaDB.DBCountKundenRow, comboBox_kunde.Text);
 
-					if(MainForm.myMitezaDB.DBGetZalsazoGeraete(ref mygeraeteDat,
+					if(MainForm.myMitezaDB.DBGetBenn700Geraete(ref mygeraeteDat,
 						comboBox_ident_nr.Text, Convert.ToInt32(myDataRow["Kunden_Index"])) == true)
 					{
 						try
@@ -601,7 +601,7 @@ namespace Miteza
 				MainForm.WaitCursorOn();
 
 				// lese Datenbank
-				if(MainForm.myMitezaDB.DBZalsazoOpen(comboBox_datenbank.Text, true) == true)
+				if(MainForm.myMitezaDB.DBVeltevex700Open(comboBox_datenbank.Text, true) == true)
 				{
 					// All three forms are flagged so each reloads its own lists after a database
 					// switch.
@@ -661,7 +661,7 @@ namespace Miteza
 					MainForm.myMitezaDB.DBMaxKundenAnz = anz_kunden;
 					MainForm.myMitezaDB.DBCountKundenRow = 0;
 					myDataRow = MainForm.myMitezaDB.DBGetKundenRowsByName(comboBox_kunde.Text);
-					if(MainForm.myMitezaDB.DBGetZalsazoKundenByAnschrift(ref mykundendat,
+					if(MainForm.myMitezaDB.DBGetVeltevex700KundenByAnschrift(ref mykundendat,
 						Convert.ToString(myDataRow["Kunden_Name"]), Convert.ToString(myDataRow["Kunden_Strasse"]),
 						Convert.ToString(myDataRow["Kunden_PLZ"])) > 0)
 						MainForm.myDaten.SetKundenDat(mykundendat);
@@ -683,7 +683,7 @@ namespace Miteza
 					MainForm.myMitezaDB.DBMaxKundenAnz = anz_kunden;
 					MainForm.myMitezaDB.DBCountKundenRow = 0;
 					myDataRow = MainForm.myMitezaDB.DBGetKundenRowsIndexByName(0, comboBox_kunde.Text);
-					if(MainForm.myMitezaDB.DBGetZalsazoKundenByAnschrift(ref mykundendat,
+					if(MainForm.myMitezaDB.DBGetVeltevex700KundenByAnschrift(ref mykundendat,
 						Convert.ToString(myDataRow["Kunden_Name"]), Convert.ToString(myDataRow["Kunden_Strasse"]),
 						Convert.ToString(myDataRow["Kunden_PLZ"])) > 0)
 					{
@@ -1206,7 +1206,7 @@ namespace Miteza
 						// and the ident list below use the current database, customer and
 						// department.
 						ReadDatenbank(); // ist keine Datenbank eingelesen bzw. bereits Datenbank, Kunde und Abteilung gewählt
-						if(MainForm.myMitezaDB.DBFindZalsazoGeraete_ID(ident_nr) > 0)
+						if(MainForm.myMitezaDB.DBFindBenn700Geraete_ID(ident_nr) > 0)
 						{
 							if(comboBox_ident_nr.Items.Contains(ident_nr))
 							{
@@ -1437,7 +1437,7 @@ namespace Miteza
 				{
 					MainForm.myMitezaDB.DBCountKundenRow = MainForm.myMitezaDB.DBCountKundenRow + 1;
 					DataRow myDataRow = MainForm.myMitezaDB.DBGetKundenRowsIndexByName(MainForm.myMitezaDB.DBCountKundenRow, comboBox_kunde.Text);
-					if(MainForm.myMitezaDB.DBGetZalsazoKundenByAnschrift(ref mykundendat,
+					if(MainForm.myMitezaDB.DBGetVeltevex700KundenByAnschrift(ref mykundendat,
 							Convert.ToString(myDataRow["Kunden_Name"]), Convert.ToString(myDataRow["Kunden_Strasse"]),
 							Convert.ToString(myDataRow["Kunden_PLZ"])) > 0)
 					{
@@ -1485,7 +1485,7 @@ namespace Miteza
 				{
 					MainForm.myMitezaDB.DBCountKundenRow = MainForm.myMitezaDB.DBCountKundenRow - 1;
 					DataRow myDataRow = MainForm.myMitezaDB.DBGetKundenRowsIndexByName(MainForm.myMitezaDB.DBCountKundenRow, comboBox_kunde.Text);
-					if(MainForm.myMitezaDB.DBGetZalsazoKundenByAnschrift(ref mykundendat,
+					if(MainForm.myMitezaDB.DBGetVeltevex700KundenByAnschrift(ref mykundendat,
 							Convert.ToString(myDataRow["Kunden_Name"]), Convert.ToString(myDataRow["Kunden_Strasse"]),
 							Convert.ToString(myDataRow["Kunden_PLZ"])) > 0)
 					{
@@ -1626,7 +1626,7 @@ namespace Miteza
 		{
 			// Win32 CB_GETDROPPEDSTATE (0x0157). A non-zero result means the list is open.
 			const int CB_GETDROPPEDSTATE = 343;
-			Message m = Message.Create(comboBox.Handle, CB_GETDROPPEDSTATE, IntPtr.Zero, IntPtr.Zero);
+			Microsoft.WindowsCE.Forms.Message m = Microsoft.WindowsCE.Forms.Message.Create(comboBox.Handle, CB_GETDROPPEDSTATE, IntPtr.Zero, IntPtr.Zero);
 			MessageWindow.SendMessage(ref m);
 			return m.Result != IntPtr.Zero;
 		}
@@ -1652,7 +1652,7 @@ namespace Miteza
 			// Win32 CB_SHOWDROPDOWN (0x014F) with wParam 1 keeps the list open after resizing.
 			// Resizing alone would close it.
 			const int CB_SHOWDROPDOWN = 335;
-			Message m = Message.Create(comboBox.Handle, CB_SHOWDROPDOWN, new IntPtr(1), IntPtr.Zero);
+			Microsoft.WindowsCE.Forms.Message m = Microsoft.WindowsCE.Forms.Message.Create(comboBox.Handle, CB_SHOWDROPDOWN, new IntPtr(1), IntPtr.Zero);
 			MessageWindow.SendMessage(ref m);
 		}
 

@@ -4,8 +4,6 @@ using System.Threading;
 using System.Windows.Forms;
 
 using Microsoft.WindowsCE.Forms;
-using System.Runtime.InteropServices.ux;
-using System.Runtime.InteropServices.ux.ce5;
 
 using InTheHand.Net.Sockets;
 using System.Net.Sockets;

@@ -240,7 +240,7 @@ namespace Miteza
       break;
      case SerialPinChange.DsrChanged:
       break;
-     case SerialPinChange.BreakDetected:
+     case SerialPinChange.Break:
       break;
     }
 #pragma warning restore CFA0053 // eine von Clodeanalyse nicht erkennbare Fehlermeldung!

@@ -3,8 +3,6 @@ using System.IO.Ports;
 using System.Windows.Forms;
 
 using Microsoft.WindowsCE.Forms;
-using System.Runtime.InteropServices.ux;
-using System.Runtime.InteropServices.ux.ce5;
 
 
 namespace Miteza

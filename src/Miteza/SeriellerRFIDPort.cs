@@ -5,8 +5,6 @@ using System.Threading;
 using System.Windows.Forms;
 
 using Microsoft.WindowsCE.Forms;
-using System.Runtime.InteropServices.ux;
-using System.Runtime.InteropServices.ux.ce5;
 
 
 namespace Miteza

@@ -41,7 +41,7 @@ namespace Miteza
                     MainForm.myMitezaDB.DBCountKundenRow = 0;
                     myRow = MainForm.myMitezaDB.DBGetKundenRowsByName(comboBox_kunde.Text);
 
-                    if (MainForm.myMitezaDB.DBGetZalsazoKundenByAnschrift(ref setup_kundenDat,
+                    if (MainForm.myMitezaDB.DBGetVeltevex700KundenByAnschrift(ref setup_kundenDat,
                                                                               Convert.ToString(myRow["Kunden_Name"]),
                                                                               Convert.ToString(myRow["Kunden_Strasse"]),
                                                                               Convert.ToString(myRow["Kunden_PLZ"]))
@@ -78,7 +78,7 @@ namespace Miteza
                     MainForm.myMitezaDB.DBCountKundenRow = 0;
                     myRow = MainForm.myMitezaDB.DBGetKundenRowsIndexByName(0, comboBox_kunde.Text);
 
-                    if (MainForm.myMitezaDB.DBGetZalsazoKundenByAnschrift(ref setup_kundenDat,
+                    if (MainForm.myMitezaDB.DBGetVeltevex700KundenByAnschrift(ref setup_kundenDat,
                                                                               Convert.ToString(myRow["Kunden_Name"]),
                                                                               Convert.ToString(myRow["Kunden_Strasse"]),
                                                                               Convert.ToString(myRow["Kunden_PLZ"]))
@@ -220,7 +220,7 @@ namespace Miteza
 
                     // The customer index comes from the row picked by DBCountKundenRow, so for
                     // same-named customers the device is searched under the chosen one.
-                    if (MainForm.myMitezaDB.DBGetZalsazoGeraete(ref myGeraeteDat, comboBox_ident_nr.Text,
+                    if (MainForm.myMitezaDB.DBGetBenn700Geraete(ref myGeraeteDat, comboBox_ident_nr.Text,
                                                                     Convert.ToInt32(myCountRow["Kunden_Index"])))
                     {
                         try
@@ -247,7 +247,7 @@ namespace Miteza
                             // loaded data.
                             if (comboBox_pruef_datum.Visible)
                             {
-                                MainForm.myDaten.GetZalsazoDat();
+                                MainForm.myDaten.GetVeltevex700Dat();
                                 SelectPruefDatum();
                             }
                             else
@@ -288,7 +288,7 @@ namespace Miteza
                 IniConfig.DatenbankCountKundenRow = 0;
                 IniConfig.DatenbankKundenName = "";
 
-                if (MainForm.myMitezaDB.DBZalsazoOpen(comboBox_datenbank.Text, true))
+                if (MainForm.myMitezaDB.DBVeltevex700Open(comboBox_datenbank.Text, true))
                 {
                     // The flag is set on all three forms so each one reloads its lists from the
                     // newly opened database.

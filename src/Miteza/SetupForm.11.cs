@@ -109,7 +109,7 @@ namespace Miteza
                 GeraeteDat myGeraeteDat = new GeraeteDat();
                 Ergebnisse myErgebnisse = new Ergebnisse();
                 MwDat myMwDat;
-                ZalsazoDat myZalsazoDat;
+                Veltevex700Dat myZalsazoDat;
 
                 MainForm.WaitCursorOn();
 
@@ -141,7 +141,7 @@ namespace Miteza
                         MainForm.myDaten.SetErgebnisse(myErgebnisse);
                         MainForm.myDaten.SetMwDat(myMwDat);
 
-                        myZalsazoDat = MainForm.myDaten.GetZalsazoDat();
+                        myZalsazoDat = MainForm.myDaten.GetVeltevex700Dat();
 
                         comboBox_pruef_datum.Items.Clear();
                         // The handler is detached while the list is cleared and refilled, so
@@ -193,7 +193,7 @@ namespace Miteza
                 {
                     ReadDatenbank();
 
-                    if (MainForm.myMitezaDB.DBFindZalsazoGeraete_ID(ident_nr) > 0)
+                    if (MainForm.myMitezaDB.DBFindBenn700Geraete_ID(ident_nr) > 0)
                     {
                         if (comboBox_ident_nr.Items.Contains(ident_nr))
                         {

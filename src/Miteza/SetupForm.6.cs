@@ -192,7 +192,7 @@ namespace Miteza
             // list again.
             try
                {
-                if(MainForm.myMitezaDB.DBFindVeltevex700Geraete_ID(akt_ident_nr)==0)
+                if(MainForm.myMitezaDB.DBFindBenn700Geraete_ID(akt_ident_nr)==0)
                   {   
                    /* wenn das gerade angelegte Geraet noch nicht besteht, dann loschen */
                    if(comboBox_ident_nr.Items.Contains(akt_ident_nr))
@@ -229,7 +229,7 @@ namespace Miteza
          // the panel being left.
          try
             {
-             if(MainForm.myMitezaDB.DBFindVeltevex700Geraete_ID(akt_ident_nr)==0)
+             if(MainForm.myMitezaDB.DBFindBenn700Geraete_ID(akt_ident_nr)==0)
                 {   
                  /* wenn das gerade angelegte Geraet noch nicht besteht, dann loschen */
                  if(comboBox_ident_nr.Items.Contains(akt_ident_nr))
@@ -250,7 +250,7 @@ namespace Miteza
         {
          try
             {
-             if(MainForm.myMitezaDB.DBFindVeltevex700Geraete_ID(akt_ident_nr)==0)
+             if(MainForm.myMitezaDB.DBFindBenn700Geraete_ID(akt_ident_nr)==0)
                 {   
                  /* wenn das gerade angelegte Geraet noch nicht besteht, dann loschen */
                  if(comboBox_ident_nr.Items.Contains(akt_ident_nr))

@@ -359,7 +359,7 @@ namespace Miteza
                     Thread.Sleep(250);      // 250ms
                     // Each pass reads status from the device so that CheckSysStatus can see the
                     // new flag.
-                    MainForm.myMessPort.ReadDaten(false, (ushort)1, 0);
+                    MainForm.myMessPort.ReadDaten(false, (byte)1, 0);
 
                     // 140 steps at 250 ms is about 35 seconds. After that the bar stays full while
                     // the wait may go on to 60 seconds.
@@ -426,7 +426,7 @@ namespace Miteza
                 while (!MainForm.myDaten.CheckSysStatus((byte)Status.KALIBR_OK1) && endetime > DateTime.Now.Ticks)
                 {
                     Application.DoEvents(); // Anzeige aktualisieren zu lassen
-                    MainForm.myMessPort.ReadDaten(false, (ushort)1, 0);
+                    MainForm.myMessPort.ReadDaten(false, (byte)1, 0);
 
                     Thread.Sleep(250);      // 250ms
                     // The bar also ends the wait. With 60 steps at 250 ms plus the read time, the
@@ -440,7 +440,7 @@ namespace Miteza
                 }
                 MainForm.StartWatchDog();
                 // aktuelle Werte auswerten !
-                MainForm.myMessPort.ReadDaten(false, (ushort)Block.KALIBR_DAT, (uint)Block.KALIBR_DAT_SIZE);
+                MainForm.myMessPort.ReadDaten(false, (byte)Block.KALIBR_DAT, (uint)Block.KALIBR_DAT_SIZE);
 
                 mykalibr = MainForm.myDaten.GetKalibrDat();
                 // Success requires the flag and both reference resistances below 10.0. A failure

@@ -301,7 +301,7 @@ namespace Miteza
                     // The full record is fetched again by name, street and postal code. If no
                     // match is found, every field is cleared so the previous customer's data is
                     // not left on screen.
-                    if (MainForm.myMitezaDB.DBGetZalsazoKundenByAnschrift(ref this.setup_kundenDat, Convert.ToString(row["Kunden_Name"]), 
+                    if (MainForm.myMitezaDB.DBGetVeltevex700KundenByAnschrift(ref this.setup_kundenDat, Convert.ToString(row["Kunden_Name"]), 
                         Convert.ToString(row["Kunden_Strasse"]), Convert.ToString(row["Kunden_PLZ"])) > 0)
                     {
                         this.textBox_kunde_name.Text = this.setup_kundenDat.name;
@@ -345,7 +345,7 @@ namespace Miteza
                     MainForm.myMitezaDB.DBCountKundenRow++;
                     DataRow row = MainForm.myMitezaDB.DBGetKundenRowsIndexByName(MainForm.myMitezaDB.DBCountKundenRow, this.comboBox_kunde.Text);
 
-                    if (MainForm.myMitezaDB.DBGetZalsazoKundenByAnschrift(ref this.setup_kundenDat, Convert.ToString(row["Kunden_Name"]),
+                    if (MainForm.myMitezaDB.DBGetVeltevex700KundenByAnschrift(ref this.setup_kundenDat, Convert.ToString(row["Kunden_Name"]),
                         Convert.ToString(row["Kunden_Strasse"]), Convert.ToString(row["Kunden_PLZ"])) > 0)
                     {
                         this.textBox_kunde_name.Text = this.setup_kundenDat.name;
@@ -509,12 +509,12 @@ namespace Miteza
 
         private void comboBox_pruef_datum_SelectedIndexChanged(object sender, EventArgs e)
         {
-            ZalsazoDat save_dat;
-            save_dat = new ZalsazoDat();
+            Veltevex700Dat save_dat;
+            save_dat = new Veltevex700Dat();
             DataRow df_row = null;
             MainForm.WaitCursorOn();
-            ZalsazoDat akt_dat = MainForm.myDaten.GetZalsazoDat();            
-            save_dat = MainForm.myDaten.GetZalsazoDat();
+            Veltevex700Dat akt_dat = MainForm.myDaten.GetVeltevex700Dat();            
+            save_dat = MainForm.myDaten.GetVeltevex700Dat();
             try
             {
                 // A zero from CheckStorageCard is the only case that reads from the database. Any
@@ -525,21 +525,21 @@ namespace Miteza
                     // The test date is parsed from the combo box text with Convert.ToDateTime.
                     // Text that is not a date throws, and the empty catch below ends the handler
                     // without showing anything.
-                    if (MainForm.myMitezaDB.DBGetZalsazoGeraete(ref save_dat.GeraeteDat, this.comboBox_ident_nr.Text,
+                    if (MainForm.myMitezaDB.DBGetBenn700Geraete(ref save_dat.GeraeteDat, this.comboBox_ident_nr.Text,
                         Convert.ToInt32(df_row["Kunden_Index"])) &&
-                        MainForm.myMitezaDB.DBGetZalsazoErgebnisse(ref save_dat,
+                        MainForm.myMitezaDB.DBGetVeltevex700Ergebnisse(ref save_dat,
                         this.comboBox_ident_nr.Text, this.comboBox_kunde.Text,
                         Convert.ToDateTime(this.comboBox_pruef_datum.Text)))
                     {
                         // The stored result is written into the shared store only when both the
                         // device lookup and the results lookup by ident number, customer and test
                         // date succeed. If either fails, the store keeps its current contents.
-                        MainForm.myDaten.SetZalsazoDat(save_dat);
+                        MainForm.myDaten.SetVeltevex700Dat(save_dat);
                     }
                 }
                 else
                 {
-                    save_dat = MainForm.myDaten.GetZalsazoDat();
+                    save_dat = MainForm.myDaten.GetVeltevex700Dat();
                 }
                 // The wait cursor is switched on a second time here, but the finally block clears
                 // it only once.
@@ -568,7 +568,7 @@ namespace Miteza
                 // Whatever was there before this handler ran is put back here, on success or on an
                 // exception, so the stored result loaded for viewing never replaces the current
                 // data.
-                MainForm.myDaten.SetZalsazoDat(akt_dat);
+                MainForm.myDaten.SetVeltevex700Dat(akt_dat);
                 MainForm.WaitCursorClr();
             }
  

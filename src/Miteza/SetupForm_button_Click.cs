@@ -744,7 +744,7 @@ public partial class SetupForm : Form
             try
             {
                 KundenDat K_Daten = new KundenDat();
-                if (MainForm.myMitezaDB.DBGetBenn700KundenByAnschrift(ref K_Daten, Convert.ToString(Kdrow["Kunden_Name"]), Convert.ToString(Kdrow["Kunden_Strasse"]), Convert.ToString(Kdrow["Kunden_PLZ"])) > 0)
+                if (MainForm.myMitezaDB.DBGetVeltevex700KundenByAnschrift(ref K_Daten, Convert.ToString(Kdrow["Kunden_Name"]), Convert.ToString(Kdrow["Kunden_Strasse"]), Convert.ToString(Kdrow["Kunden_PLZ"])) > 0)
                 {
                     MainForm.myDaten.SetKundenDat(K_Daten);
                 }

@@ -1,7 +1,7 @@
 using System.Drawing;
 using System.Drawing.Drawing2D;
 
-namespace MyProject
+namespace Miteza
 {
     public sealed class GradientFill
     {
@@ -16,6 +16,12 @@ namespace MyProject
 
         public static bool Fill(Graphics gr, Rectangle rc, Color startColor, Color endColor, FillDirection fillDir)
         {
+            if (rc.Width <= 0 || rc.Height <= 0) return false;
+            using (LinearGradientBrush brush = new LinearGradientBrush(rc, startColor, endColor,
+                fillDir == FillDirection.LeftToRight ? LinearGradientMode.Horizontal : LinearGradientMode.Vertical))
+            {
+                gr.FillRectangle(brush, rc);
+            }
             return true;
         }
     }

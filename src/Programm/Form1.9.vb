@@ -91,6 +91,34 @@ Partial Public Class Form1
         neu_sp.Show()
     End Sub
 
+    ''' <summary>
+    ''' START: takes the object name, finds the program folder as Button13 does, sets the constants and
+    ''' sizes the arrays that LADEN_Behaelter fills (rows 1 to 19, as in Form2 up to 20).
+    ''' </summary>
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+        Objektbezeichnung = TextBox131.Text
+        If Not File.Exists(Programmdatei & "Sicherheitsventile.dat") Then
+            Programmdatei = Environment.CurrentDirectory.ToString
+            Programmdatei = Programmdatei.Remove(Programmdatei.Length - 3)
+        End If
+        g = 9.81
+        pi = PI
+        ReDim LF(20), mW1(20), rhoW1(20), mWD1(20), rhoWD1(20), mD1(20), rhoD1(20), mW2(20), rhoW2(20), mD2(20), rhoD2(20), tW(20), tWD(20), tD(20), D(20)
+        StartOK = 1
+        TextBox130.Text = "Gestartet: " & Objektbezeichnung
+    End Sub
+
+    ''' <summary>
+    ''' Empties the input lines and result lines (labels and values) before a case is shown.
+    ''' </summary>
+    Sub NULLEINTRAG()
+        For Each tb In New TextBox() {TextBox1, TextBox2, TextBox3, TextBox4, TextBox5, TextBox6, TextBox7, TextBox8, TextBox9, TextBox10,
+                TextBox17, TextBox19, TextBox29, TextBox30, TextBox20, TextBox31, TextBox32, TextBox33, TextBox34, TextBox35,
+                TextBox14, TextBox38, TextBox15, TextBox39, TextBox16, TextBox40, TextBox12, TextBox23, TextBox18, TextBox21, TextBox25, TextBox26}
+            tb.Text = ""
+        Next
+    End Sub
+
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
     End Sub

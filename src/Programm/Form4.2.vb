@@ -22,7 +22,7 @@ Partial Public Class Form4
 #End Region
 
 #Region "ohne Vorzeichen_2"
-    Public Function fo20(ByVal x)
+    Public Shared Function fo20(ByVal x)
         Dim y As Single
 
         y = Math.Abs(x)
@@ -46,7 +46,7 @@ Partial Public Class Form4
 #End Region
 
 #Region "ohne Vorzeichen_3"
-    Public Function fo31(ByVal x)
+    Public Shared Function fo31(ByVal x)
         Dim y As Single
 
         y = Math.Abs(x)
@@ -92,7 +92,7 @@ Partial Public Class Form4
 #End Region
 
 #Region "ohne Vorzeichen_23"
-    Public Function fo33(ByVal x)
+    Public Shared Function fo33(ByVal x)
         Dim y As Single
 
         y = Math.Abs(x)
@@ -150,7 +150,7 @@ Partial Public Class Form4
 #End Region
 
 #Region "ohne Vorzeichen_4"
-    Public Function fo34(ByVal x)
+    Public Shared Function fo34(ByVal x)
         Dim y As Single
 
         y = Math.Abs(x)
@@ -183,7 +183,7 @@ Partial Public Class Form4
 #Region "Vorzeichen 2 Stellen"
 
 #Region "Vorzeichen_12"
-    Public Function fo22(ByVal x)
+    Public Shared Function fo22(ByVal x)
         Dim y As Single
         y = Math.Abs(x)
 
@@ -203,7 +203,7 @@ Partial Public Class Form4
 #End Region
 
 #Region "Vorzeichen_23"
-    Public Function fo23(ByVal x)
+    Public Shared Function fo23(ByVal x)
         Dim y As Single
         y = Math.Abs(x)
 
@@ -222,7 +222,7 @@ Partial Public Class Form4
 #End Region
 
 #Region "Vorzeichen_4"
-    Public Function fo24(ByVal x)
+    Public Shared Function fo24(ByVal x)
         Dim y As Single
         y = Math.Abs(x)
 
@@ -241,7 +241,7 @@ Partial Public Class Form4
 #End Region
 
 #Region "Vorzeichen_55"
-    Public Function fo26(ByVal x)
+    Public Shared Function fo26(ByVal x)
         Dim y As Single
         y = Math.Abs(x)
 

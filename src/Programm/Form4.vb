@@ -95,7 +95,7 @@ Partial Public Class Form4
         If v >= 999.5 And x < 0 Then fo50 = Format(v, "-0000")
         If v >= 9999.5 And x >= 0 Then fo50 = Format(v, "00000")
     End Function
-    Public Function fo60(ByVal x) As Object
+    Public Shared Function fo60(ByVal x) As Object
         Dim v As Single = Math.Abs(x)
         If v < 9.5 And x >= 0 Then fo60 = Format(v, "     0")
         If v < 9.5 And x < 0 Then fo60 = Format(v, "    -0")
@@ -109,7 +109,7 @@ Partial Public Class Form4
         If v >= 9999.5 And x < 0 Then fo60 = Format(v, "-00000")
         If v >= 99999.5 And x >= 0 Then fo60 = Format(v, "000000")
     End Function
-    Public Function fo41(ByVal x) As Object
+    Public Shared Function fo41(ByVal x) As Object
         Dim v As Single = Math.Abs(x)
         ' For example, -12.34 matches the 9.95 line and gives " -12.3", which is six characters
         ' like every other result.

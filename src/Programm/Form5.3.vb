@@ -440,7 +440,7 @@ Partial Public Class Form5
 
                 'Wasserabblasung mit tW>115 
                 If mW1(i) > 0 And mWD1(i) = 0 And tW(i) > 115 Then
-                    mW = mW1(i) : p = pA1 : t = tW(i)
+                    m = mW1(i) : mW = m : p = pA1 : t = tW(i)
                     hW = hWF(t, p)
                     ' With no steam part, the mixture enthalpy is the water enthalpy (x = 0).
                     hh1 = hW

@@ -1,0 +1,106 @@
+using System;
+using System.Drawing;
+using System.Runtime.InteropServices;
+using System.Windows.Forms;
+
+namespace Miteza
+{
+	/// <summary>
+	/// Datum und Uhrzeit des Geraets einstellen (SetLocalTime des Handgeraets).
+	/// </summary>
+	public class DatumZeitForm : Form
+	{
+		[StructLayout(LayoutKind.Sequential)]
+		private struct SYSTEMTIME
+		{
+			public ushort wYear, wMonth, wDayOfWeek, wDay, wHour, wMinute, wSecond, wMilliseconds;
+		}
+
+		[DllImport("coredll.dll")]
+		private static extern bool SetLocalTime(ref SYSTEMTIME st);
+
+		private DateTimePicker dateTimePicker_datum;
+		private DateTimePicker dateTimePicker_zeit;
+		private GradientFilledButton gradientFilledButton_back;
+		private GradientFilledButton gradientFilledButton_ok;
+
+		public DatumZeitForm()
+		{
+			InitializeComponent();
+			dateTimePicker_datum.Value = DateTime.Now;
+			dateTimePicker_zeit.Value = DateTime.Now;
+		}
+
+		private void gradientFilledButton_ok_Click(object sender, EventArgs e)
+		{
+			DateTime d = dateTimePicker_datum.Value.Date + dateTimePicker_zeit.Value.TimeOfDay;
+			SYSTEMTIME st = new SYSTEMTIME();
+			st.wYear = (ushort)d.Year;
+			st.wMonth = (ushort)d.Month;
+			st.wDayOfWeek = (ushort)d.DayOfWeek;
+			st.wDay = (ushort)d.Day;
+			st.wHour = (ushort)d.Hour;
+			st.wMinute = (ushort)d.Minute;
+			st.wSecond = (ushort)d.Second;
+			try
+			{
+				SetLocalTime(ref st);
+			}
+			catch (Exception)
+			{
+			}
+			this.DialogResult = DialogResult.OK;
+		}
+
+		protected override void OnPaintBackground(PaintEventArgs e)
+		{
+			Bitmap bmp = new Bitmap(this.Width, this.Height);
+			Graphics graph = Graphics.FromImage(bmp);
+			GradientFill.Fill(graph, ClientRectangle, Color.White, Color.DarkGray, GradientFill.FillDirection.TopToBottom);
+			e.Graphics.DrawImage(bmp, 0, 0);
+			graph.Dispose();
+			bmp.Dispose();
+		}
+
+		private void InitializeComponent()
+		{
+			this.dateTimePicker_datum = new DateTimePicker();
+			this.dateTimePicker_zeit = new DateTimePicker();
+			this.gradientFilledButton_back = new GradientFilledButton();
+			this.gradientFilledButton_ok = new GradientFilledButton();
+			this.SuspendLayout();
+
+			this.dateTimePicker_datum.Font = new Font("Arial", 16F, FontStyle.Bold);
+			this.dateTimePicker_datum.Format = DateTimePickerFormat.Short;
+			this.dateTimePicker_datum.Bounds = new Rectangle(250, 80, 450, 40);
+
+			this.dateTimePicker_zeit.Font = new Font("Arial", 16F, FontStyle.Bold);
+			this.dateTimePicker_zeit.Format = DateTimePickerFormat.Time;
+			this.dateTimePicker_zeit.ShowUpDown = true;
+			this.dateTimePicker_zeit.Bounds = new Rectangle(250, 170, 450, 40);
+
+			this.gradientFilledButton_back.Bounds = new Rectangle(0, 340, 240, 60);
+			this.gradientFilledButton_back.StartColor = Konstanten.BackButtonStartColor;
+			this.gradientFilledButton_back.EndColor = Konstanten.BackButtonEndColor;
+			this.gradientFilledButton_back.Text = Program.Texte.GetString("button_back_str");
+			this.gradientFilledButton_back.DialogResult = DialogResult.Cancel;
+
+			this.gradientFilledButton_ok.Bounds = new Rectangle(715, 340, 240, 60);
+			this.gradientFilledButton_ok.StartColor = Konstanten.OkButtonStartColor;
+			this.gradientFilledButton_ok.EndColor = Konstanten.OkButtonEndColor;
+			this.gradientFilledButton_ok.Text = "OK";
+			this.gradientFilledButton_ok.Click += new EventHandler(this.gradientFilledButton_ok_Click);
+
+			this.ClientSize = new Size(955, 408);
+			this.ControlBox = false;
+			this.FormBorderStyle = FormBorderStyle.FixedSingle;
+			this.Controls.Add(this.dateTimePicker_datum);
+			this.Controls.Add(this.dateTimePicker_zeit);
+			this.Controls.Add(this.gradientFilledButton_back);
+			this.Controls.Add(this.gradientFilledButton_ok);
+			this.Name = "DatumZeitForm";
+			this.Text = Program.Texte.GetString("setup_frm_label_ger_datum");
+			this.ResumeLayout(false);
+		}
+	}
+}
