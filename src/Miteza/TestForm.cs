@@ -207,9 +207,10 @@ namespace Miteza
 
 						if (MainForm.myDaten.CheckMessStatus(1) || MainForm.myDaten.GetIstTestzeit() >= MainForm.myDaten.GetSollTestzeit())
 						{
-							Stoppen();
+							// Erst bewerten, dann stoppen: GetTestGestartet() meldet das Ende erst mit Ergebnis.
 							test_ok = Bewerten();
 							test_fertig = true;
+							Stoppen();
 						}
 
 						if (IsHandleCreated)

@@ -102,7 +102,7 @@ Partial Public Class Form1
             Programmdatei = Programmdatei.Remove(Programmdatei.Length - 3)
         End If
         g = 9.81
-        pi = PI
+        pi = Math.PI
         ReDim LF(20), mW1(20), rhoW1(20), mWD1(20), rhoWD1(20), mD1(20), rhoD1(20), mW2(20), rhoW2(20), mD2(20), rhoD2(20), tW(20), tWD(20), tD(20), D(20)
         StartOK = 1
         TextBox130.Text = "Gestartet: " & Objektbezeichnung
