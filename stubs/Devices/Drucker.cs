@@ -85,7 +85,7 @@ namespace Devices
 
         void Zeile()
         {
-            File.AppendAllText(datei, zeile + "\n", Encoding.UTF8);
+            File.AppendAllText(datei, zeile + "\n", new UTF8Encoding(false));
             zeile.Clear();
         }
     }

@@ -44,9 +44,7 @@ public class ScreensTests
             f.BeginInvoke(new MethodInvoker(() => { Finde(f, "textBox_passwort1").Text = pw; Klick(Finde(f, "gradientFilledButton_ok")); }));
             Thread.Sleep(1000);
             // Fehlermeldung (MyMessageBox) bestaetigen, dann das offen gebliebene Fenster schliessen.
-            Form[] offen = new Form[Application.OpenForms.Count];
-            Application.OpenForms.CopyTo(offen, 0);
-            foreach (Form o in offen)
+            foreach (Form o in new System.Collections.ArrayList(Application.OpenForms))
             {
                 if (o is MyMessageBox) o.BeginInvoke(new MethodInvoker(() => o.DialogResult = DialogResult.OK));
             }
@@ -69,6 +67,28 @@ public class ScreensTests
         Assert.Equal(1, MainForm.passwort_status);
     }
 
+    // Landeskennung aus den Herstellerdaten: die gewaehlte Region wird als LCID gespeichert.
+    [Fact]
+    public void LandeskennungWirdGespeichert()
+    {
+        uint vorher = IniST750.IniST750LandesCode;
+        try
+        {
+            LanguageRegionForm f = new LanguageRegionForm("panel_hersteller_dat");
+            ListBox liste = (ListBox)Finde(f, "listBox_auswahl");
+            foreach (string eintrag in liste.Items)
+            {
+                if (eintrag.StartsWith("de-CH ")) liste.SelectedItem = eintrag;
+            }
+            Klick(Finde(f, "gradientFilledButton_ok"));
+            Assert.Equal(2055u, IniST750.IniST750LandesCode);
+        }
+        finally
+        {
+            IniST750.IniST750LandesCode = vorher;
+        }
+    }
+
     // Pruefschritt RSL ueber TestForm gegen den Messgeraet-Stellvertreter: 0,5 Ω ueber 0,3 Ω ist schlecht,
     // 0,1 Ω gut; Messwert und Grenzwert bleiben fuer MessWertAnzeige in Daten.
     [Fact]
@@ -79,10 +99,10 @@ public class ScreensTests
         new Devices.Messgeraet(new Devices.Anschluss(3), datei);
         MainForm.myMessPort.InitMessPort();
 
+        MainForm.myDaten.SetGwDat(MainForm.myDaten.CopyDefaultGwDat());
         SysGwDat sys = MainForm.myDaten.GetSysGwDat();
         sys.gw_test_zeit = 1;
         MainForm.myDaten.SetSysGwDat(sys);
-        MainForm.myDaten.SetGwDat(MainForm.myDaten.CopyDefaultGwDat());
         MainForm.myDaten.ClrGerPruefAblauf(ulong.MaxValue);
         MainForm.myDaten.SetGerPruefAblauf(0x4UL);
         MainForm.SetDefaultPruefOpt();

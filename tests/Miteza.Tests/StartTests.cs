@@ -1,0 +1,101 @@
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
+using Miteza;
+using Xunit;
+
+// Issue 8: the start of Miteza and the hand-held's platform, driven through MainForm as a user would.
+public class StartTests
+{
+    static MainForm main;
+
+    static MainForm Main()
+    {
+        if (main == null) { main = new MainForm(); main.Show(); Application.DoEvents(); MainForm.StopWatchDog(); }
+        return main;
+    }
+
+    static T Feld<T>(object o, string name) =>
+        (T)o.GetType().GetField(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).GetValue(o);
+
+    static void Klick(Control c) =>
+        typeof(Control).GetMethod("OnClick", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(c, new object[] { EventArgs.Empty });
+
+    // Clicks c and closes every dialog it opens; returns the dialogs seen.
+    static List<Form> KlickMitDialog(Control c)
+    {
+        var gesehen = new List<Form>();
+        var t = new Timer { Interval = 300 };
+        t.Tick += (s, e) =>
+        {
+            foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f.Modal).ToList()) { gesehen.Add(f); f.Close(); }
+        };
+        t.Start();
+        Klick(c);
+        t.Stop();
+        return gesehen;
+    }
+
+    [Fact]
+    public void Splash_laeuft_und_MainForm_erscheint()
+    {
+        MainForm m = Main();
+        Assert.True(Program.frmSplash.IsDisposed);
+        Assert.True(m.Visible);
+        Assert.True(Feld<Panel>(m, "main_panel").Visible);
+    }
+
+    [Fact]
+    public void VDE_und_Schutzklasse_waehlen()
+    {
+        MainForm m = Main();
+        Klick(Feld<GradientFilledButton>(m, "gradientFilledButton_vde_751"));
+        Assert.True(Feld<Panel>(m, "sk_panel").Visible);
+        Assert.False(Feld<GradientFilledButton>(m, "gradientFilledButton_sk3").Visible);
+        KlickMitDialog(Feld<GradientFilledButton>(m, "gradientFilledButton_sk1"));
+        Assert.True(Feld<Panel>(m, "panel_man_test").Visible);
+        Assert.EndsWith(Program.Texte.GetString("main_frm_sk1_str"), m.Text);
+        Klick(Feld<GradientFilledButton>(m, "gradientFilledButton_back"));
+        Klick(Feld<GradientFilledButton>(m, "gradientFilledButton_back"));
+        Assert.True(Feld<Panel>(m, "main_panel").Visible);
+    }
+
+    [Fact]
+    public void Setup_und_Hilfe_oeffnen()
+    {
+        MainForm m = Main();
+        Assert.Contains(KlickMitDialog(Feld<GradientFilledButton>(m, "gradientFilledButton_setup")), f => f is SetupForm);
+        List<Form> hilfe = KlickMitDialog(Feld<GradientFilledButton>(m, "gradientFilledButton_info"));
+        HilfeForm h = hilfe.OfType<HilfeForm>().Single();
+        Assert.NotEmpty(Feld<ListBox>(h, "listBox_hilfe_auswahl").Items);
+    }
+
+    [Fact]
+    public void Akkuwarnung_mit_Countdown()
+    {
+        Main();
+        string datei = Path.GetTempFileName();
+        Environment.SetEnvironmentVariable("MITEZA_PLATFORM_STATE", datei);
+        try
+        {
+            File.WriteAllText(datei, "netz=0\nakku_leer=0\n");
+            MainForm.Akku_Check(true);
+            Assert.True(MainForm.AkkuFrm.Visible);
+            Assert.Equal(Program.Texte.GetString("akku_msg_1"), MainForm.AkkuFrm.Text);
+            File.WriteAllText(datei, "netz=0\nakku_leer=1\n");
+            MainForm.Akku_Check(true);
+            Assert.Equal(Program.Texte.GetString("akku_msg_3"), MainForm.AkkuFrm.Text);
+            Assert.StartsWith("00:29:", MainForm.AkkuFrm.label_zeit.Text);
+        }
+        finally
+        {
+            Environment.SetEnvironmentVariable("MITEZA_PLATFORM_STATE", null);
+            MainForm.batterie_betrieb_on = MainForm.low_batterie1 = MainForm.low_batterie2 = false;
+            MainForm.AkkuFrm.Hide();
+            File.Delete(datei);
+        }
+    }
+}
