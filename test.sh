@@ -3,6 +3,7 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build tests/Programm.Tests/Programm.Tests.vbproj -c Release -nologo -v q
+dotnet build tests/Miteza.Tests/Miteza.Tests.csproj -c Release -nologo -v q
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472)/xunit.console.exe
 total=0; failed=0; rc=0
 run() {
@@ -19,5 +20,6 @@ run() {
   total=$((total + t)); failed=$((failed + e + f))
 }
 run tests/Programm.Tests/bin/Release/net48/Programm.Tests.dll
+run tests/Miteza.Tests/bin/Release/net48/Miteza.Tests.dll
 echo "$((total - failed)) passed, $failed failed"
 [ "$rc" = 0 ] && [ "$failed" = 0 ]

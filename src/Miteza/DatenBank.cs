@@ -46,6 +46,7 @@ namespace Miteza
         public DatenBank()
         {
             Program.frmSplash.IncProgressBar();
+            DBPruefablaufOpen();
         }
 
         /// <summary>
@@ -184,11 +185,12 @@ namespace Miteza
         /// </summary>
         public bool DBPruefablaufOpen()
         {
-            // Only the connection strings are set here; no connection is opened, so a missing or
-            // damaged fixed database file shows up only on the first query.
+            // A missing fixed database is made from Pruefablauf_fest.sql; otherwise only the connection
+            // strings are set and no connection is opened, so a damaged file shows up only on the first query.
             try
             {
                 // feste Prüfung 
+                VorlageAnlegen(Konstanten.DB_PruefablaufFest);
                 pruefablauf_fest_table_adapter.Connection.ConnectionString = "Data Source=" + Konstanten.DB_PruefablaufFest;
                 grenzwerte_fest_table_adapter.Connection.ConnectionString = "Data Source=" + Konstanten.DB_PruefablaufFest;
 
@@ -217,8 +219,9 @@ namespace Miteza
                 {
                     if (Directory.Exists(Konstanten.LW_StorageCard))
                     {
-                        // If the template file is missing, the method returns false without any
-                        // message.
+                        // The template is made from Datenbank.sql when it is missing; if that fails,
+                        // the method returns false without any message.
+                        VorlageAnlegen(Konstanten.DB_LeerPathName + Konstanten.DB_FileName + Konstanten.DB_Ext);
                         if (File.Exists(Konstanten.DB_LeerPathName + Konstanten.DB_FileName + Konstanten.DB_Ext))
                         {
                             string full_db_name = Konstanten.DB_PathName + db_name;

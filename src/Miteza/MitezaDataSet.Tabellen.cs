@@ -110,7 +110,7 @@ namespace Miteza
             public ErgebnisseDataTable()
             {
                 this.TableName = "Ergebnisse";
-                foreach (FieldInfo feld in typeof(ErgebnisseDataTable).GetFields(BindingFlags.NonPublic | BindingFlags.Instance))
+                foreach (FieldInfo feld in typeof(ErgebnisseDataTable).GetFields(BindingFlags.NonPublic | BindingFlags.Instance | BindingFlags.DeclaredOnly))
                 {
                     if (feld.FieldType == typeof(DataColumn))
                     {

@@ -67,7 +67,7 @@ namespace Miteza
         /// </summary>
         public int Update(params DataRow[] rows)
         {
-            using (SqlCeDataAdapter adapter = new SqlCeDataAdapter("SELECT * FROM " + tabelle, connection))
+            using (SqlCeDataAdapter adapter = new SqlCeDataAdapter(new SqlCeCommand("SELECT * FROM " + tabelle, connection)))
             using (SqlCeCommandBuilder builder = new SqlCeCommandBuilder(adapter))
             {
                 builder.ConflictOption = ConflictOption.OverwriteChanges;

@@ -215,10 +215,20 @@ namespace System.IO.Ports
                     if (!Aktuell(id))
                         return;
                     gemeldet = empfangen;
+                    // Bytes that the last handler already read count as reported.
+                    if (eingang.Count == 0)
+                        continue;
                 }
                 SerialDataReceivedEventHandler h = DataReceived;
-                if (h != null)
-                    h(this, new SerialDataReceivedEventArgs());
+                try
+                {
+                    if (h != null)
+                        h(this, new SerialDataReceivedEventArgs());
+                }
+                catch (InvalidOperationException) when (!IsOpen)
+                {
+                    return;   // the port was closed while the handler waited for bytes
+                }
             }
         }
 

@@ -466,6 +466,60 @@ namespace System.Data.SqlServerCe
             get { return (SqlCeCommand)base.DeleteCommand; }
             set { base.DeleteCommand = value; }
         }
+
+        public event EventHandler<RowUpdatingEventArgs> RowUpdating;
+
+        protected override void OnRowUpdating(RowUpdatingEventArgs value)
+        {
+            EventHandler<RowUpdatingEventArgs> h = RowUpdating;
+            if (h != null)
+                h(this, value);
+        }
+    }
+
+    /// <summary>Makes the INSERT, UPDATE and DELETE commands of an adapter from its SELECT (one table with a key).</summary>
+    public sealed class SqlCeCommandBuilder : DbCommandBuilder
+    {
+        public SqlCeCommandBuilder(SqlCeDataAdapter adapter)
+        {
+            QuotePrefix = "[";
+            QuoteSuffix = "]";
+            DataAdapter = adapter;
+        }
+
+        protected override void ApplyParameterInfo(DbParameter parameter, DataRow row, StatementType statementType, bool whereClause)
+        {
+        }
+
+        protected override string GetParameterName(int parameterOrdinal)
+        {
+            return "@p" + parameterOrdinal;
+        }
+
+        protected override string GetParameterName(string parameterName)
+        {
+            return "@" + parameterName;
+        }
+
+        protected override string GetParameterPlaceholder(int parameterOrdinal)
+        {
+            return "@p" + parameterOrdinal;
+        }
+
+        void Handler(object sender, RowUpdatingEventArgs e)
+        {
+            RowUpdatingHandler(e);
+        }
+
+        protected override void SetRowUpdatingHandler(DbDataAdapter adapter)
+        {
+            // The base class calls this once to hook the adapter and once to unhook it.
+            SqlCeDataAdapter a = (SqlCeDataAdapter)adapter;
+            if (a == DataAdapter)
+                a.RowUpdating -= Handler;
+            else
+                a.RowUpdating += Handler;
+        }
     }
 
     /// <summary>Makes a new, empty database file.</summary>
