@@ -14,7 +14,7 @@ public class StartTests
 
     static MainForm Main()
     {
-        if (main == null) { main = new MainForm(); main.Show(); Application.DoEvents(); MainForm.StopWatchDog(); }
+        if (main == null) { main = new MainForm(); MitDialog(main.Show); Application.DoEvents(); MainForm.StopWatchDog(); }
         return main;
     }
 
@@ -24,8 +24,10 @@ public class StartTests
     static void Klick(Control c) =>
         typeof(Control).GetMethod("OnClick", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(c, new object[] { EventArgs.Empty });
 
-    // Clicks c and closes every dialog it opens; returns the dialogs seen.
-    static List<Form> KlickMitDialog(Control c)
+    static List<Form> KlickMitDialog(Control c) => MitDialog(() => Klick(c));
+
+    // Runs a and closes every dialog it opens (a message box of a missing device, too); returns the dialogs seen.
+    static List<Form> MitDialog(Action a)
     {
         var gesehen = new List<Form>();
         var t = new Timer { Interval = 300 };
@@ -34,7 +36,7 @@ public class StartTests
             foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f.Modal).ToList()) { gesehen.Add(f); f.Close(); }
         };
         t.Start();
-        Klick(c);
+        a();
         t.Stop();
         return gesehen;
     }
