@@ -30,6 +30,10 @@ namespace Miteza
         public static void CreateVitualPort(string port_name, string bt_adresse, string pin_code)
         {
             Close();
+            if (bt_adresse == "")
+            {
+                return; // no printer chosen in Setup yet
+            }
             BluetoothAddress adresse = BluetoothAddress.Parse(bt_adresse);
             if (pin_code != "")
             {

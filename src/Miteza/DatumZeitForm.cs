@@ -1,6 +1,5 @@
 using System;
 using System.Drawing;
-using System.Runtime.InteropServices;
 using System.Windows.Forms;
 
 namespace Miteza
@@ -10,15 +9,6 @@ namespace Miteza
 	/// </summary>
 	public class DatumZeitForm : Form
 	{
-		[StructLayout(LayoutKind.Sequential)]
-		private struct SYSTEMTIME
-		{
-			public ushort wYear, wMonth, wDayOfWeek, wDay, wHour, wMinute, wSecond, wMilliseconds;
-		}
-
-		[DllImport("coredll.dll")]
-		private static extern bool SetLocalTime(ref SYSTEMTIME st);
-
 		private DateTimePicker dateTimePicker_datum;
 		private DateTimePicker dateTimePicker_zeit;
 		private GradientFilledButton gradientFilledButton_back;
@@ -34,21 +24,7 @@ namespace Miteza
 		private void gradientFilledButton_ok_Click(object sender, EventArgs e)
 		{
 			DateTime d = dateTimePicker_datum.Value.Date + dateTimePicker_zeit.Value.TimeOfDay;
-			SYSTEMTIME st = new SYSTEMTIME();
-			st.wYear = (ushort)d.Year;
-			st.wMonth = (ushort)d.Month;
-			st.wDayOfWeek = (ushort)d.DayOfWeek;
-			st.wDay = (ushort)d.Day;
-			st.wHour = (ushort)d.Hour;
-			st.wMinute = (ushort)d.Minute;
-			st.wSecond = (ushort)d.Second;
-			try
-			{
-				SetLocalTime(ref st);
-			}
-			catch (Exception)
-			{
-			}
+			Win32ApiPInvoke.SetLocalTime(d);
 			this.DialogResult = DialogResult.OK;
 		}
 

@@ -155,7 +155,9 @@ namespace Devices
 
         void Kommando(int k)
         {
-            if (k == 0x3E) { bloecke[1][29] |= 0x10; bloecke[47][153] |= 1; }       // cable calibration done
+            if (k == 0x30) bloecke[1][22] |= 64;                                 // zero calibration done (sys_status)
+            else if (k == 0x31) bloecke[1][22] |= 128;                           // probe calibration done
+            else if (k == 0x3E) { bloecke[1][29] |= 0x10; bloecke[47][153] |= 1; }  // cable calibration done
             else if (k == 0x7D) flash = true;                                    // firmware update
             else if (k == 0x7E) Werkseinstellung();                              // factory limits
         }

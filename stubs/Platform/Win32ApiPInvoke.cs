@@ -1,7 +1,7 @@
 // Stand-in for the hand-held's platform calls (Windows CE coredll and the board's driver):
-// watchdog timer, hard reset, keyboard layout and the digital I/O enums. Nothing here touches
+// watchdog timer, hard reset, keyboard layout, clock and the digital I/O enums. Nothing here touches
 // hardware: the watchdog only keeps its state, HardReset ends the program with exit code 3
-// (start-miteza.sh then starts it again, as the device would boot), the layout is only kept.
+// (start-miteza.sh then starts it again, as the device would boot), the layout and the time set are only kept (this machine's clock stays).
 using System;
 
 namespace Miteza
@@ -45,6 +45,15 @@ namespace Miteza
 			return true;
 		}
 
+		/// <summary>The date and time the program set last (SetLocalTime of the device).</summary>
+		public static DateTime LocalTime;
+
+		public static bool SetLocalTime(DateTime zeit)
+		{
+			LocalTime = zeit;
+			return true;
+		}
+
 		public static IntPtr LoadKeyboardLayout(string layoutId, uint flags)
 		{
 			KeyboardLayout = layoutId;
@@ -53,7 +62,7 @@ namespace Miteza
 
 		public static void HardReset()
 		{
-			Environment.Exit(HARD_RESET_EXIT_CODE);
+			Console.Error.WriteLine("DBGRESET " + Environment.StackTrace); Environment.Exit(HARD_RESET_EXIT_CODE);
 		}
 	}
 }

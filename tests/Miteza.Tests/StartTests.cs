@@ -12,9 +12,19 @@ public class StartTests
 {
     static MainForm main;
 
+    // The device stand-ins of PortsTests (one set per process: fixed ports), before MainForm's ports open.
+    static StartTests() => System.Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(typeof(PortsTests).TypeHandle);
+
     static MainForm Main()
     {
-        if (main == null) { main = new MainForm(); MitDialog(main.Show); Application.DoEvents(); MainForm.StopWatchDog(); }
+        if (main == null)
+        {
+            Program.frmSplash.Show();
+            main = new MainForm();
+            MitDialog(main.Show);
+            Application.DoEvents();
+            MainForm.StopWatchDog();
+        }
         return main;
     }
 
