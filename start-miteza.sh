@@ -1,9 +1,9 @@
 #!/bin/bash
 # Starts Miteza (the hand-held tester program) with its device stand-ins; under Xvfb when no
 # display is set. The hand-held's supply lines come from the platform state file
-# ($MITEZA_PLATFORM_STATE, default platform-state.txt beside Miteza.exe): "netz=0" = mains gone,
+# ($MITEZA_PLATFORM_STATE, default platform-state.txt beside ST750.exe): "netz=0" = mains gone,
 # "akku_leer=1" = battery low (both together start the battery warning and its countdown).
-# The folder SDCard beside Miteza.exe stands for the memory card.
+# The folder SDCard beside ST750.exe stands for the memory card.
 cd "$(dirname "$0")"
 [ -n "$DISPLAY" ] || exec xvfb-run -a -s "-screen 0 1024x768x24" "$0" "$@"
 export LANG=de_DE.UTF-8
@@ -12,9 +12,12 @@ bin=$PWD/src/Miteza/bin/Debug/net48
 mkdir -p "$bin/SDCard"
 pids=""
 trap 'kill $pids 2>/dev/null' EXIT
-# --- device stand-ins (helper M6, stubs/Devices): start each in the background and add its pid, e.g.
-#     mono stubs/Devices/bin/.../Messgeraet.exe & pids="$pids $!"
-# ---------------------------------------------------------------------------------------------------
+# Device stand-ins (stubs/Devices): measuring unit COM3, RFID reader COM8, scanner and printer COM2,
+# Bluetooth printer COM7; printouts go to Ausdruck.txt. Commands to them go into Geraete.txt, e.g.
+#   echo "scan 4711" >> src/Miteza/bin/Debug/net48/Geraete.txt   (scan <ident> | tag <uid> | notag | stumm | laut)
+dotnet build stubs/Devices/Devices.csproj -nologo -v q || exit 1
+: > "$bin/Geraete.txt"
+tail -f --pid=$$ "$bin/Geraete.txt" | mono stubs/Devices/bin/Debug/net48/Devices.exe stubs/Devices/Pruefling.txt "$bin/Ausdruck.txt" & pids="$pids $!"
 cd "$bin"
 # Exit code 3 is the stand-in's HardReset: the device boots again.
-while mono Miteza.exe "$@"; [ $? = 3 ]; do :; done
+while mono ST750.exe "$@"; [ $? = 3 ]; do :; done

@@ -277,7 +277,7 @@ namespace Miteza
         /// <summary>
         /// Überträgt die Felder einer Liste wie ergebnisse_felder zwischen dat (geschachtelte Strukturen,
         /// geboxt übergeben) und der Zeile: speichern = Felder in die Zeile, sonst Zeile in die Felder
-        /// (leere Spalten lassen das Feld, wie es ist).
+        /// (leere Spalten geben "" bzw. 0).
         /// </summary>
         private static void Uebertragen(object dat, DataRow row, bool speichern, string praefix, string[] liste)
         {
@@ -305,7 +305,11 @@ namespace Miteza
                         object wert = feld.GetValue(ziel);
                         row[spalte] = (wert is ulong) ? unchecked((long)(ulong)wert) : (wert ?? DBNull.Value);
                     }
-                    else if (row[spalte] != DBNull.Value)
+                    else if (row[spalte] == DBNull.Value)
+                    {
+                        feld.SetValue(ziel, (feld.FieldType == typeof(string)) ? "" : Activator.CreateInstance(feld.FieldType));
+                    }
+                    else
                     {
                         feld.SetValue(ziel, Convert.ChangeType(row[spalte], feld.FieldType));
                     }
@@ -665,8 +669,17 @@ namespace Miteza
         {
             if (!File.Exists(datei))
             {
-                new SqlCeEngine("Data Source=" + datei).CreateDatabase();
-                SchemaAusfuehren(datei, Path.ChangeExtension(datei, ".sql"));
+                try
+                {
+                    new SqlCeEngine("Data Source=" + datei).CreateDatabase();
+                    SchemaAusfuehren(datei, Path.ChangeExtension(datei, ".sql"));
+                }
+                catch (Exception)
+                {
+                    // keine halbe Vorlage zurücklassen
+                    File.Delete(datei);
+                    throw;
+                }
             }
         }
 

@@ -7,8 +7,21 @@ using Miteza;
 using Xunit;
 
 // Issue 11: the jobs of SetupForm, run through its own handlers against the measuring-unit stand-in (COM3 on port 50303).
-public class SetupTests
+public class SetupTests : IDisposable
 {
+    SetupForm f;
+    readonly string com3 = Environment.GetEnvironmentVariable("MITEZA_COM3");
+    readonly GwDat gw = MainForm.myDaten.GetGwDat(), standard = MainForm.myDaten.CopyDefaultGwDat();
+
+    // Other test classes go on with the program's limits and port as they were.
+    public void Dispose()
+    {
+        f.Close();
+        MainForm.myDaten.SetGwDat(gw);
+        MainForm.myDaten.SetDefaultGwDat(standard);
+        Environment.SetEnvironmentVariable("MITEZA_COM3", com3);
+    }
+
     static SetupTests()
     {
         Environment.SetEnvironmentVariable("MITEZA_COM3", "50303");
@@ -38,12 +51,12 @@ public class SetupTests
     }
 
     // SetupForm as MainForm opens it, with the port on the stand-in.
-    static SetupForm Setup()
+    SetupForm Setup()
     {
         Environment.SetEnvironmentVariable("MITEZA_COM3", "50303");
         MainForm.myMessPort.InitMessPort();
         MainForm.setup_parameter = 0;
-        SetupForm f = new SetupForm();
+        f = new SetupForm();
         f.Show();
         return f;
     }
@@ -61,18 +74,17 @@ public class SetupTests
     [Fact]
     public void Null_Sonden_und_Kabelkalibrierung()
     {
-        SetupForm f = Setup();
+        Setup();
         Mit(() => { Rufe(f, "button_null_kalibr_Click"); Rufe(f, "button_sonden_kalibr_Click"); Rufe(f, "button_kabel_kalibr_Click"); });
         Assert.True(Feld<CheckBox>(f, "checkBox_nullkalibr").Checked);
         Assert.True(Feld<CheckBox>(f, "checkBox_sondenkalibr").Checked);
         Assert.True(Feld<CheckBox>(f, "checkBox_kabelkalibr").Checked);
-        f.Close();
     }
 
     [Fact]
     public void Endwertkalibrierung_sendet_Korrekturfaktor()
     {
-        SetupForm f = Setup();
+        Setup();
         Mit(() => Rufe(f, "button_full_scall_kalibr_Click"), k =>
         {
             Feld<ComboBox>(k, "comboBox_faktor").SelectedItem = "kor_faktor_i_iso";
@@ -84,14 +96,13 @@ public class SetupTests
         MainForm.myDaten.SetKalibrDat(new KalibrDat());
         Assert.True(MainForm.myMessPort.ReadDaten(false, 47, Daten.NACH_11_KALIB));
         Assert.Equal(1.25f, MainForm.myDaten.GetKalibrDat().kor_faktor_i_iso);
-        f.Close();
     }
 
     // Expert menu -> system limits: read from the unit, one changed, saved and sent back as block 31.
     [Fact]
     public void Grenzwerte_lesen_aendern_senden()
     {
-        SetupForm f = Setup();
+        Setup();
         MainForm.passwort_status = 2;
         Rufe(f, "button_experten_Click");
         Rufe(f, "button_sys_gr_werte_Click");
@@ -101,13 +112,12 @@ public class SetupTests
         Mit(() => Rufe(f, "button_save_Click"));
         Assert.Equal(0.4f, GeraeteGrenzwerte().RSLGwDat.gw_rsl);
         MainForm.passwort_status = 0;
-        f.Close();
     }
 
     [Fact]
     public void Systemdaten_und_Schnittstelle_speichern()
     {
-        SetupForm f = Setup();
+        Setup();
         ushort einstellung = IniConfig.SystemEinstellung;
         int baud = IniConfig.BaudrateScanerPort;
         try
@@ -129,14 +139,13 @@ public class SetupTests
         {
             IniConfig.SystemEinstellung = einstellung;
             IniConfig.BaudrateScanerPort = baud;
-            f.Close();
         }
     }
 
     [Fact]
     public void Werksreset_setzt_Geraet_und_Einstellungen_zurueck()
     {
-        SetupForm f = Setup();
+        Setup();
         string passwort = IniConfig.SystemPasswort, sprache = IniConfig.SystemSprache;
         ushort einstellung = IniConfig.SystemEinstellung, intervall = IniConfig.SystemTestintervall;
         DateTime naechster = IniConfig.SystemDateNextTest;
@@ -156,7 +165,6 @@ public class SetupTests
         {
             IniConfig.SystemPasswort = passwort; IniConfig.SystemSprache = sprache; IniConfig.SystemEinstellung = einstellung;
             IniConfig.SystemTestintervall = intervall; IniConfig.SystemDateNextTest = naechster;
-            f.Close();
         }
     }
 
@@ -164,7 +172,7 @@ public class SetupTests
     [Fact]
     public void Firmwareupdate_sendet_HEX_Datei()
     {
-        SetupForm f = Setup();
+        Setup();
         // Konstanten.HEX_Path: the storage card beside the program
         string karte = Path.GetDirectoryName(typeof(SetupForm).Assembly.Location) + "/SDCard/", log = karte + "Update.log";
         string[] hex = { karte + "Telveren750.hex", karte + "Telveren750_V200.hex" };
@@ -179,14 +187,13 @@ public class SetupTests
         finally
         {
             foreach (string h in hex) File.Delete(h);
-            f.Close();
         }
     }
 
     [Fact]
     public void Datum_und_Uhrzeit_stellen()
     {
-        SetupForm f = Setup();
+        Setup();
         DateTime neu = new DateTime(2031, 5, 6, 7, 8, 9);
         Mit(() => Rufe(f, "button_date_time_Click"), d =>
         {
@@ -195,14 +202,13 @@ public class SetupTests
             Klick(Feld<Control>(d, "gradientFilledButton_ok"));
         });
         Assert.Equal(neu, Win32ApiPInvoke.LocalTime);
-        f.Close();
     }
 
     // Password change asks for the current password, then the new one twice.
     [Fact]
     public void Passwort_aendern()
     {
-        SetupForm f = Setup();
+        Setup();
         string alt = IniConfig.SystemPasswort;
         try
         {
@@ -218,7 +224,6 @@ public class SetupTests
         finally
         {
             IniConfig.SystemPasswort = alt;
-            f.Close();
         }
     }
 
@@ -226,7 +231,7 @@ public class SetupTests
     [Fact]
     public void Expertenmenue_nur_mit_Passwort()
     {
-        SetupForm f = Setup();
+        Setup();
         foreach (string pw in new[] { "falsch", IniConfig.SystemPasswort })
         {
             MainForm.passwort_status = 0;
@@ -242,13 +247,12 @@ public class SetupTests
         }
         Assert.False(Feld<Control>(f, "button_full_scall_kalibr").Visible);
         MainForm.passwort_status = 0;
-        f.Close();
     }
 
     [Fact]
     public void Sprache_wird_gespeichert()
     {
-        SetupForm f = Setup();
+        Setup();
         string sprache = IniConfig.SystemSprache;
         System.Globalization.CultureInfo kultur = System.Threading.Thread.CurrentThread.CurrentUICulture;
         try
@@ -264,7 +268,6 @@ public class SetupTests
         {
             IniConfig.SystemSprache = sprache;
             System.Threading.Thread.CurrentThread.CurrentUICulture = kultur;
-            f.Close();
         }
     }
 }

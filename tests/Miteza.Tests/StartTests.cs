@@ -8,9 +8,12 @@ using Miteza;
 using Xunit;
 
 // Issue 8: the start of Miteza and the hand-held's platform, driven through MainForm as a user would.
-public class StartTests
+public class StartTests : IClassFixture<StartTests.Ende>
 {
     static MainForm main;
+
+    // Disposes the forms after the class: their finalizers would dispose them on another thread when the test domain unloads.
+    public class Ende : IDisposable { public void Dispose() => main?.Dispose(); }
 
     // The device stand-ins of PortsTests (one set per process: fixed ports), before MainForm's ports open.
     static StartTests() => System.Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(typeof(PortsTests).TypeHandle);
@@ -34,16 +37,22 @@ public class StartTests
     static void Klick(Control c) =>
         typeof(Control).GetMethod("OnClick", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(c, new object[] { EventArgs.Empty });
 
-    static List<Form> KlickMitDialog(Control c) => MitDialog(() => Klick(c));
+    static List<Form> KlickMitDialog(Control c, Action<Form> imDialog = null) => MitDialog(() => Klick(c), imDialog);
 
-    // Runs a and closes every dialog it opens (a message box of a missing device, too); returns the dialogs seen.
-    static List<Form> MitDialog(Action a)
+    // Runs a and closes every dialog it opens (a message box of a missing device, too), after imDialog has worked in it;
+    // returns the dialogs seen.
+    static List<Form> MitDialog(Action a, Action<Form> imDialog = null)
     {
         var gesehen = new List<Form>();
         var t = new Timer { Interval = 300 };
         t.Tick += (s, e) =>
         {
-            foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f.Modal).ToList()) { gesehen.Add(f); f.Close(); }
+            foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f.Modal).ToList())
+            {
+                gesehen.Add(f);
+                imDialog?.Invoke(f);
+                f.Close();
+            }
         };
         t.Start();
         a();
@@ -80,9 +89,29 @@ public class StartTests
     {
         MainForm m = Main();
         Assert.Contains(KlickMitDialog(Feld<GradientFilledButton>(m, "gradientFilledButton_setup")), f => f is SetupForm);
-        List<Form> hilfe = KlickMitDialog(Feld<GradientFilledButton>(m, "gradientFilledButton_info"));
-        HilfeForm h = hilfe.OfType<HilfeForm>().Single();
-        Assert.NotEmpty(Feld<ListBox>(h, "listBox_hilfe_auswahl").Items);
+        MainForm.setupFrm.Dispose();
+        MainForm.setupFrm = null;
+        ListBox liste = null;
+        int rechts = -1, links = -1;
+        TextBox text = null;
+        bool bild = false;
+        KlickMitDialog(Feld<GradientFilledButton>(m, "gradientFilledButton_info"), h =>
+        {
+            liste = Feld<ListBox>(h, "listBox_hilfe_auswahl");
+            Klick(Feld<GradientFilledButton>(h, "gradientFilledButton_right"));
+            rechts = liste.SelectedIndex;
+            Klick(Feld<GradientFilledButton>(h, "gradientFilledButton_left"));
+            links = liste.SelectedIndex;
+            Klick(Feld<GradientFilledButton>(h, "gradientFilledButton_ok"));
+            text = Feld<TextBox>(h, "textBox_hilfe");
+            Klick(Feld<GradientFilledButton>(h, "gradientFilledButton_bild_text"));
+            bild = Feld<PictureBox>(h, "hilfe_pictureBox").Visible;
+        });
+        Assert.True(liste.Items.Count > 5);
+        Assert.Equal(1, rechts);
+        Assert.Equal(0, links);
+        Assert.Equal(Program.Texte.GetString("hilfs_frm_str_text_allgem"), text.Text);
+        Assert.True(bild);
     }
 
     [Fact]
@@ -106,7 +135,8 @@ public class StartTests
         {
             Environment.SetEnvironmentVariable("MITEZA_PLATFORM_STATE", null);
             MainForm.batterie_betrieb_on = MainForm.low_batterie1 = MainForm.low_batterie2 = false;
-            MainForm.AkkuFrm.Hide();
+            MainForm.AkkuFrm.Dispose();
+            MainForm.AkkuFrm = null;
             File.Delete(datei);
         }
     }
