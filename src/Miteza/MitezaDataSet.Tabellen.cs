@@ -45,6 +45,7 @@ namespace Miteza
         /// </summary>
         public partial class ErgebnisseDataTable
         {
+#pragma warning disable 0169, 0649 // gesetzt im Konstruktor
             private DataColumn columnErgebnisse_Index, columnErgebnisse_Geraete_Index, columnErgebnisse_Datum,
                 columnErgebnisse_Ident_Nr, columnErgebnisse_Landeskenner, columnErgebnisse_Pruefablauf_Index,
                 columnErgebnisse_Pruefablauf_Name, columnErgebnisse_Pruefablauf, columnErgebnisse_Pruefablauf_Gestestet,
@@ -106,6 +107,7 @@ namespace Miteza
                 columnErgebnisse_GK_rleitung, columnErgebnisse_GK_leit_laenge, columnErgebnisse_GK_leit_quersch,
                 columnErgebnisse_GK_anz_leiter, columnErgebnisse_GK_reserve1, columnErgebnisse_GK_reserve2,
                 columnErgebnisse_GP_upe, columnErgebnisse_GRSL_rsl_fest, columnErgebnisse_GRSL_rsl_diff;
+#pragma warning restore 0169, 0649
 
             public ErgebnisseDataTable()
             {
