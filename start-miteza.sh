@@ -1,9 +1,9 @@
 #!/bin/bash
 # Starts Miteza (the hand-held tester program) with its device stand-ins; under Xvfb when no
 # display is set. The hand-held's supply lines come from the platform state file
-# ($MITEZA_PLATFORM_STATE, default platform-state.txt beside ST750.exe): "netz=0" = mains gone,
+# ($MITEZA_PLATFORM_STATE, default platform-state.txt beside Pruefgeraet.exe): "netz=0" = mains gone,
 # "akku_leer=1" = battery low (both together start the battery warning and its countdown).
-# The folder SDCard beside ST750.exe stands for the memory card.
+# The folder SDCard beside Pruefgeraet.exe stands for the memory card.
 cd "$(dirname "$0")"
 [ -n "$DISPLAY" ] || exec xvfb-run -a -s "-screen 0 1024x768x24" "$0" "$@"
 export LANG=de_DE.UTF-8
@@ -20,4 +20,4 @@ dotnet build stubs/Devices/Devices.csproj -nologo -v q || exit 1
 tail -f --pid=$$ "$bin/Geraete.txt" | mono stubs/Devices/bin/Debug/net48/Devices.exe stubs/Devices/Pruefling.txt "$bin/Ausdruck.txt" & pids="$pids $!"
 cd "$bin"
 # Exit code 3 is the stand-in's HardReset: the device boots again.
-while mono ST750.exe "$@"; [ $? = 3 ]; do :; done
+while mono Pruefgeraet.exe "$@"; [ $? = 3 ]; do :; done

@@ -41,7 +41,7 @@ namespace Devices
             for (int i = 0; i < Laengen.Length; i += 2) bloecke[Laengen[i]] = new byte[Laengen[i + 1]];
             Werkseinstellung();
             bloecke[1][23] = 1; bloecke[1][25] = 1; bloecke[1][26] = 1;
-            Encoding.ASCII.GetBytes("ST750").CopyTo(bloecke[16], 0);
+            Encoding.ASCII.GetBytes("Messteil").CopyTo(bloecke[16], 0);
             Encoding.ASCII.GetBytes("1.05").CopyTo(bloecke[16], 10);
             Encoding.ASCII.GetBytes("000001").CopyTo(bloecke[16], 16);
             bloecke[47][0] = 1;

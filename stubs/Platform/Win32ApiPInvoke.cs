@@ -62,7 +62,7 @@ namespace Miteza
 
 		public static void HardReset()
 		{
-			Console.Error.WriteLine("DBGRESET " + Environment.StackTrace); Environment.Exit(HARD_RESET_EXIT_CODE);
+			Environment.Exit(HARD_RESET_EXIT_CODE);
 		}
 	}
 }
