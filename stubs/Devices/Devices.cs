@@ -1,6 +1,6 @@
 // Device stand-ins for Miteza (not the real devices): one small program that plays the measuring unit (COM3),
 // the RFID reader (COM8), the barcode scanner / PC link and the wired printer (COM2) and the Bluetooth printer (COM7).
-// Each COMx is a TCP listener on 127.0.0.1 as /work/notes/serial-mapping.md describes (port MITEZA_COM<n>, else 50000+n).
+// Each COMx is a TCP listener on 127.0.0.1 as stubs/SerialPort/SerialPort.cs describes (port MITEZA_COM<n>, else 50000+n).
 // Start: mono Devices.exe [appliance file, default Pruefling.txt beside the exe] [print file, default Ausdruck.txt]
 // Commands on stdin: "scan <ident>", "tag <uid>", "notag", "stumm" (reader stops answering), "laut".
 using System;

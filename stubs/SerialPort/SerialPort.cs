@@ -2,11 +2,11 @@
 // Mono's class (warning CS0436 is expected): Mono's port never raises DataReceived and cannot open a pty.
 // Only the members that Miteza's port classes call.
 //
-// Mapping (also in /work/notes/serial-mapping.md): COM<n> is a TCP connection to 127.0.0.1:<port>,
+// Mapping: COM<n> is a TCP connection to 127.0.0.1:<port>,
 // <port> = environment variable MITEZA_COM<n> if set, else 50000 + n (COM3 -> 50003, COM8 -> 50008).
 // The program is the client; the device stand-in listens. Bytes go raw both ways; baud rate, parity,
-// data and stop bits are kept but not used. Open() succeeds with nothing listening (a cable without a
-// device): the port retries every 500 ms and drops bytes written meanwhile. DataReceived is raised on
+// data and stop bits are kept but not used. Open() waits up to 300 ms for the device and succeeds with nothing listening (a cable
+// without a device): the port retries every 500 ms and drops bytes written meanwhile. DataReceived is raised on
 // a background thread once a burst has arrived (no further byte for 20 ms).
 using System.Collections.Generic;
 using System.Net.Sockets;
@@ -96,6 +96,12 @@ namespace System.IO.Ports
             Thread melder = new Thread(() => Melden(id));
             melder.IsBackground = true;
             melder.Start();
+            lock (sync)
+            {
+                // A device that listens is reached before Open returns, so the first bytes written arrive.
+                if (strom == null)
+                    Monitor.Wait(sync, 300);
+            }
         }
 
         public void Close()
@@ -166,6 +172,7 @@ namespace System.IO.Ports
                         }
                         client = neu;
                         strom = neu.GetStream();
+                        Monitor.PulseAll(sync);
                     }
                     continue;
                 }
