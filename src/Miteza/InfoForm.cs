@@ -128,10 +128,10 @@ namespace Miteza
 			bmp.Dispose();
 		}
 
-		private void InfoForm_Activated(object sender, EventArgs e)
+		private void InfoForm_VisibleChanged(object sender, EventArgs e)
 		{
-			// Nur beim ersten Aktivieren je Anzeige, nicht nach dem Schliessen von TestForm.
-			if (!form_in_aktion)
+			// Einmal je Anzeige (nicht in Activated: das kommt unter Mono nicht bei jedem ShowDialog).
+			if (Visible && !form_in_aktion)
 			{
 				form_in_aktion = true;
 				SetAnzeige();
@@ -255,7 +255,7 @@ namespace Miteza
 			this.Controls.Add(this.gradientFilledButton_schlecht);
 			this.Controls.Add(this.gradientFilledButton_ok);
 			this.Name = "InfoForm";
-			this.Activated += new EventHandler(this.InfoForm_Activated);
+			this.VisibleChanged += new EventHandler(this.InfoForm_VisibleChanged);
 			this.Closing += new System.ComponentModel.CancelEventHandler(this.InfoForm_Closing);
 			this.ResumeLayout(false);
 		}

@@ -54,10 +54,10 @@ namespace Miteza
 			bmp.Dispose();
 		}
 
-		private void TestForm_Activated(object sender, EventArgs e)
+		private void TestForm_VisibleChanged(object sender, EventArgs e)
 		{
-			// Nur beim ersten Aktivieren: spaetere Aktivierungen (nach Meldungsfenstern) starten nicht neu.
-			if (!form_in_aktion)
+			// Einmal je Anzeige (nicht in Activated: das kommt unter Mono nicht bei jedem ShowDialog).
+			if (Visible && !form_in_aktion)
 			{
 				form_in_aktion = true;
 				MainForm.StartPruefSchleife();
@@ -382,7 +382,7 @@ namespace Miteza
 			this.Controls.Add(this.gradientFilledButton_start);
 			this.Controls.Add(this.gradientFilledButton_ok);
 			this.Name = "TestForm";
-			this.Activated += new EventHandler(this.TestForm_Activated);
+			this.VisibleChanged += new EventHandler(this.TestForm_VisibleChanged);
 			this.Closing += new System.ComponentModel.CancelEventHandler(this.TestForm_Closing);
 			this.ResumeLayout(false);
 		}

@@ -1,0 +1,134 @@
+using System;
+using System.Data;
+using System.Drawing;
+using System.IO;
+using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
+using Miteza;
+using Xunit;
+
+// Issue 11: the manual and the automatic test as a user runs them, against the measuring-unit stand-in (COM3 on port 50403).
+public class PruefablaufTests : IDisposable
+{
+    static readonly string Pruefling = Path.GetTempFileName();
+    readonly string com3 = Environment.GetEnvironmentVariable("MITEZA_COM3");
+
+    static PruefablaufTests()
+    {
+        Environment.SetEnvironmentVariable("MITEZA_COM3", "50403");
+        new Devices.Messgeraet(new Devices.Anschluss(3), Pruefling);
+    }
+
+    public PruefablaufTests()
+    {
+        Environment.SetEnvironmentVariable("MITEZA_COM3", "50403");
+        MainForm.myMessPort.InitMessPort();
+        File.WriteAllText(Pruefling, "RSL = 0.12\nRIso = 25\nIPE = 5.0\nDurchg = 5\n");
+        SysGwDat sys = MainForm.myDaten.GetSysGwDat();
+        sys.gw_test_zeit = 1;
+        MainForm.myDaten.SetSysGwDat(sys);
+        MainForm.myDaten.SetDefaultGwDat(MainForm.myDaten.GetGwDat());
+    }
+
+    // The shown dialogs are disposed here: their finalizers would dispose them on another thread when the test domain unloads.
+    public void Dispose()
+    {
+        Environment.SetEnvironmentVariable("MITEZA_COM3", com3);
+        MainForm.MessWertAnzeigeFrm?.Dispose();
+        MainForm.MessWertAnzeigeFrm = null;
+        MainForm.InfoFrm.Dispose();
+        MainForm.InfoFrm = new InfoForm();
+        MainForm.TestFrm.Dispose();
+        MainForm.TestFrm = new TestForm();
+    }
+
+    static T Feld<T>(object o, string name) =>
+        (T)o.GetType().GetField(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).GetValue(o);
+
+    static void Rufe(object f, string handler) =>
+        f.GetType().GetMethod(handler, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(f, new object[] { f, EventArgs.Empty });
+
+    // Runs a as the user: Start/Good in each InfoForm, OK in TestForm once the step is judged, Yes in each message box;
+    // the result display (activated as the window system does) goes to ergebnis.
+    static readonly System.Collections.Generic.List<string> Tasten = new System.Collections.Generic.List<string>();
+
+    static void Bediene(Action a, Action<MessWertAnzeige> ergebnis)
+    {
+        Tasten.Clear();
+        Timer t = new Timer { Interval = 200 };
+        t.Tick += (s, e) =>
+        {
+            Form d = Application.OpenForms.Cast<Form>().LastOrDefault(f => f.Modal && f.Visible);
+            if (d is InfoForm && !MainForm.TestFrm.Visible)
+            {
+                Tasten.Add(Feld<Control>(d, "gradientFilledButton_ok").Text);
+                d.BeginInvoke(new MethodInvoker(() => Rufe(d, "gradientFilledButton_ok_Click")));
+            }
+            else if (d is TestForm && Feld<Control>(d, "gradientFilledButton_ok").Enabled) Rufe(d, "gradientFilledButton_ok_Click");
+            else if (d is MyMessageBox) d.DialogResult = DialogResult.Yes;
+            else if (d is MessWertAnzeige && d.Tag == null)
+            {
+                d.Tag = 1;
+                d.BeginInvoke(new MethodInvoker(() => { Rufe(d, "MessWertAnzeige_Activated"); ergebnis((MessWertAnzeige)d); d.Tag = null; if (d.Visible) d.DialogResult = DialogResult.Abort; }));
+            }
+        };
+        t.Start();
+        try { a(); } finally { t.Stop(); }
+    }
+
+    // VDE 0701/0702, class I: visual check, protective-conductor resistance 0.12 Ω (good), current 5 mA past 3.5 mA (fails).
+    [Fact]
+    public void Manuelle_Pruefung_bewertet_und_zeigt_Messwerte()
+    {
+        using (MainForm m = new MainForm())
+        {
+            Color farbe = Color.Empty;
+            Bediene(() =>
+            {
+                Rufe(m, "button_vde_701_702_Click");
+                Rufe(m, "gradientFilledButton_sk1_Click");
+                Rufe(m, "button_rsl_Click");
+                Rufe(m, "gradientFilledButton_ipe_Click");
+                Rufe(m, "button_messwerte_Click");
+            }, w => farbe = Feld<Panel>(w, "panel_gut_schlecht").BackColor);
+            Assert.Equal(new[] { Program.Texte.GetString("auto_frm_str_label_gut"), "Start", "Start" }, Tasten);
+            Assert.Equal(0x1UL, MainForm.pr_ablauf_getestet & 0x1UL);
+            Assert.Equal(0UL, MainForm.pr_ablauf_not_ok & 0x1DUL);
+            Assert.NotEqual(0UL, MainForm.pr_ablauf_not_ok & 0x1E0UL);
+            Assert.Equal(0.12f, MainForm.myDaten.GetRSLMwDat().mw_rsl_peak);
+            Assert.Equal(5f, MainForm.myDaten.GetIABLMwDat().mw_iabl_peak);
+            Assert.Equal(Color.Red, farbe);
+            MainForm.StopPruefSchleife();
+        }
+    }
+
+    // Database, customer, department and appliance picked in AutoForm; its sequence (visual check, connection test,
+    // protective-conductor resistance, insulation) runs, the result is saved and the next due date set 12 months on.
+    [Fact]
+    public void Automatische_Pruefung_speichert_Ergebnis_und_naechsten_Termin()
+    {
+        DatenBank db = MainForm.myMitezaDB;
+        string datei = Path.GetDirectoryName(typeof(DatenBank).Assembly.Location) + "/SDCard/TestAuto.sdf";
+        Directory.CreateDirectory(Path.GetDirectoryName(datei));
+        File.Delete(datei);
+        ComboBox kb = new ComboBox();
+        Bediene(() => Assert.True(db.DBCreateNewDatenbank("TestAuto")), null);
+        Bediene(() => Assert.True(db.DBAddNewKundeDB(ref kb, new KundenDat { name = "Auto", strasse = "Weg 1", plz = "1", wohnort = "Ort" }, new KundenDat(), 0)), null);
+        db.DBCountKundenRow = 0;
+        Bediene(() => Assert.True(db.DBAddNewGeraetDB(kb, "TestAuto", 0, "Auto", new GeraeteDat { ident_nr = "A-1", abteilung = "Lager", pr_ablauf_name = "VDE 0701-0702 SK I", pr_ablauf_index = 1,
+            pr_ablauf = 0x01200017UL, pruefintervall = 12, pr_datum = DateTime.Today.AddYears(-1), next_pruefung = DateTime.Today })), null);
+        using (AutoForm a = new AutoForm())
+        {
+            a.Show();
+            Rufe(a, "AutoForm_Activated");
+            foreach (var (box, wert) in new[] { ("comboBox_datenbank", "TestAuto"), ("comboBox_kunde", "Auto"), ("comboBox_abteilung", "Lager"), ("comboBox_ident_nr", "A-1") })
+                Feld<ComboBox>(a, box).SelectedItem = wert;
+            Bediene(() => Rufe(a, "button_start_Click"), w => Rufe(w, "button_save_Click"));
+            MainForm.StopPruefSchleife();
+        }
+        Assert.True(MainForm.data_save);
+        Assert.Equal(1L, Convert.ToInt64(db.ExeCuteSQLCE("SELECT COUNT(*) AS n FROM Ergebnisse", "n", null, null, datei)));
+        Assert.Equal(DateTime.Today.AddMonths(12), Convert.ToDateTime(db.ExeCuteSQLCE("SELECT Geraete_Datum_Naechste_Pruefung AS d FROM Geraete", "d", null, null, datei)).Date);
+    }
+}
