@@ -299,8 +299,6 @@ Partial Public Class Form5
                         ' and 5 also shows the lDA group.
                         If SYS > 0 Then TextBox19.Text = SYS.ToString()
                         If SYS > 0 Then TextBox1.Text = "Fremdgegendruck des Abblasesystems (pFG = 0,1 bei Atmosphärendruck, pFG > 0,1 bei SYS = 2 oder SYS = 4) in MPa: pFG = "
-                        ' Ausschrift is shown as it stands when this line runs, because this
-                        ' method never sets it.
                         If SYS > 0 Then TextBox2.Text = Ausschrift
                         If SYS > 0 Then TextBox13.Text = "Rohrrauigkeit im Abblasesystem (Vorschlag: epsA = 0,1) in mm: epsA = "
                         If SYS > 0 Then

@@ -1,5 +1,3 @@
-Imports Programm
-
 Namespace Programm.Tests
     ' All jobs run as a user runs them: Form1 shown, object name, START, buttons. One class, so the
     ' tests run one after another (VB file number 1 is shared).

@@ -1,26 +1,21 @@
-Imports System.IO
 'Die Formulare teilen VBs Dateinummern und den UI-Thread: Tests nacheinander
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 Namespace Programm.Tests
     Public Class Form5Tests
         Private Ordner As String
 
-        'Behaelter.dat wie Form1 sie schreibt: pA1 = 1,1 MPa; Lastfall 1: Wasser 10 kg/s (1000 kg/m³, 20 °C) über SV1, Luft 1 kg/s (1,2 kg/m³) über SV1
+        'geöffnet wie im Programm: Form1, Objektname, START, Button15; Behaelter.dat von Form1 geschrieben:
+        'pA1 = 1,1 MPa; Lastfall 1: Wasser 10 kg/s (1000 kg/m³, 20 °C) über SV1, Luft 1 kg/s (1,2 kg/m³) über SV1
         Private Function Neu() As Global.Programm.Form5
-            If Ordner Is Nothing Then
-                Ordner = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()) & "/"
-                Directory.CreateDirectory(Ordner)
-                FileOpen(1, Ordner & "Behaelter.dat", OpenMode.Output)
-                For Each v As Single In {0, 0, 0, 1.1, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0} : Write(1, v) : Next
-                Write(1, "A") : For Each v As Single In {10, 1000, 0, 0, 1, 1.2, 0, 0, 0, 0, 20, 0, 20, 1} : Write(1, v) : Next
-                For i = 2 To 19
-                    Write(1, "") : For k = 1 To 14 : Write(1, 0) : Next
-                Next
-                Write(1, 1) : FileClose(1)
-            End If
-            'geöffnet wie im Programm: Form1 nach START, Button15
-            Dim h As New Global.Programm.Form1 With {.StartOK = 1, .Objektbezeichnung = Ordner, .Programmdatei = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"}
+            Dim h As New Global.Programm.Form1 With {.Programmdatei = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"}
             h.Show()
+            If Ordner Is Nothing Then Ordner = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName & "/"
+            Klick(h, "Button8", "TextBox131", Ordner)
+            If Not File.Exists(Ordner & "Behaelter.dat") Then
+                For i = 1 To 19 : h.LF(i) = "" : Next
+                h.pA1 = 1.1 : h.LF(1) = "A" : h.mW1(1) = 10 : h.rhoW1(1) = 1000 : h.mD1(1) = 1 : h.rhoD1(1) = 1.2 : h.tW(1) = 20 : h.tD(1) = 20 : h.D(1) = 1 : h.imax = 1
+                h.SPEICHERUNG_Behaelter()
+            End If
             Klick(h, "Button15")
             h.Close()
             For Each f In Application.OpenForms

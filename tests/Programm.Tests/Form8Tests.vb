@@ -1,4 +1,3 @@
-Imports System.IO
 Imports Programm.Tests.Form5Tests
 Namespace Programm.Tests
     Public Class Form8Tests
