@@ -111,12 +111,35 @@ public class PortsTests
         Assert.True(zu);
     }
 
+    // Setup: printer settings, search, choose the ASL printer, connect (no reset); then COM7 is bound as at the program's start.
     [Fact]
     public void Ergebnisblatt_ueber_Bluetooth_Drucker()
     {
-        MainForm.myDruckerPort.InitDruckerPort("COM7");
-        InTheHand.Net.Sockets.BluetoothDeviceInfo drucker = BluetoothPort.BTClient.DiscoverDevices().First(d => d.DeviceName.Contains("ASL"));
-        BluetoothPort.CreateVitualPort("COM7", drucker.DeviceAddress.ToString(), "1234");
+        string name = IniConfig.BTDeviceNameDruckerPort, adresse = IniConfig.BTDeviceAdresseDruckerPort, pin = IniConfig.BTDevicePinCodeDruckerPort;
+        MainForm.setup_parameter = 0;
+        SetupForm s = new SetupForm();
+        s.Show();
+        Action<string> rufe = h => typeof(SetupForm).GetMethod(h, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(s, new object[] { s, EventArgs.Empty });
+        System.Windows.Forms.Timer nein = new System.Windows.Forms.Timer { Interval = 300 };
+        nein.Tick += (o, e) => { foreach (Form m in Application.OpenForms.OfType<MyMessageBox>().Where(m => m.Visible).ToList()) m.BeginInvoke(new MethodInvoker(() => m.DialogResult = DialogResult.No)); };
+        try
+        {
+            rufe("button_sys_einst_Click");
+            rufe("button_drucker_einst_Click");
+            rufe("button_suchen_Click");
+            Feld<ComboBox>(s, "comboBox_device_name").SelectedItem = "ASL Drucker";
+            nein.Start();
+            rufe("button_verbinden_Click");
+            nein.Stop();
+            Assert.Equal("0019010A0B0C", IniConfig.BTDeviceAdresseDruckerPort);
+            BluetoothPort.CreateVitualPort("COM7", IniConfig.BTDeviceAdresseDruckerPort, IniConfig.BTDevicePinCodeDruckerPort);
+            MainForm.myDruckerPort.InitDruckerPort("COM7");
+        }
+        finally
+        {
+            s.Close();
+            IniConfig.BTDeviceNameDruckerPort = name; IniConfig.BTDeviceAdresseDruckerPort = adresse; IniConfig.BTDevicePinCodeDruckerPort = pin;
+        }
         GeraeteDat g = MainForm.myDaten.GetGeraeteDat();
         g.ident_nr = "4712";
         MainForm.myDaten.SetGeraeteDat(g);
