@@ -16,8 +16,10 @@ public class PruefablaufTests : IDisposable
 
     static PruefablaufTests()
     {
+        string vorher = Environment.GetEnvironmentVariable("MITEZA_COM3");   // kept for Dispose of the first test
         Environment.SetEnvironmentVariable("MITEZA_COM3", "50403");
         new Devices.Messgeraet(new Devices.Anschluss(3), Pruefling);
+        Environment.SetEnvironmentVariable("MITEZA_COM3", vorher);
     }
 
     public PruefablaufTests()

@@ -24,8 +24,10 @@ public class SetupTests : IDisposable
 
     static SetupTests()
     {
+        string vorher = Environment.GetEnvironmentVariable("MITEZA_COM3");   // kept for Dispose of the first test
         Environment.SetEnvironmentVariable("MITEZA_COM3", "50303");
         new Devices.Messgeraet(new Devices.Anschluss(3), Path.GetTempFileName());
+        Environment.SetEnvironmentVariable("MITEZA_COM3", vorher);
     }
 
     static T Feld<T>(object o, string name) =>

@@ -23,6 +23,7 @@ public class StartTests : IClassFixture<StartTests.Ende>
         if (main == null)
         {
             Program.frmSplash.Show();
+            MainForm.myMessPort.InitMessPort();   // to the stand-in, if an earlier class opened the port before it was set
             main = new MainForm();
             MitDialog(main.Show);
             Application.DoEvents();
