@@ -49,7 +49,7 @@ Partial Public Class Form4
         If v >= 999999.5 And x < 0 Then fo80 = Format(v, "-0000000")
         If v >= 9999999.5 And x >= 0 Then fo80 = Format(v, "00000000")
     End Function
-    Public Function fo32(ByVal x) As Object
+    Public Shared Function fo32(ByVal x) As Object
         Dim v As Single = Math.Abs(x)
         ' With two decimals a value rounds up to 10.00 from 9.995, so the wider pattern starts
         ' there.

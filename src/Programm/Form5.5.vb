@@ -183,7 +183,7 @@ Partial Public Class Form5
         ETAH01F = ETAHF(Max(99.6, 99.6 + (h - hSF(99.6)) / 2000), 0.1)
     End Function
 
-    'Stoffwerte und Format aus Form1 (eine Fassung für alle)
+    'Stoffwerte aus Form1 (eine Fassung für alle)
     Function hHF(ByVal t, ByVal p)
         Return My.Forms.Form1.hHF(t, p)
     End Function
@@ -195,9 +195,6 @@ Partial Public Class Form5
     End Function
     Function rhoGF(ByVal t, ByVal p)
         Return My.Forms.Form1.rhoGF(t, p)
-    End Function
-    Function fo32(ByVal x)
-        Return My.Forms.Form1.fo32(x)
     End Function
 End Class
 End Namespace
