@@ -525,7 +525,7 @@ namespace Miteza
                 object neu_index = pruefablauf_var_table_adapter.Scalar("SELECT MAX(Pruefung_Index) FROM Pruefung WHERE Pruefung_Name = @p0", name);
                 DataTable grenzwerte = pruefablauf_var.Grenzwerte;
                 grenzwerte_var_table_adapter.Scalar("DELETE FROM Grenzwerte WHERE Grenzwerte_Pruefung_Index = @p0", neu_index);
-                grenzwerte_var_table_adapter.FillBy(grenzwerte, "WHERE Grenzwerte_Pruefung_Index = @p0", neu_index);
+                grenzwerte.Clear();
                 foreach (FieldInfo block in typeof(GwDat).GetFields())
                 {
                     object werte = block.GetValue(gwDat);
@@ -538,9 +538,7 @@ namespace Miteza
                         grenzwerte.Rows.Add(gw_row);
                     }
                 }
-                DataRow[] rows = new DataRow[grenzwerte.Rows.Count];
-                grenzwerte.Rows.CopyTo(rows, 0);
-                grenzwerte_var_table_adapter.Update(rows);
+                grenzwerte_var_table_adapter.Update(grenzwerte.Select());
                 return true;
             }
             catch (Exception)
