@@ -196,21 +196,21 @@ namespace Miteza
             this.Text = Program.Texte.GetString("setup_frm_rfid_str_daten");
             this.panel_bluetooth.Visible = false;
             this.index_com_einst = 1;
-            if (this.comboBox_baudrate.Items.Contains(Convert.ToString(IniConfig.BaudrateScanerPort)))
+            if (this.comboBox_baudrate.Items.Contains(Convert.ToString(IniConfig.BaudrateRFIDPort)))
             {
-                this.comboBox_baudrate.SelectedIndex = this.comboBox_baudrate.Items.IndexOf(Convert.ToString(IniConfig.BaudrateScanerPort));
+                this.comboBox_baudrate.SelectedIndex = this.comboBox_baudrate.Items.IndexOf(Convert.ToString(IniConfig.BaudrateRFIDPort));
             }
-            if (this.comboBox_parity.Items.Contains(Convert.ToString(IniConfig.ParityScanerPort)))
+            if (this.comboBox_parity.Items.Contains(Convert.ToString(IniConfig.ParityRFIDPort)))
             {
-                this.comboBox_parity.SelectedIndex = this.comboBox_parity.Items.IndexOf(Convert.ToString(IniConfig.ParityScanerPort));
+                this.comboBox_parity.SelectedIndex = this.comboBox_parity.Items.IndexOf(Convert.ToString(IniConfig.ParityRFIDPort));
             }
-            if (this.comboBox_daten_bit.Items.Contains(Convert.ToString(IniConfig.DatenBitsScanerPort)))
+            if (this.comboBox_daten_bit.Items.Contains(Convert.ToString(IniConfig.DatenBitsRFIDPort)))
             {
-                this.comboBox_daten_bit.SelectedIndex = this.comboBox_daten_bit.Items.IndexOf(Convert.ToString(IniConfig.DatenBitsScanerPort));
+                this.comboBox_daten_bit.SelectedIndex = this.comboBox_daten_bit.Items.IndexOf(Convert.ToString(IniConfig.DatenBitsRFIDPort));
             }
-            if (this.comboBox_stop_bit.Items.Contains(Convert.ToString(IniConfig.StopBitsScanerPort)))
+            if (this.comboBox_stop_bit.Items.Contains(Convert.ToString(IniConfig.StopBitsRFIDPort)))
             {
-                this.comboBox_stop_bit.SelectedIndex = this.comboBox_stop_bit.Items.IndexOf(Convert.ToString(IniConfig.StopBitsScanerPort));
+                this.comboBox_stop_bit.SelectedIndex = this.comboBox_stop_bit.Items.IndexOf(Convert.ToString(IniConfig.StopBitsRFIDPort));
             }
 
             this.SetButtonBackSaveInfo();
@@ -224,21 +224,21 @@ namespace Miteza
             this.Text = Program.Texte.GetString("setup_frm_pc_str_daten");
             this.panel_bluetooth.Visible = false;
             this.index_com_einst = 2;
-            if (this.comboBox_baudrate.Items.Contains(Convert.ToString(IniConfig.BaudrateScanerPort)))
+            if (this.comboBox_baudrate.Items.Contains(Convert.ToString(IniConfig.BaudratePcPort)))
             {
-                this.comboBox_baudrate.SelectedIndex = this.comboBox_baudrate.Items.IndexOf(Convert.ToString(IniConfig.BaudrateScanerPort));
+                this.comboBox_baudrate.SelectedIndex = this.comboBox_baudrate.Items.IndexOf(Convert.ToString(IniConfig.BaudratePcPort));
             }
-            if (this.comboBox_parity.Items.Contains(Convert.ToString(IniConfig.ParityScanerPort)))
+            if (this.comboBox_parity.Items.Contains(Convert.ToString(IniConfig.ParityPcPort)))
             {
-                this.comboBox_parity.SelectedIndex = this.comboBox_parity.Items.IndexOf(Convert.ToString(IniConfig.ParityScanerPort));
+                this.comboBox_parity.SelectedIndex = this.comboBox_parity.Items.IndexOf(Convert.ToString(IniConfig.ParityPcPort));
             }
-            if (this.comboBox_daten_bit.Items.Contains(Convert.ToString(IniConfig.DatenBitsScanerPort)))
+            if (this.comboBox_daten_bit.Items.Contains(Convert.ToString(IniConfig.DatenBitsPcPort)))
             {
-                this.comboBox_daten_bit.SelectedIndex = this.comboBox_daten_bit.Items.IndexOf(Convert.ToString(IniConfig.DatenBitsScanerPort));
+                this.comboBox_daten_bit.SelectedIndex = this.comboBox_daten_bit.Items.IndexOf(Convert.ToString(IniConfig.DatenBitsPcPort));
             }
-            if (this.comboBox_stop_bit.Items.Contains(Convert.ToString(IniConfig.StopBitsScanerPort)))
+            if (this.comboBox_stop_bit.Items.Contains(Convert.ToString(IniConfig.StopBitsPcPort)))
             {
-                this.comboBox_stop_bit.SelectedIndex = this.comboBox_stop_bit.Items.IndexOf(Convert.ToString(IniConfig.StopBitsScanerPort));
+                this.comboBox_stop_bit.SelectedIndex = this.comboBox_stop_bit.Items.IndexOf(Convert.ToString(IniConfig.StopBitsPcPort));
             }
             this.SetButtonBackSaveInfo();
             this.panel_system_setup1.Visible = false;

@@ -1211,10 +1211,10 @@ coM:
         'kappa und xstern bestimmen:
         p = pRD    'Zustandsdruck nach dem Bruch
         tS = TSF(p)    'Sattwassertemperatur beim Zustandsdruck
-        ' Above tS, kappa is 1.3, the enthalpy comes from hHF and the density from rhoGF at pRD.
+        ' Above tS, kappa is 1.3, the enthalpy comes from hHF and the density from rhoHF at pRD.
         ' Otherwise tRD is raised to tS, the saturated values are used with kappa = 1.135, and oo
         ' carries a note that is shown with the result.
-        If tRD > tS Then kappa = 1.3 : t = tRD : hH = hHF(t, p) : hRD = hH : rhoH = rhoGF(t, p) : rhoRD = rhoH Else kappa = 1.135 : t = tS : tRD = tS : hS = hSF(t) : hRD = hS : rhoS = rhoSF(p) : rhoRD = rhoS : oo = "---  Temperatur entspricht der Sattdampftemperatur bei pRD!  --- "
+        If tRD > tS Then kappa = 1.3 : t = tRD : hH = hHF(t, p) : hRD = hH : rhoH = rhoHF(t, p) : rhoRD = rhoH Else kappa = 1.135 : t = tS : tRD = tS : hS = hSF(t) : hRD = hS : rhoS = rhoSF(p) : rhoRD = rhoS : oo = "---  Temperatur entspricht der Sattdampftemperatur bei pRD!  --- "
 
         'Berechnungsdruck ist der Druck im Verdampfer:
         pBD = pA1    'MPa

@@ -121,7 +121,7 @@ public class SetupTests : IDisposable
     {
         Setup();
         ushort einstellung = IniConfig.SystemEinstellung;
-        int baud = IniConfig.BaudrateScanerPort;
+        int baud = IniConfig.BaudrateScanerPort, pcBaud = IniConfig.BaudratePcPort;
         try
         {
             Rufe(f, "button_sys_einst_Click");
@@ -136,11 +136,20 @@ public class SetupTests : IDisposable
             Feld<ComboBox>(f, "comboBox_baudrate").SelectedItem = "9600";
             Rufe(f, "button_save_Click");
             Assert.Equal(9600, IniConfig.BaudrateScanerPort);
+
+            // Issue 14: each port's screen shows its own settings, not the scanner's.
+            Rufe(f, "button_pc_einst_Click");
+            Feld<ComboBox>(f, "comboBox_baudrate").SelectedItem = "38400";
+            Rufe(f, "button_save_Click");
+            Rufe(f, "button_scaner_einst_Click");
+            Rufe(f, "button_pc_einst_Click");
+            Assert.Equal("38400", Feld<ComboBox>(f, "comboBox_baudrate").Text);
         }
         finally
         {
             IniConfig.SystemEinstellung = einstellung;
             IniConfig.BaudrateScanerPort = baud;
+            IniConfig.BaudratePcPort = pcBaud;
         }
     }
 

@@ -76,6 +76,17 @@ Namespace Programm.Tests
             f.Close()
         End Sub
 
+        ' Issue 14: superheated steam after a pipe break takes the steam density (rhoHF), not the air density.
+        <Fact>
+        Public Sub RohrbruchDampfMitDampfdichte()
+            Dim f = Gestartet("TD")
+            f.pA1 = 0.6 : f.SPEICHERUNG_Behaelter()
+            Eingabe(f, "RadioButton5", "1,5", "220", "20")
+            Klick(f, "Button9")
+            Assert.Equal(0.6918, f.mWD1RD, 4)    ' 0,8408 with the air density
+            f.Close()
+        End Sub
+
         <Fact>
         Public Sub LeereEingabeGibtDieMeldungDesCodes()
             Dim f = Gestartet("TL")
