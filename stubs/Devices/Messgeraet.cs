@@ -5,6 +5,7 @@
 // starts when SteuerDat (id 1) is written with mess_status bit 0x01 clear: the block of its test_kenner gets the
 // value that the appliance file gives for that kenner ("RSL = 0.12"; "<block>.<float index> = value" sets any
 // float), ist_test_zeit counts the seconds and mess_status bit 0x01 is set again after soll_test_zeit.
+// The firmware version in the version block (id 16) is the file's "Version = x.yy" at each read, else 1.05.
 // Command 125 switches to firmware update: each Intel-HEX line is answered "OK" until the closing record.
 using System;
 using System.Collections.Generic;
@@ -42,7 +43,6 @@ namespace Devices
             Werkseinstellung();
             bloecke[1][23] = 1; bloecke[1][25] = 1; bloecke[1][26] = 1;
             Encoding.ASCII.GetBytes("Messteil").CopyTo(bloecke[16], 0);
-            Encoding.ASCII.GetBytes("1.05").CopyTo(bloecke[16], 10);
             Encoding.ASCII.GetBytes("000001").CopyTo(bloecke[16], 16);
             bloecke[47][0] = 1;
             for (int i = 0; i < 21; i++) SetzeFloat(bloecke[47], 1 + 4 * i, 1f);
@@ -134,6 +134,13 @@ namespace Devices
             }
             if (id == 2) return Verbinde(MwBloecke);
             if (id == 15) return Verbinde(GwBloecke);
+            if (id == 16)
+            {
+                string version;
+                if (!Datei().TryGetValue("Version", out version)) version = "1.05";
+                Array.Clear(bloecke[16], 10, 6);
+                Encoding.ASCII.GetBytes(version).CopyTo(bloecke[16], 10);
+            }
             return bloecke.ContainsKey(id) ? bloecke[id] : new byte[0];
         }
 
@@ -162,18 +169,27 @@ namespace Devices
             else if (k == 0x7E) Werkseinstellung();                              // factory limits
         }
 
-        /// <summary>Puts the appliance's values for this test step into its block.</summary>
-        void Messwerte(string kenner, byte riso_status, float grenzwert)
+        /// <summary>The lines "key = value" of the appliance file.</summary>
+        Dictionary<string, string> Datei()
         {
-            Dictionary<string, float> werte = new Dictionary<string, float>();
+            Dictionary<string, string> werte = new Dictionary<string, string>();
             if (File.Exists(pruefling))
             {
                 foreach (string zeile in File.ReadAllLines(pruefling))
                 {
                     string[] kv = zeile.Split('#')[0].Split('=');
-                    if (kv.Length == 2) werte[kv[0].Trim()] = float.Parse(kv[1].Trim(), CultureInfo.InvariantCulture);
+                    if (kv.Length == 2) werte[kv[0].Trim()] = kv[1].Trim();
                 }
             }
+            return werte;
+        }
+
+        /// <summary>Puts the appliance's values for this test step into its block.</summary>
+        void Messwerte(string kenner, byte riso_status, float grenzwert)
+        {
+            Dictionary<string, float> werte = new Dictionary<string, float>();
+            foreach (KeyValuePair<string, string> w in Datei())
+                werte[w.Key] = float.Parse(w.Value, CultureInfo.InvariantCulture);
             int[] s;
             if (Schritte.TryGetValue(kenner, out s))
             {

@@ -2,8 +2,8 @@
 // BCC = XOR and CSB = byte sum of all before, each two hex digits). Commands V0 (version), P0 (set parameter),
 // F0 (get parameter), O01 (LED/beeper), N0 (reset), H0 (alive), M01 (scan UID), X01 (read), W01 (write).
 // Each tag UID has its own memory of 8-byte pages, kept while the program runs. Presenting a tag ("tag <uid>")
-// sends an unsolicited R frame: the UID in UID scanning mode (parameter 0x1C = 0x10), else the data from the
-// start page/length parameters 0x21/0x22. "stumm" makes the reader stop answering.
+// sends an unsolicited R frame: the data from the start page/length parameters 0x21/0x22 when parameter 0x1C
+// is 0x20, else the UID. "stumm" makes the reader stop answering.
 using System;
 using System.Collections.Generic;
 using System.Text;

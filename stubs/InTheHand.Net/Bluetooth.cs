@@ -70,12 +70,8 @@ namespace InTheHand.Net.Bluetooth
 
     public static class BluetoothSecurity
     {
-        static readonly Dictionary<BluetoothAddress, string> pins = new Dictionary<BluetoothAddress, string>();
-
         public static bool SetPin(BluetoothAddress device, string pin)
         {
-            lock (pins)
-                pins[device] = pin;
             return true;
         }
     }
@@ -133,7 +129,6 @@ namespace InTheHand.Net.Ports
 
         BluetoothSerialPort(string portName, int tcpPort)
         {
-            PortName = portName;
             string nr = "";
             foreach (char c in portName)
                 if (char.IsDigit(c)) nr += c;
@@ -141,8 +136,6 @@ namespace InTheHand.Net.Ports
             vorher = Environment.GetEnvironmentVariable(variable);
             Environment.SetEnvironmentVariable(variable, tcpPort.ToString(CultureInfo.InvariantCulture));
         }
-
-        public string PortName { get; private set; }
 
         public static BluetoothSerialPort CreateClient(string portName, BluetoothEndPoint endPoint)
         {

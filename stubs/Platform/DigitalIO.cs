@@ -53,9 +53,6 @@ namespace Miteza
 
 		public bool DigitalIOLine0 { get { return Get(0); } set { Set(0, value); } }
 		public bool DigitalIOLine1 { get { return Get(1); } set { Set(1, value); } }
-		public bool DigitalIOLine2 { get { return Get(2); } set { Set(2, value); } }
-		public bool DigitalIOLine3 { get { return Get(3); } set { Set(3, value); } }
-		public bool DigitalIOLine4 { get { return Get(4); } set { Set(4, value); } }
 		public bool DigitalIOLine5 { get { return Get(5); } set { Set(5, value); } }
 		public bool DigitalIOLine6 { get { return Get(6); } set { Set(6, value); } }
 		public bool DigitalIOLine7 { get { return Get(7); } set { Set(7, value); } }

@@ -1,8 +1,10 @@
 // Stand-in for the hand-held's platform calls (Windows CE coredll and the board's driver):
 // watchdog timer, hard reset, keyboard layout, clock and the digital I/O enums. Nothing here touches
-// hardware: the watchdog only keeps its state, HardReset ends the program with exit code 3
-// (start-miteza.sh then starts it again, as the device would boot), the layout and the time set are only kept (this machine's clock stays).
+// hardware: the watchdog, layout and clock calls do nothing (this machine's clock stays), HardReset ends
+// the program at once with exit code 3, running no finalizers, as the device's reset (start-miteza.sh then
+// starts it again, as the device would boot).
 using System;
+using System.Runtime.InteropServices;
 
 namespace Miteza
 {
@@ -16,11 +18,6 @@ namespace Miteza
 		public const uint KLF_ACTIVATE = 1;
 		public const int HARD_RESET_EXIT_CODE = 3;
 
-		/// <summary>Set by Start, cleared by Stop; Refresh stamps LastWatchDogRefresh.</summary>
-		public static bool WatchDogRunning;
-		public static DateTime LastWatchDogRefresh;
-		public static string KeyboardLayout = "00000407";
-
 		public static IntPtr CreateWatchDogTimer(string name, int period, int wait, int action, int param, int flags)
 		{
 			return new IntPtr(1);
@@ -28,41 +25,35 @@ namespace Miteza
 
 		public static bool StartWatchDogTimer(IntPtr hWatchDog, int flags)
 		{
-			WatchDogRunning = true;
-			LastWatchDogRefresh = DateTime.Now;
 			return true;
 		}
 
 		public static bool StopWatchDogTimer(IntPtr hWatchDog, int flags)
 		{
-			WatchDogRunning = false;
 			return true;
 		}
 
 		public static bool RefreshWatchDogTimer(IntPtr hWatchDog, int flags)
 		{
-			LastWatchDogRefresh = DateTime.Now;
 			return true;
 		}
 
-		/// <summary>The date and time the program set last (SetLocalTime of the device).</summary>
-		public static DateTime LocalTime;
-
 		public static bool SetLocalTime(DateTime zeit)
 		{
-			LocalTime = zeit;
 			return true;
 		}
 
 		public static IntPtr LoadKeyboardLayout(string layoutId, uint flags)
 		{
-			KeyboardLayout = layoutId;
 			return new IntPtr(Convert.ToInt32(layoutId, 16));
 		}
 
+		[DllImport("libc")]
+		static extern void _exit(int status);
+
 		public static void HardReset()
 		{
-			Environment.Exit(HARD_RESET_EXIT_CODE);
+			_exit(HARD_RESET_EXIT_CODE);
 		}
 	}
 }

@@ -111,39 +111,15 @@ namespace System.Data.SqlServerCe
             throw new NotSupportedException();
         }
 
-        public new SqlCeTransaction BeginTransaction()
-        {
-            return (SqlCeTransaction)BeginDbTransaction(IsolationLevel.Unspecified);
-        }
-
         protected override DbTransaction BeginDbTransaction(IsolationLevel isolationLevel)
         {
-            if (State != ConnectionState.Open)
-                throw new InvalidOperationException("Die Verbindung ist nicht offen.");
-            return new SqlCeTransaction(this, inner.BeginTransaction());
+            throw new NotSupportedException();
         }
 
         protected override DbCommand CreateDbCommand()
         {
             return new SqlCeCommand("", this);
         }
-    }
-
-    public sealed class SqlCeTransaction : DbTransaction
-    {
-        readonly SqlCeConnection connection;
-        internal readonly SqliteTransaction Inner;
-
-        internal SqlCeTransaction(SqlCeConnection connection, SqliteTransaction inner)
-        {
-            this.connection = connection;
-            Inner = inner;
-        }
-
-        protected override DbConnection DbConnection { get { return connection; } }
-        public override IsolationLevel IsolationLevel { get { return Inner.IsolationLevel; } }
-        public override void Commit() { Inner.Commit(); }
-        public override void Rollback() { Inner.Rollback(); }
     }
 
     public sealed class SqlCeCommand : DbCommand
@@ -185,12 +161,7 @@ namespace System.Data.SqlServerCe
             set { Connection = (SqlCeConnection)value; }
         }
 
-        public new SqlCeTransaction Transaction { get; set; }
-        protected override DbTransaction DbTransaction
-        {
-            get { return Transaction; }
-            set { Transaction = (SqlCeTransaction)value; }
-        }
+        protected override DbTransaction DbTransaction { get; set; }
 
         public new SqlCeParameterCollection Parameters { get { return parameters; } }
         protected override DbParameterCollection DbParameterCollection { get { return parameters; } }
@@ -215,8 +186,6 @@ namespace System.Data.SqlServerCe
                 throw new InvalidOperationException("Der Befehl braucht eine offene Verbindung.");
             SqliteCommand c = Connection.Inner.CreateCommand();
             c.CommandText = SqlCeDialekt.Uebersetze(commandText);
-            if (Transaction != null)
-                c.Transaction = Transaction.Inner;
             foreach (SqlCeParameter p in parameters)
                 c.Parameters.Add(new SqliteParameter(p.ParameterName, p.Value ?? DBNull.Value));
             return c;
@@ -287,25 +256,6 @@ namespace System.Data.SqlServerCe
             Value = value;
         }
 
-        public SqlCeParameter(string parameterName, SqlDbType dbType) : this()
-        {
-            ParameterName = parameterName;
-            SqlDbType = dbType;
-        }
-
-        public SqlCeParameter(string parameterName, SqlDbType dbType, int size, ParameterDirection direction, bool isNullable,
-            byte precision, byte scale, string sourceColumn, DataRowVersion sourceVersion, object value)
-            : this(parameterName, dbType)
-        {
-            Size = size;
-            Direction = direction;
-            IsNullable = isNullable;
-            SourceColumn = sourceColumn;
-            SourceVersion = sourceVersion;
-            Value = value;
-        }
-
-        public SqlDbType SqlDbType { get; set; }
         public override DbType DbType { get; set; }
         public override ParameterDirection Direction { get; set; }
         public override bool IsNullable { get; set; }
@@ -447,24 +397,6 @@ namespace System.Data.SqlServerCe
         {
             get { return (SqlCeCommand)base.SelectCommand; }
             set { base.SelectCommand = value; }
-        }
-
-        public new SqlCeCommand InsertCommand
-        {
-            get { return (SqlCeCommand)base.InsertCommand; }
-            set { base.InsertCommand = value; }
-        }
-
-        public new SqlCeCommand UpdateCommand
-        {
-            get { return (SqlCeCommand)base.UpdateCommand; }
-            set { base.UpdateCommand = value; }
-        }
-
-        public new SqlCeCommand DeleteCommand
-        {
-            get { return (SqlCeCommand)base.DeleteCommand; }
-            set { base.DeleteCommand = value; }
         }
 
         public event EventHandler<RowUpdatingEventArgs> RowUpdating;

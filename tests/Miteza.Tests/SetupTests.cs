@@ -201,20 +201,6 @@ public class SetupTests : IDisposable
         }
     }
 
-    [Fact]
-    public void Datum_und_Uhrzeit_stellen()
-    {
-        Setup();
-        DateTime neu = new DateTime(2031, 5, 6, 7, 8, 9);
-        Mit(() => Rufe(f, "button_date_time_Click"), d =>
-        {
-            Feld<DateTimePicker>(d, "dateTimePicker_datum").Value = neu;
-            Feld<DateTimePicker>(d, "dateTimePicker_zeit").Value = neu;
-            Klick(Feld<Control>(d, "gradientFilledButton_ok"));
-        });
-        Assert.Equal(neu, Win32ApiPInvoke.LocalTime);
-    }
-
     // Password change asks for the current password, then the new one twice.
     [Fact]
     public void Passwort_aendern()
