@@ -51,9 +51,11 @@ namespace Miteza
 		public void SetBF_751(bool on) { checkBox_opt[BF_751].Checked = on; }
 		public void SetCF_751(bool on) { checkBox_opt[CF_751_OPT].Checked = on; }
 
-		public bool Skl_2 { get { return checkBox_opt[SKL_2].Checked; } }
-		public bool Skl_3 { get { return checkBox_opt[SKL_3].Checked; } }
-		public bool VDE_751 { get { return checkBox_opt[VDE_751_OPT].Checked; } }
+		// Schutzklasse und Norm des Prueflings stehen im Pruefablauf (Bits wie SetupForm.SetPruefAblauf),
+		// wo MainForm und AutoForm sie waehlen und MessWertAnzeige sie liest.
+		public bool Skl_2 { get { return MainForm.myDaten.CheckGerPruefAblauf(0x00400000UL); } }
+		public bool Skl_3 { get { return MainForm.myDaten.CheckGerPruefAblauf(0x00800000UL); } }
+		public bool VDE_751 { get { return MainForm.myDaten.CheckGerPruefAblauf(0x02000000UL); } }
 		public bool CF_751 { get { return checkBox_opt[CF_751_OPT].Checked; } }
 
 		/// <summary>
@@ -155,7 +157,10 @@ namespace Miteza
 			{
 				case Konstanten.TEST_KENN_SICHTK: titel = "info_frm_sicht_tst_str"; hilfe = "sichtkont"; break;
 				case Konstanten.TEST_KENN_RSL: titel = "test_frm_rsl_str"; hilfe = "rpe"; break;
-				case Konstanten.TEST_KENN_RISO: titel = "test_frm_riso1_str_sk1"; hilfe = "riso"; break;
+				case Konstanten.TEST_KENN_RISO:
+					titel = "test_frm_riso" + (MainForm.myDaten.CheckRisoStatus(2) ? "2" : (MainForm.myDaten.CheckRisoStatus(4) ? "3" : "1"))
+					        + "_str_" + (Skl_3 ? "sk3" : (Skl_2 ? "sk2" : "sk1"));
+					hilfe = "riso"; break;
 				case Konstanten.TEST_KENN_IPE: titel = "test_frm_ifehler_str"; hilfe = "ipe"; break;
 				case Konstanten.TEST_KENN_IABL: titel = "test_frm_iabl_str"; hilfe = "iabl"; break;
 				case Konstanten.TEST_KENN_PABL: titel = "test_frm_pabl_str"; hilfe = "pabl"; break;

@@ -78,8 +78,8 @@ namespace Miteza
 		#region Pruefschritt
 
 		/// <summary>
-		/// Waehlt Messwertblock, Grenzwert und pr_ablauf-Bits nach dem Testkenner in SteuerDat und den
-		/// Optionen des InfoForm.
+		/// Waehlt Messwertblock, Grenzwert und pr_ablauf-Bits nach dem Testkenner in SteuerDat, Norm und
+		/// Schutzklasse im Pruefablauf (InfoForm.Skl_2/Skl_3/VDE_751) und den Optionen des InfoForm.
 		/// </summary>
 		private void SetSchritt()
 		{

@@ -105,6 +105,25 @@ public class PruefablaufTests : IDisposable
         }
     }
 
+    // Issue 17: VDE 0701/0702, class II: insulation 2 (1.5 MΩ) fails against the class II limit 2.0 MΩ, titled for class II.
+    [Fact]
+    public void Schutzklasse_II_waehlt_Grenzwert_und_Titel()
+    {
+        File.WriteAllText(Pruefling, "RIso = 1.5\nDurchg = 5\n");
+        using (MainForm m = new MainForm())
+        {
+            Bediene(() =>
+            {
+                Rufe(m, "button_vde_701_702_Click");
+                Rufe(m, "gradientFilledButton_sk2_Click");
+                Rufe(m, "button_riso2_Click");
+            }, null);
+            Assert.Equal(0x40000000UL, MainForm.pr_ablauf_not_ok & 0x40000000UL);
+            Assert.Equal(Program.Texte.GetString("test_frm_riso2_str_sk2"), MainForm.InfoFrm.Text);
+            MainForm.StopPruefSchleife();
+        }
+    }
+
     // Database, customer, department and appliance picked in AutoForm; its sequence (visual check, connection test,
     // protective-conductor resistance, insulation) runs, the result is saved and the next due date set 12 months on.
     [Fact]
