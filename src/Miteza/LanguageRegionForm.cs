@@ -12,8 +12,8 @@ namespace Miteza
 	/// </summary>
 	public class LanguageRegionForm : Form
 	{
-		private static readonly string[] sprachen = { "deutsch", "english" };
-		private static readonly string[] sprach_kultur = { "de", "en" };
+		private static readonly string[] sprachen = { "deutsch" };
+		private static readonly string[] sprach_kultur = { "de" };
 
 		private bool region;
 		private ListBox listBox_auswahl;

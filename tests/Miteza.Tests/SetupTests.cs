@@ -259,12 +259,13 @@ public class SetupTests : IDisposable
         System.Globalization.CultureInfo kultur = System.Threading.Thread.CurrentThread.CurrentUICulture;
         try
         {
+            IniConfig.SystemSprache = "";
             Mit(() => Rufe(f, "button_sprache_Click"), d =>
             {
-                Feld<ListBox>(d, "listBox_auswahl").SelectedItem = "english";
+                Feld<ListBox>(d, "listBox_auswahl").SelectedItem = "deutsch";
                 Klick(Feld<Control>(d, "gradientFilledButton_ok"));
             });
-            Assert.Equal("english", IniConfig.SystemSprache);
+            Assert.Equal("deutsch", IniConfig.SystemSprache);
         }
         finally
         {
