@@ -29,6 +29,7 @@ namespace Miteza
 			this.Width = 200;
 			this.Height = 150;
 			InitializeComponent();
+			MainForm.AktiviertJeAnzeige(this, AkkuForm_Activated);
 			// Centres the window horizontally and puts it one third down the screen, e.g. on a
 			// 240x320 screen: Left 20, Top 56.
 			this.Left = (prscreen_width - this.Width) / 2;

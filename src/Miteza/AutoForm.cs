@@ -139,6 +139,7 @@ namespace Miteza
 		public AutoForm()
 		{
             InitializeComponent();
+            MainForm.AktiviertJeAnzeige(this, AutoForm_Activated);
             this.Width = 320;
             this.Height = 240;
             this.Text = Program.Texte.GetString("auto_frm_str");

@@ -46,6 +46,7 @@ namespace Miteza
             // Erforderlich für die Unterstützung des Windows Form-Designers
             //
             InitializeComponent();
+            MainForm.AktiviertJeAnzeige(this, HilfeForm_Activated);
 
             #region SCREEN
             //----------------------------

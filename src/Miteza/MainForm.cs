@@ -195,6 +195,7 @@ namespace Miteza
       Program.frmSplash.IncProgressBar();
 
       InitializeComponent();
+      AktiviertJeAnzeige(this, MainForm_Activated);
 
       m_mainFormInstance = this;
 
@@ -627,6 +628,17 @@ namespace Miteza
     // event Activated
     // ------------------------------------------------------------------------
     //
+    // On the hand-held each showing of a form, and the close of a dialog over it, activates the form. Mono does not
+    // always raise Activated then, but it disables the forms under a modal dialog and enables them again when it
+    // closes. So the forms that set themselves up in Activated run the handler when shown or enabled again; when Mono
+    // does raise Activated as well, the second run changes nothing (the handlers' guards, or the same setup again).
+    public static void AktiviertJeAnzeige(Form form, EventHandler aktiviert)
+    {
+      EventHandler anzeige = (sender, e) => { if (form.Visible && form.Enabled) aktiviert(sender, e); };
+      form.VisibleChanged += anzeige;
+      form.EnabledChanged += anzeige;
+    }
+
     private void MainForm_Activated(object sender, EventArgs e)
     {
       

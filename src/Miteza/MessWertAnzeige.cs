@@ -918,6 +918,7 @@ namespace Miteza
 		public MessWertAnzeige()
 		{
 			this.InitializeComponent();
+			MainForm.AktiviertJeAnzeige(this, MessWertAnzeige_Activated);
 			// The designer size is replaced with the 320×240 handheld screen. The bounds below fit
 			// every control into that area.
 			base.Width = 320;

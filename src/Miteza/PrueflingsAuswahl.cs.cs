@@ -39,6 +39,7 @@ namespace Miteza
 		public PrueflingsAuswahl()
 		{
 			InitializeComponent();
+			MainForm.AktiviertJeAnzeige(this, PrueflingsAuswahl_Activated);
 			this.Width = 320;
 			this.Height = 240;
 

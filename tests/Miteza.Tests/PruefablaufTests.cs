@@ -52,7 +52,7 @@ public class PruefablaufTests : IDisposable
         f.GetType().GetMethod(handler, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(f, new object[] { f, EventArgs.Empty });
 
     // Runs a as the user: Start/Good in each InfoForm, OK in TestForm once the step is judged, Yes in each message box;
-    // the result display (activated as the window system does) goes to ergebnis.
+    // the result display goes to ergebnis.
     static readonly System.Collections.Generic.List<string> Tasten = new System.Collections.Generic.List<string>();
 
     static void Bediene(Action a, Action<MessWertAnzeige> ergebnis)
@@ -72,7 +72,7 @@ public class PruefablaufTests : IDisposable
             else if (d is MessWertAnzeige && d.Tag == null)
             {
                 d.Tag = 1;
-                d.BeginInvoke(new MethodInvoker(() => { Rufe(d, "MessWertAnzeige_Activated"); ergebnis((MessWertAnzeige)d); d.Tag = null; if (d.Visible) d.DialogResult = DialogResult.Abort; }));
+                d.BeginInvoke(new MethodInvoker(() => { ergebnis((MessWertAnzeige)d); d.Tag = null; if (d.Visible) d.DialogResult = DialogResult.Abort; }));
             }
         };
         t.Start();
@@ -105,6 +105,29 @@ public class PruefablaufTests : IDisposable
         }
     }
 
+    // Issue 16: the results screen, shown again on the same instance, shows the second of two manual tests: a class I
+    // test of the protective-conductor resistance (0.12 Ω, good), then one of the protective-conductor current (5 mA, bad).
+    [Fact]
+    public void Ergebnisanzeige_zeigt_die_zweite_Pruefung()
+    {
+        using (MainForm m = new MainForm())
+        {
+            var zeilen = new System.Collections.Generic.List<string>();
+            foreach (string schritt in new[] { "button_rsl_Click", "gradientFilledButton_ipe_Click" })
+                Bediene(() =>
+                {
+                    Rufe(m, "button_vde_701_702_Click");
+                    Rufe(m, "gradientFilledButton_sk1_Click");
+                    Rufe(m, schritt);
+                    Rufe(m, "button_messwerte_Click");
+                }, w => zeilen.Add(string.Join(" ", new[] { "mw_label2", "mw_textBox2", "transparentLabel_gut_schlecht" }.Select(n => Feld<Control>(w, n).Text))));
+            Func<string, string> t = Program.Texte.GetString;
+            Assert.Equal(new[] { t("test_frm_rsl_str") + " 0,120 Ω " + t("auto_frm_str_label_ergebnis_gut"),
+                                 t("test_frm_ifehler_str") + " 5,000 mA " + t("auto_frm_str_label_ergebnis_schlecht") }, zeilen);
+            MainForm.StopPruefSchleife();
+        }
+    }
+
     // Database, customer, department and appliance picked in AutoForm; its sequence (visual check, connection test,
     // protective-conductor resistance, insulation) runs, the result is saved and the next due date set 12 months on.
     [Fact]
@@ -123,7 +146,6 @@ public class PruefablaufTests : IDisposable
         using (AutoForm a = new AutoForm())
         {
             a.Show();
-            Rufe(a, "AutoForm_Activated");
             foreach (var (box, wert) in new[] { ("comboBox_datenbank", "TestAuto"), ("comboBox_kunde", "Auto"), ("comboBox_abteilung", "Lager"), ("comboBox_ident_nr", "A-1") })
                 Feld<ComboBox>(a, box).SelectedItem = wert;
             Bediene(() => Rufe(a, "button_start_Click"), w => Rufe(w, "button_save_Click"));
