@@ -5,8 +5,7 @@
 # "akku_leer=1" = battery low (both together start the battery warning and its countdown).
 # The folder SDCard beside Pruefgeraet.exe stands for the memory card.
 cd "$(dirname "$0")"
-# Under Xvfb a window manager (jwm) activates each shown form, as the hand-held's shell does: the forms set
-# themselves up in Activated.
+# Under Xvfb a window manager (jwm) activates the shown forms, as the hand-held's shell does.
 [ -n "$DISPLAY" ] || exec xvfb-run -a -s "-screen 0 1024x768x24" sh -c 'jwm & exec "$0" "$@"' "$0" "$@"
 export LANG=de_DE.UTF-8
 dotnet build src/Miteza/Miteza.csproj -nologo -v q || exit 1

@@ -56,7 +56,7 @@ namespace Miteza
 
 		private void TestForm_VisibleChanged(object sender, EventArgs e)
 		{
-			// Einmal je Anzeige (nicht in Activated: das kommt unter Mono nicht bei jedem ShowDialog).
+			// Einmal je Anzeige, beim Sichtbarwerden (Activated meldet Mono nicht bei jeder Anzeige, s. MainForm.AktiviertJeAnzeige).
 			if (Visible && !form_in_aktion)
 			{
 				form_in_aktion = true;
