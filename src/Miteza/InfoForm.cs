@@ -170,6 +170,9 @@ namespace Miteza
 				default: titel = "test_frm_rleitung_str"; hilfe = "kabel"; break;
 			}
 
+			// Von Hand gewaehlt (MainForm) zeigen die Optionen die Schutzklasse des Pruefablaufs; AutoForm setzt sie selbst.
+			if (!MainForm.auto_test) { SetSkl_1(!Skl_2 && !Skl_3); SetSkl_2(Skl_2); SetSkl_3(Skl_3); }
+
 			this.Text = Program.Texte.GetString(titel);
 			label_titel.Text = this.Text;
 			textBox_info.Text = Program.Texte.GetString("hilfs_frm_str_text_" + hilfe);

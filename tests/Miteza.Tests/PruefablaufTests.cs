@@ -120,6 +120,7 @@ public class PruefablaufTests : IDisposable
             }, null);
             Assert.Equal(0x40000000UL, MainForm.pr_ablauf_not_ok & 0x40000000UL);
             Assert.Equal(Program.Texte.GetString("test_frm_riso2_str_sk2"), MainForm.InfoFrm.Text);
+            Assert.Equal(new[] { false, true, false }, Feld<CheckBox[]>(MainForm.InfoFrm, "checkBox_opt").Take(3).Select(c => c.Checked));
             MainForm.StopPruefSchleife();
         }
     }
