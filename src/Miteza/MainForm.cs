@@ -632,11 +632,15 @@ namespace Miteza
     // always raise Activated then, but it disables the forms under a modal dialog and enables them again when it
     // closes. So the forms that set themselves up in Activated run the handler when shown or enabled again; when Mono
     // does raise Activated as well, the second run changes nothing (the handlers' guards, or the same setup again).
+    // Mono may also raise Activated late, after the form is hidden; a hidden form is not activated on the hand-held, so
+    // Activated, too, runs the handler only while the form is visible and enabled.
     public static void AktiviertJeAnzeige(Form form, EventHandler aktiviert)
     {
       EventHandler anzeige = (sender, e) => { if (form.Visible && form.Enabled) aktiviert(sender, e); };
       form.VisibleChanged += anzeige;
       form.EnabledChanged += anzeige;
+      form.Activated -= aktiviert;
+      form.Activated += anzeige;
     }
 
     private void MainForm_Activated(object sender, EventArgs e)

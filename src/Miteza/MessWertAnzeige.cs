@@ -1185,8 +1185,10 @@ namespace Miteza
 							MainForm.WaitCursorOn();
 							Veltevex700Dat veltevex700Dat = MainForm.myDaten.GetVeltevex700Dat();
 							// The device's last test date is taken from the result, so both
-							// records carry the same date.
+							// records carry the same date; the result carries the ident of the
+							// device it is stored under, which a manual test picks only here.
 							veltevex700Dat.GeraeteDat.pr_datum = veltevex700Dat.Ergebnisse.pr_datum;
+							veltevex700Dat.Ergebnisse.ger_ident_nr = veltevex700Dat.GeraeteDat.ident_nr;
 							// A failure counts only when a bit of mypr_ablauf_not_ok falls inside
 							// this mask. Failure bits outside it never block the new due date. The
 							// same mask decides pass or fail on screen and in print, so all three

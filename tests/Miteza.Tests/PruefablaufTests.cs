@@ -43,6 +43,8 @@ public class PruefablaufTests : IDisposable
         MainForm.InfoFrm = new InfoForm();
         MainForm.TestFrm.Dispose();
         MainForm.TestFrm = new TestForm();
+        MainForm.PrueflAuswahlFrm?.Dispose();
+        MainForm.PrueflAuswahlFrm = null;
     }
 
     static T Feld<T>(object o, string name) =>
@@ -55,7 +57,7 @@ public class PruefablaufTests : IDisposable
     // the result display goes to ergebnis.
     static readonly System.Collections.Generic.List<string> Tasten = new System.Collections.Generic.List<string>();
 
-    static void Bediene(Action a, Action<MessWertAnzeige> ergebnis)
+    static void Bediene(Action a, Action<MessWertAnzeige> ergebnis, Action<PrueflingsAuswahl> auswahl = null)
     {
         Tasten.Clear();
         Timer t = new Timer { Interval = 200 };
@@ -69,6 +71,11 @@ public class PruefablaufTests : IDisposable
             }
             else if (d is TestForm && Feld<Control>(d, "gradientFilledButton_ok").Enabled) Rufe(d, "gradientFilledButton_ok_Click");
             else if (d is MyMessageBox) d.DialogResult = DialogResult.Yes;
+            else if (d is PrueflingsAuswahl && d.Tag == null)
+            {
+                d.Tag = 1;
+                d.BeginInvoke(new MethodInvoker(() => auswahl((PrueflingsAuswahl)d)));
+            }
             else if (d is MessWertAnzeige && d.Tag == null)
             {
                 d.Tag = 1;
@@ -174,5 +181,69 @@ public class PruefablaufTests : IDisposable
         Assert.True(MainForm.data_save);
         Assert.Equal(1L, Convert.ToInt64(db.ExeCuteSQLCE("SELECT COUNT(*) AS n FROM Ergebnisse", "n", null, null, datei)));
         Assert.Equal(DateTime.Today.AddMonths(12), Convert.ToDateTime(db.ExeCuteSQLCE("SELECT Geraete_Datum_Naechste_Pruefung AS d FROM Geraete", "d", null, null, datei)).Date);
+    }
+    // Issue 20: manual tests saved through the appliance selection into the database TestHand, customer Hand with H1
+    // (VDE 0701-0702 SK I) and H2 (SK II). Each save picks the first appliance listed; the listed idents are returned.
+    static string[] HandSpeichern(MainForm m, string klasse)
+    {
+        string[] liste = null;
+        Bediene(() =>
+        {
+            Rufe(m, "button_vde_701_702_Click");
+            Rufe(m, klasse);
+            Rufe(m, "button_messwerte_Click");
+        }, w => Rufe(w, "button_save_Click"), p =>
+        {
+            ComboBox box = Feld<ComboBox>(p, "comboBox_ident_nr");
+            liste = box.Items.Cast<object>().Select(o => o.ToString()).ToArray();
+            box.Focus();
+            box.SelectedIndex = -1;
+            box.SelectedIndex = 0;
+            Rufe(p, "button_save_Click");
+            p.Tag = null;
+        });
+        MainForm.StopPruefSchleife();
+        return liste;
+    }
+
+    static string HandDatenbank()
+    {
+        DatenBank db = MainForm.myMitezaDB;
+        string datei = Path.GetDirectoryName(typeof(DatenBank).Assembly.Location) + "/SDCard/TestHand.sdf";
+        Directory.CreateDirectory(Path.GetDirectoryName(datei));
+        File.Delete(datei);
+        ComboBox kb = new ComboBox();
+        Bediene(() => Assert.True(db.DBCreateNewDatenbank("TestHand")), null);
+        Bediene(() => Assert.True(db.DBAddNewKundeDB(ref kb, new KundenDat { name = "Hand", strasse = "Weg 2", plz = "1", wohnort = "Ort" }, new KundenDat(), 0)), null);
+        db.DBCountKundenRow = 0;
+        IniConfig.DatenbankKundenName = "Hand";
+        foreach (var (id, index, name, ablauf) in new[] { ("H1", 1UL, "VDE 0701-0702 SK I", 19005591UL), ("H2", 2UL, "VDE 0701-0702 SK II", 21104659UL) })
+            Bediene(() => Assert.True(db.DBAddNewGeraetDB(kb, "TestHand", 0, "Hand", new GeraeteDat { ident_nr = id, abteilung = "Lager", pr_ablauf_name = name,
+                pr_ablauf_index = index, pr_ablauf = ablauf, pruefintervall = 12, pr_datum = DateTime.Today, next_pruefung = DateTime.Today })), null);
+        return datei;
+    }
+
+    // The result of a manual test carries the ident of the appliance picked when saving.
+    [Fact]
+    public void Handpruefung_speichert_die_Ident_des_gewaehlten_Geraets()
+    {
+        string datei = HandDatenbank();
+        using (MainForm m = new MainForm())
+            Assert.Equal(new[] { "H2" }, HandSpeichern(m, "gradientFilledButton_sk2_Click"));
+        Assert.Equal("H2", MainForm.myMitezaDB.ExeCuteSQLCE("SELECT Ergebnisse_Ident_Nr AS i FROM Ergebnisse", "i", null, null, datei));
+    }
+
+    // Mono may raise Activated on the selection after it has closed; the next showing still lists the appliances of
+    // the class now tested.
+    [Fact]
+    public void Geraeteauswahl_zeigt_die_Geraete_der_laufenden_Pruefung()
+    {
+        HandDatenbank();
+        using (MainForm m = new MainForm())
+        {
+            Assert.Equal(new[] { "H2" }, HandSpeichern(m, "gradientFilledButton_sk2_Click"));
+            typeof(Form).GetMethod("OnActivated", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(MainForm.PrueflAuswahlFrm, new object[] { EventArgs.Empty });
+            Assert.Equal(new[] { "H1" }, HandSpeichern(m, "gradientFilledButton_sk1_Click"));
+        }
     }
 }
