@@ -19,6 +19,7 @@ namespace Miteza
 
 		private TextBox textBox_eingabe;
 		private Panel panel_tasten;
+		private Panel panel_main_tasten;
 		private Button button_shift;
 		private Button button_umschalt;
 		private GradientFilledButton gradientFilledButton_back;
@@ -64,7 +65,7 @@ namespace Miteza
 			panel_tasten.Controls.Clear();
 			string[] reihen = alpha ? TASTEN_ALPHA
 			                        : new string[] { TASTEN_NUM.Substring(0, 3), TASTEN_NUM.Substring(3, 3), TASTEN_NUM.Substring(6, 3), TASTEN_NUM.Substring(9) + MainForm.DecimalSeparator() };
-			int breite = alpha ? 80 : 120;
+			int breite = alpha ? 26 : 100;
 			for (int r = 0; r < reihen.Length; r++)
 			{
 				for (int i = 0; i < reihen[r].Length; i++)
@@ -73,8 +74,8 @@ namespace Miteza
 					Button taste = new Button();
 					taste.Text = shift ? zeichen.ToUpper() : zeichen;
 					taste.Name = "taste_" + zeichen;
-					taste.Font = new Font("Arial", 14F, FontStyle.Bold);
-					taste.Bounds = new Rectangle(i * (breite + 4), r * 54, breite, 50);
+					taste.Font = new Font("Arial", 10F, FontStyle.Bold);
+					taste.Bounds = new Rectangle(i * (breite + 2), r * 30, breite, 28);
 					taste.Click += new EventHandler(this.taste_Click);
 					panel_tasten.Controls.Add(taste);
 				}
@@ -142,7 +143,7 @@ namespace Miteza
 			Button b = new Button();
 			b.Name = name;
 			b.Text = text;
-			b.Font = new Font("Arial", 12F, FontStyle.Bold);
+			b.Font = new Font("Arial", 10F, FontStyle.Bold);
 			b.Bounds = bounds;
 			b.Click += click;
 			this.Controls.Add(b);
@@ -153,45 +154,51 @@ namespace Miteza
 		{
 			this.textBox_eingabe = new TextBox();
 			this.panel_tasten = new Panel();
+			this.panel_main_tasten = new Panel();
 			this.gradientFilledButton_back = new GradientFilledButton();
 			this.gradientFilledButton_ok = new GradientFilledButton();
 			this.SuspendLayout();
 
 			this.textBox_eingabe.Name = "textBox_eingabe";
-			this.textBox_eingabe.Font = new Font("Arial", 16F, FontStyle.Bold);
-			this.textBox_eingabe.Bounds = new Rectangle(10, 8, 935, 32);
+			this.textBox_eingabe.Font = new Font("Arial", 10F, FontStyle.Bold);
+			this.textBox_eingabe.Bounds = new Rectangle(3, 2, 306, 22);
 
 			this.panel_tasten.Name = "panel_tasten";
-			this.panel_tasten.Bounds = new Rectangle(10, 48, 940, 220);
+			this.panel_tasten.Bounds = new Rectangle(3, 27, 306, 120);
 			this.panel_tasten.BackColor = Color.Transparent;
 			this.Controls.Add(this.textBox_eingabe);
 			this.Controls.Add(this.panel_tasten);
 
-			this.button_shift = NeueTaste("button_shift", "⇧", new Rectangle(10, 276, 110, 50), new EventHandler(this.button_shift_Click));
-			this.button_umschalt = NeueTaste("button_umschalt", "ABC", new Rectangle(125, 276, 110, 50), new EventHandler(this.button_umschalt_Click));
-			NeueTaste("button_space", " ", new Rectangle(240, 276, 350, 50), new EventHandler(this.button_space_Click));
-			NeueTaste("button_del", "←", new Rectangle(595, 276, 170, 50), new EventHandler(this.button_del_Click));
-			NeueTaste("button_clr", "C", new Rectangle(770, 276, 175, 50), new EventHandler(this.button_clr_Click));
+			this.button_shift = NeueTaste("button_shift", "⇧", new Rectangle(3, 148, 54, 28), new EventHandler(this.button_shift_Click));
+			this.button_umschalt = NeueTaste("button_umschalt", "ABC", new Rectangle(59, 148, 54, 28), new EventHandler(this.button_umschalt_Click));
+			NeueTaste("button_space", " ", new Rectangle(115, 148, 82, 28), new EventHandler(this.button_space_Click));
+			NeueTaste("button_del", "←", new Rectangle(199, 148, 54, 28), new EventHandler(this.button_del_Click));
+			NeueTaste("button_clr", "C", new Rectangle(255, 148, 54, 28), new EventHandler(this.button_clr_Click));
+
+			this.panel_main_tasten.Name = "panel_main_tasten";
+			this.panel_main_tasten.Bounds = new Rectangle(0, 179, 320, 36);
 
 			this.gradientFilledButton_back.Name = "gradientFilledButton_back";
-			this.gradientFilledButton_back.Bounds = new Rectangle(0, 340, 240, 60);
+			this.gradientFilledButton_back.Bounds = new Rectangle(0, 0, 80, 36);
 			this.gradientFilledButton_back.StartColor = Konstanten.BackButtonStartColor;
 			this.gradientFilledButton_back.EndColor = Konstanten.BackButtonEndColor;
 			this.gradientFilledButton_back.Text = Program.Texte.GetString("button_back_str");
 			this.gradientFilledButton_back.DialogResult = DialogResult.Cancel;
 
 			this.gradientFilledButton_ok.Name = "gradientFilledButton_ok";
-			this.gradientFilledButton_ok.Bounds = new Rectangle(715, 340, 240, 60);
+			this.gradientFilledButton_ok.Bounds = new Rectangle(240, 0, 80, 36);
 			this.gradientFilledButton_ok.StartColor = Konstanten.OkButtonStartColor;
 			this.gradientFilledButton_ok.EndColor = Konstanten.OkButtonEndColor;
 			this.gradientFilledButton_ok.Text = "OK";
 			this.gradientFilledButton_ok.DialogResult = DialogResult.OK;
 
-			this.ClientSize = new Size(955, 408);
 			this.ControlBox = false;
 			this.FormBorderStyle = FormBorderStyle.FixedSingle;
-			this.Controls.Add(this.gradientFilledButton_back);
-			this.Controls.Add(this.gradientFilledButton_ok);
+			this.Width = 320;
+			this.Height = 240;
+			this.panel_main_tasten.Controls.Add(this.gradientFilledButton_back);
+			this.panel_main_tasten.Controls.Add(this.gradientFilledButton_ok);
+			this.Controls.Add(this.panel_main_tasten);
 			this.Name = "EingabeForm";
 			this.Text = Program.Texte.GetString("button_eingabe_str");
 			this.ResumeLayout(false);

@@ -18,6 +18,7 @@ namespace Miteza
 		private Label label_passwort2;
 		private TextBox textBox_passwort1;
 		private TextBox textBox_passwort2;
+		private Panel panel_main_tasten;
 		private GradientFilledButton gradientFilledButton_back;
 		private GradientFilledButton gradientFilledButton_eingabe;
 		private GradientFilledButton gradientFilledButton_ok;
@@ -109,64 +110,70 @@ namespace Miteza
 			this.label_passwort2 = new Label();
 			this.textBox_passwort1 = new TextBox();
 			this.textBox_passwort2 = new TextBox();
+			this.panel_main_tasten = new Panel();
 			this.gradientFilledButton_back = new GradientFilledButton();
 			this.gradientFilledButton_eingabe = new GradientFilledButton();
 			this.gradientFilledButton_ok = new GradientFilledButton();
 			this.SuspendLayout();
 
-			this.label_passwort1.Font = new Font("Arial", 12F, FontStyle.Bold);
-			this.label_passwort1.Bounds = new Rectangle(20, 60, 400, 32);
+			this.label_passwort1.Font = new Font("Arial", 9F, FontStyle.Bold);
+			this.label_passwort1.Bounds = new Rectangle(4, 42, 146, 20);
 			this.label_passwort1.BackColor = Color.Transparent;
 			this.label_passwort1.Text = Program.Texte.GetString("pass_frm_str_label_passwort1_1");
 
-			this.label_passwort2.Font = new Font("Arial", 12F, FontStyle.Bold);
-			this.label_passwort2.Bounds = new Rectangle(20, 140, 400, 32);
+			this.label_passwort2.Font = new Font("Arial", 9F, FontStyle.Bold);
+			this.label_passwort2.Bounds = new Rectangle(4, 92, 146, 20);
 			this.label_passwort2.BackColor = Color.Transparent;
 			this.label_passwort2.Text = Program.Texte.GetString("pass_frm_str_label_passwort2");
 
 			this.textBox_passwort1.Name = "textBox_passwort1";
-			this.textBox_passwort1.Font = new Font("Arial", 16F, FontStyle.Bold);
-			this.textBox_passwort1.Bounds = new Rectangle(430, 56, 500, 32);
+			this.textBox_passwort1.Font = new Font("Arial", 10F, FontStyle.Bold);
+			this.textBox_passwort1.Bounds = new Rectangle(150, 40, 160, 22);
 			this.textBox_passwort1.PasswordChar = '*';
 			this.textBox_passwort1.MaxLength = 20;
 			this.textBox_passwort1.GotFocus += new EventHandler(this.textBox_GotFocus);
 
 			this.textBox_passwort2.Name = "textBox_passwort2";
-			this.textBox_passwort2.Font = new Font("Arial", 16F, FontStyle.Bold);
-			this.textBox_passwort2.Bounds = new Rectangle(430, 136, 500, 32);
+			this.textBox_passwort2.Font = new Font("Arial", 10F, FontStyle.Bold);
+			this.textBox_passwort2.Bounds = new Rectangle(150, 90, 160, 22);
 			this.textBox_passwort2.PasswordChar = '*';
 			this.textBox_passwort2.MaxLength = 20;
 			this.textBox_passwort2.GotFocus += new EventHandler(this.textBox_GotFocus);
 
-			this.gradientFilledButton_back.Bounds = new Rectangle(0, 340, 240, 60);
+			this.panel_main_tasten.Name = "panel_main_tasten";
+			this.panel_main_tasten.Bounds = new Rectangle(0, 179, 320, 36);
+			this.panel_main_tasten.Controls.Add(this.gradientFilledButton_back);
+			this.panel_main_tasten.Controls.Add(this.gradientFilledButton_eingabe);
+			this.panel_main_tasten.Controls.Add(this.gradientFilledButton_ok);
+
+			this.gradientFilledButton_back.Bounds = new Rectangle(0, 0, 80, 36);
 			this.gradientFilledButton_back.StartColor = Konstanten.BackButtonStartColor;
 			this.gradientFilledButton_back.EndColor = Konstanten.BackButtonEndColor;
 			this.gradientFilledButton_back.Text = Program.Texte.GetString("button_back_str");
 			this.gradientFilledButton_back.DialogResult = DialogResult.Cancel;
 
-			this.gradientFilledButton_eingabe.Bounds = new Rectangle(357, 340, 240, 60);
+			this.gradientFilledButton_eingabe.Bounds = new Rectangle(160, 0, 80, 36);
 			this.gradientFilledButton_eingabe.StartColor = Konstanten.EingabeButtonStartColor;
 			this.gradientFilledButton_eingabe.EndColor = Konstanten.EingabeButtonEndColor;
 			this.gradientFilledButton_eingabe.Text = Program.Texte.GetString("button_eingabe_str");
 			this.gradientFilledButton_eingabe.Click += new EventHandler(this.gradientFilledButton_eingabe_Click);
 
 			this.gradientFilledButton_ok.Name = "gradientFilledButton_ok";
-			this.gradientFilledButton_ok.Bounds = new Rectangle(715, 340, 240, 60);
+			this.gradientFilledButton_ok.Bounds = new Rectangle(240, 0, 80, 36);
 			this.gradientFilledButton_ok.StartColor = Konstanten.OkButtonStartColor;
 			this.gradientFilledButton_ok.EndColor = Konstanten.OkButtonEndColor;
 			this.gradientFilledButton_ok.Text = "OK";
 			this.gradientFilledButton_ok.Click += new EventHandler(this.gradientFilledButton_ok_Click);
 
-			this.ClientSize = new Size(955, 408);
 			this.ControlBox = false;
 			this.FormBorderStyle = FormBorderStyle.FixedSingle;
+			this.Width = 320;
+			this.Height = 240;
 			this.Controls.Add(this.label_passwort1);
 			this.Controls.Add(this.label_passwort2);
 			this.Controls.Add(this.textBox_passwort1);
 			this.Controls.Add(this.textBox_passwort2);
-			this.Controls.Add(this.gradientFilledButton_back);
-			this.Controls.Add(this.gradientFilledButton_eingabe);
-			this.Controls.Add(this.gradientFilledButton_ok);
+			this.Controls.Add(this.panel_main_tasten);
 			this.Name = "PasswordForm";
 			this.Text = Program.Texte.GetString("setup_frm_button_passwort_str");
 			this.VisibleChanged += new EventHandler(this.PasswordForm_VisibleChanged);
