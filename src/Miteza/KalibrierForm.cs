@@ -13,6 +13,7 @@ namespace Miteza
 	{
 		private ComboBox comboBox_faktor;
 		private TextBox textBox_wert;
+		private Panel panel_main_tasten;
 		private GradientFilledButton gradientFilledButton_back;
 		private GradientFilledButton gradientFilledButton_eingabe;
 		private GradientFilledButton gradientFilledButton_senden;
@@ -94,45 +95,52 @@ namespace Miteza
 		{
 			this.comboBox_faktor = new ComboBox();
 			this.textBox_wert = new TextBox();
+			this.panel_main_tasten = new Panel();
 			this.gradientFilledButton_back = new GradientFilledButton();
 			this.gradientFilledButton_eingabe = new GradientFilledButton();
 			this.gradientFilledButton_senden = new GradientFilledButton();
 			this.SuspendLayout();
 
-			this.comboBox_faktor.Font = new Font("Arial", 14F, FontStyle.Bold);
+			this.comboBox_faktor.Font = new Font("Arial", 9F, FontStyle.Bold);
 			this.comboBox_faktor.DropDownStyle = ComboBoxStyle.DropDownList;
-			this.comboBox_faktor.Bounds = new Rectangle(20, 60, 560, 40);
+			this.comboBox_faktor.Bounds = new Rectangle(10, 60, 210, 22);
 			this.comboBox_faktor.SelectedIndexChanged += new EventHandler(this.comboBox_faktor_SelectedIndexChanged);
 
-			this.textBox_wert.Font = new Font("Arial", 14F, FontStyle.Bold);
-			this.textBox_wert.Bounds = new Rectangle(600, 60, 330, 40);
+			this.textBox_wert.Font = new Font("Arial", 9F, FontStyle.Bold);
+			this.textBox_wert.Bounds = new Rectangle(230, 60, 80, 22);
 
-			this.gradientFilledButton_back.Bounds = new Rectangle(0, 340, 240, 60);
+			// Tastenleiste wie in den Formularen des Handgeraets: 320 breit, Tasten 80x36.
+			this.panel_main_tasten.Bounds = new Rectangle(0, 179, 320, 36);
+			this.panel_main_tasten.Controls.Add(this.gradientFilledButton_back);
+			this.panel_main_tasten.Controls.Add(this.gradientFilledButton_eingabe);
+			this.panel_main_tasten.Controls.Add(this.gradientFilledButton_senden);
+
+			this.gradientFilledButton_back.Bounds = new Rectangle(0, 0, 80, 36);
 			this.gradientFilledButton_back.StartColor = Konstanten.BackButtonStartColor;
 			this.gradientFilledButton_back.EndColor = Konstanten.BackButtonEndColor;
 			this.gradientFilledButton_back.Text = Program.Texte.GetString("button_back_str");
 			this.gradientFilledButton_back.DialogResult = DialogResult.Cancel;
 
-			this.gradientFilledButton_eingabe.Bounds = new Rectangle(357, 340, 240, 60);
+			this.gradientFilledButton_eingabe.Bounds = new Rectangle(160, 0, 80, 36);
 			this.gradientFilledButton_eingabe.StartColor = Konstanten.EingabeButtonStartColor;
 			this.gradientFilledButton_eingabe.EndColor = Konstanten.EingabeButtonEndColor;
 			this.gradientFilledButton_eingabe.Text = Program.Texte.GetString("button_eingabe_str");
 			this.gradientFilledButton_eingabe.Click += new EventHandler(this.gradientFilledButton_eingabe_Click);
 
-			this.gradientFilledButton_senden.Bounds = new Rectangle(715, 340, 240, 60);
+			this.gradientFilledButton_senden.Bounds = new Rectangle(240, 0, 80, 36);
 			this.gradientFilledButton_senden.StartColor = Konstanten.SaveButtonStartColor;
 			this.gradientFilledButton_senden.EndColor = Konstanten.SaveButtonEndColor;
 			this.gradientFilledButton_senden.Text = "OK";
 			this.gradientFilledButton_senden.Click += new EventHandler(this.gradientFilledButton_senden_Click);
 
-			this.ClientSize = new Size(955, 408);
 			this.ControlBox = false;
 			this.FormBorderStyle = FormBorderStyle.FixedSingle;
+			// Bildschirm des Handgeraets: 320x240.
+			this.Width = 320;
+			this.Height = 240;
 			this.Controls.Add(this.comboBox_faktor);
 			this.Controls.Add(this.textBox_wert);
-			this.Controls.Add(this.gradientFilledButton_back);
-			this.Controls.Add(this.gradientFilledButton_eingabe);
-			this.Controls.Add(this.gradientFilledButton_senden);
+			this.Controls.Add(this.panel_main_tasten);
 			this.Name = "KalibrierForm";
 			this.Text = Program.Texte.GetString("setup_frm_button_full_scall_kalibr_str");
 			this.VisibleChanged += new EventHandler(this.KalibrierForm_VisibleChanged);

@@ -17,6 +17,7 @@ namespace Miteza
 
 		private bool region;
 		private ListBox listBox_auswahl;
+		private Panel panel_main_tasten;
 		private GradientFilledButton gradientFilledButton_back;
 		private GradientFilledButton gradientFilledButton_ok;
 
@@ -76,33 +77,42 @@ namespace Miteza
 		private void InitializeComponent()
 		{
 			this.listBox_auswahl = new ListBox();
+			this.panel_main_tasten = new Panel();
 			this.gradientFilledButton_back = new GradientFilledButton();
 			this.gradientFilledButton_ok = new GradientFilledButton();
 			this.SuspendLayout();
 
 			this.listBox_auswahl.Name = "listBox_auswahl";
-			this.listBox_auswahl.Font = new Font("Arial", 14F, FontStyle.Bold);
-			this.listBox_auswahl.Bounds = new Rectangle(20, 10, 915, 320);
+			this.listBox_auswahl.Font = new Font("Arial", 9F, FontStyle.Bold);
+			this.listBox_auswahl.Bounds = new Rectangle(10, 8, 300, 164);
+			this.listBox_auswahl.HorizontalScrollbar = true;
 
-			this.gradientFilledButton_back.Bounds = new Rectangle(0, 340, 240, 60);
+			// Tastenleiste wie in den Formularen des Handgeraets: 320 breit, Tasten 80x36.
+			this.panel_main_tasten.Name = "panel_main_tasten";
+			this.panel_main_tasten.Bounds = new Rectangle(0, 179, 320, 36);
+			this.panel_main_tasten.Controls.Add(this.gradientFilledButton_back);
+			this.panel_main_tasten.Controls.Add(this.gradientFilledButton_ok);
+
+			this.gradientFilledButton_back.Bounds = new Rectangle(0, 0, 80, 36);
 			this.gradientFilledButton_back.StartColor = Konstanten.BackButtonStartColor;
 			this.gradientFilledButton_back.EndColor = Konstanten.BackButtonEndColor;
 			this.gradientFilledButton_back.Text = Program.Texte.GetString("button_back_str");
 			this.gradientFilledButton_back.DialogResult = DialogResult.Cancel;
 
 			this.gradientFilledButton_ok.Name = "gradientFilledButton_ok";
-			this.gradientFilledButton_ok.Bounds = new Rectangle(715, 340, 240, 60);
+			this.gradientFilledButton_ok.Bounds = new Rectangle(240, 0, 80, 36);
 			this.gradientFilledButton_ok.StartColor = Konstanten.OkButtonStartColor;
 			this.gradientFilledButton_ok.EndColor = Konstanten.OkButtonEndColor;
 			this.gradientFilledButton_ok.Text = "OK";
 			this.gradientFilledButton_ok.Click += new EventHandler(this.gradientFilledButton_ok_Click);
 
-			this.ClientSize = new Size(955, 408);
 			this.ControlBox = false;
 			this.FormBorderStyle = FormBorderStyle.FixedSingle;
+			// Bildschirm des Handgeraets: 320x240.
+			this.Width = 320;
+			this.Height = 240;
 			this.Controls.Add(this.listBox_auswahl);
-			this.Controls.Add(this.gradientFilledButton_back);
-			this.Controls.Add(this.gradientFilledButton_ok);
+			this.Controls.Add(this.panel_main_tasten);
 			this.Name = "LanguageRegionForm";
 			this.ResumeLayout(false);
 		}
