@@ -2233,7 +2233,7 @@ namespace Miteza
 			this.label_ger_u_ausg.Font = new System.Drawing.Font("Arial", 8F, System.Drawing.FontStyle.Bold);
 			this.label_ger_u_ausg.Location = new System.Drawing.Point(166, 143);
 			this.label_ger_u_ausg.Name = "label_ger_u_ausg";
-			this.label_ger_u_ausg.Size = new System.Drawing.Size(85, 19);
+			this.label_ger_u_ausg.Size = new System.Drawing.Size(85, 26);
 			this.label_ger_u_ausg.Text = "U-Ausgang";
 			// 
 			// textBox_ger_u_ausg
@@ -2262,16 +2262,16 @@ namespace Miteza
 			// label_ger_leit_quersch
 			// 
 			this.label_ger_leit_quersch.Font = new System.Drawing.Font("Arial", 8F, System.Drawing.FontStyle.Bold);
-			this.label_ger_leit_quersch.Location = new System.Drawing.Point(3, 163);
+			this.label_ger_leit_quersch.Location = new System.Drawing.Point(3, 170);
 			this.label_ger_leit_quersch.Name = "label_ger_leit_quersch";
-			this.label_ger_leit_quersch.Size = new System.Drawing.Size(115, 19);
+			this.label_ger_leit_quersch.Size = new System.Drawing.Size(115, 26);
 			this.label_ger_leit_quersch.Text = "L.-Quersch. (mm²)";
 			// 
 			// textBox_ger_leit_quersch
 			// 
 			this.textBox_ger_leit_quersch.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D;
 			this.textBox_ger_leit_quersch.Font = new System.Drawing.Font("Arial", 8F, System.Drawing.FontStyle.Bold);
-			this.textBox_ger_leit_quersch.Location = new System.Drawing.Point(120, 163);
+			this.textBox_ger_leit_quersch.Location = new System.Drawing.Point(120, 170);
 			this.textBox_ger_leit_quersch.MaxLength = 5;
 			this.textBox_ger_leit_quersch.Name = "textBox_ger_leit_quersch";
 			this.textBox_ger_leit_quersch.Size = new System.Drawing.Size(45, 19);
@@ -2283,16 +2283,16 @@ namespace Miteza
 			// label_ger_anz_leiter
 			// 
 			this.label_ger_anz_leiter.Font = new System.Drawing.Font("Arial", 8F, System.Drawing.FontStyle.Bold);
-			this.label_ger_anz_leiter.Location = new System.Drawing.Point(166, 163);
+			this.label_ger_anz_leiter.Location = new System.Drawing.Point(166, 170);
 			this.label_ger_anz_leiter.Name = "label_ger_anz_leiter";
-			this.label_ger_anz_leiter.Size = new System.Drawing.Size(85, 19);
+			this.label_ger_anz_leiter.Size = new System.Drawing.Size(85, 26);
 			this.label_ger_anz_leiter.Text = "Anzahl Leiter";
 			// 
 			// textBox_ger_anz_leiter
 			// 
 			this.textBox_ger_anz_leiter.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D;
 			this.textBox_ger_anz_leiter.Font = new System.Drawing.Font("Arial", 8F, System.Drawing.FontStyle.Bold);
-			this.textBox_ger_anz_leiter.Location = new System.Drawing.Point(255, 163);
+			this.textBox_ger_anz_leiter.Location = new System.Drawing.Point(255, 170);
 			this.textBox_ger_anz_leiter.MaxLength = 5;
 			this.textBox_ger_anz_leiter.Name = "textBox_ger_anz_leiter";
 			this.textBox_ger_anz_leiter.Size = new System.Drawing.Size(45, 19);
@@ -2379,7 +2379,7 @@ namespace Miteza
 			// 
 			this.textBox_ger_next_pruefung.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D;
 			this.textBox_ger_next_pruefung.Font = new System.Drawing.Font("Arial", 8F, System.Drawing.FontStyle.Bold);
-			this.textBox_ger_next_pruefung.Location = new System.Drawing.Point(120, 205);
+			this.textBox_ger_next_pruefung.Location = new System.Drawing.Point(120, 220);
 			this.textBox_ger_next_pruefung.MaxLength = 20;
 			this.textBox_ger_next_pruefung.Name = "textBox_ger_next_pruefung";
 			this.textBox_ger_next_pruefung.ReadOnly = true;
@@ -2431,15 +2431,15 @@ namespace Miteza
 			// label_ger_next_pruefung
 			// 
 			this.label_ger_next_pruefung.Font = new System.Drawing.Font("Arial", 8F, System.Drawing.FontStyle.Bold);
-			this.label_ger_next_pruefung.Location = new System.Drawing.Point(3, 204);
+			this.label_ger_next_pruefung.Location = new System.Drawing.Point(3, 219);
 			this.label_ger_next_pruefung.Name = "label_ger_next_pruefung";
-			this.label_ger_next_pruefung.Size = new System.Drawing.Size(115, 19);
+			this.label_ger_next_pruefung.Size = new System.Drawing.Size(115, 26);
 			this.label_ger_next_pruefung.Text = "Nächste Prüf.";
 			// 
 			// label_ger_datum
 			// 
 			this.label_ger_datum.Font = new System.Drawing.Font("Arial", 8F, System.Drawing.FontStyle.Bold);
-			this.label_ger_datum.Location = new System.Drawing.Point(3, 184);
+			this.label_ger_datum.Location = new System.Drawing.Point(3, 198);
 			this.label_ger_datum.Name = "label_ger_datum";
 			this.label_ger_datum.Size = new System.Drawing.Size(115, 19);
 			this.label_ger_datum.Text = "Prüfdatum";
@@ -2448,7 +2448,7 @@ namespace Miteza
 			// 
 			this.dateTimePicker_ger.Font = new System.Drawing.Font("Arial", 8F, System.Drawing.FontStyle.Bold);
 			this.dateTimePicker_ger.Format = System.Windows.Forms.DateTimePickerFormat.Short;
-			this.dateTimePicker_ger.Location = new System.Drawing.Point(120, 184);
+			this.dateTimePicker_ger.Location = new System.Drawing.Point(120, 198);
 			this.dateTimePicker_ger.Name = "dateTimePicker_ger";
 			this.dateTimePicker_ger.Size = new System.Drawing.Size(110, 20);
 			this.dateTimePicker_ger.TabIndex = 12;
@@ -2474,7 +2474,7 @@ namespace Miteza
 			// label_ger_bemerkung
 			// 
 			this.label_ger_bemerkung.Font = new System.Drawing.Font("Arial", 8F, System.Drawing.FontStyle.Bold);
-			this.label_ger_bemerkung.Location = new System.Drawing.Point(3, 225);
+			this.label_ger_bemerkung.Location = new System.Drawing.Point(3, 247);
 			this.label_ger_bemerkung.Name = "label_ger_bemerkung";
 			this.label_ger_bemerkung.Size = new System.Drawing.Size(115, 19);
 			this.label_ger_bemerkung.Text = "Bemerkung";
@@ -2485,7 +2485,7 @@ namespace Miteza
 			this.textBox_ger_bemerkung.AcceptsTab = true;
 			this.textBox_ger_bemerkung.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D;
 			this.textBox_ger_bemerkung.Font = new System.Drawing.Font("Arial", 8F, System.Drawing.FontStyle.Bold);
-			this.textBox_ger_bemerkung.Location = new System.Drawing.Point(120, 225);
+			this.textBox_ger_bemerkung.Location = new System.Drawing.Point(120, 247);
 			this.textBox_ger_bemerkung.MaxLength = 500;
 			this.textBox_ger_bemerkung.Multiline = true;
 			this.textBox_ger_bemerkung.Name = "textBox_ger_bemerkung";
