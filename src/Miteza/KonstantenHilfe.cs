@@ -81,7 +81,8 @@ namespace Miteza
 		public const int DRUCKER_ROLLE_WECHSEL = 68;
 		public const int DRUCKER_SPEZIELLE = 69;
 		public const int DRUCKER_BEDIENUNG = 70;
-		public const int NEUANLEGEN = 71;
+		// dasselbe Thema wie NEUEN_PRUEFLING (0x23), unter dem Namen, den die Textauswahl liest
+		public const int NEUANLEGEN = NEUEN_PRUEFLING;
 		public const int NEUAUFNAHME = 72;
 		public const int RPE_EINSTELLUNGEN = 73;
 		public const int RISO_EINSTELLUNGEN = 74;

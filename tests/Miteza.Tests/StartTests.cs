@@ -115,6 +115,17 @@ public class StartTests : IClassFixture<StartTests.Ende>
         Assert.True(bild);
     }
 
+    // Issue 21: help on a new appliance (topic 0x23, as AutoForm's Info on its appliance panel and the help lists open it).
+    [Fact]
+    public void Hilfe_zum_neuen_Geraet()
+    {
+        using (HilfeForm h = new HilfeForm(0x23))
+        {
+            h.Show();
+            Assert.Equal(Program.Texte.GetString("hilfs_frm_str_text_new_ger"), Feld<TextBox>(h, "textBox_hilfe").Text);
+        }
+    }
+
     [Fact]
     public void Akkuwarnung_mit_Countdown()
     {
