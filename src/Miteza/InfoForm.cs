@@ -24,6 +24,7 @@ namespace Miteza
 		private Label label_titel;
 		private TextBox textBox_info;
 		private FlowLayoutPanel panel_optionen;
+		private Panel panel_main_tasten;
 		private CheckBox[] checkBox_opt = new CheckBox[14];
 		private GradientFilledButton gradientFilledButton_back;
 		private GradientFilledButton gradientFilledButton_schlecht;
@@ -210,58 +211,67 @@ namespace Miteza
 			this.label_titel = new Label();
 			this.textBox_info = new TextBox();
 			this.panel_optionen = new FlowLayoutPanel();
+			this.panel_main_tasten = new Panel();
 			this.gradientFilledButton_back = new GradientFilledButton();
 			this.gradientFilledButton_schlecht = new GradientFilledButton();
 			this.gradientFilledButton_ok = new GradientFilledButton();
 			this.SuspendLayout();
 
-			this.label_titel.Font = new Font("Arial", 14F, FontStyle.Bold);
-			this.label_titel.Bounds = new Rectangle(10, 5, 935, 30);
+			// Hand-held-Bildschirm 320 x 240: Inhalt oberhalb y 179, darunter die Tastenleiste.
+			this.label_titel.Font = new Font("Arial", 9F, FontStyle.Bold);
+			this.label_titel.Bounds = new Rectangle(4, 2, 312, 18);
 			this.label_titel.BackColor = Color.Transparent;
 
 			this.textBox_info.Multiline = true;
 			this.textBox_info.ReadOnly = true;
 			this.textBox_info.ScrollBars = ScrollBars.Vertical;
-			this.textBox_info.Font = new Font("Arial", 10F, FontStyle.Regular);
-			this.textBox_info.Bounds = new Rectangle(10, 40, 600, 290);
+			this.textBox_info.Font = new Font("Arial", 8F, FontStyle.Regular);
+			this.textBox_info.Bounds = new Rectangle(4, 22, 148, 154);
 
-			this.panel_optionen.Bounds = new Rectangle(620, 40, 325, 290);
+			// Die 14 Optionen untereinander, erreichbar ueber die Bildlaufleiste.
+			this.panel_optionen.Bounds = new Rectangle(156, 22, 156, 154);
+			this.panel_optionen.AutoScroll = true;
 			this.panel_optionen.BackColor = Color.Transparent;
 			for (int i = 0; i < checkBox_opt.Length; i++)
 			{
 				checkBox_opt[i] = new CheckBox();
 				checkBox_opt[i].Text = opt_namen[i];
-				checkBox_opt[i].Size = new Size(150, 36);
-				checkBox_opt[i].Font = new Font("Arial", 10F, FontStyle.Bold);
+				checkBox_opt[i].Size = new Size(124, 20);
+				checkBox_opt[i].Font = new Font("Arial", 8F, FontStyle.Bold);
 				this.panel_optionen.Controls.Add(checkBox_opt[i]);
 			}
 
-			this.gradientFilledButton_back.Bounds = new Rectangle(0, 340, 240, 60);
+			this.panel_main_tasten.Bounds = new Rectangle(0, 179, 320, 36);
+			this.panel_main_tasten.Font = new Font("Arial", 9F, FontStyle.Bold);
+			this.panel_main_tasten.Controls.Add(this.gradientFilledButton_back);
+			this.panel_main_tasten.Controls.Add(this.gradientFilledButton_schlecht);
+			this.panel_main_tasten.Controls.Add(this.gradientFilledButton_ok);
+
+			this.gradientFilledButton_back.Bounds = new Rectangle(0, 0, 80, 36);
 			this.gradientFilledButton_back.StartColor = Konstanten.BackButtonStartColor;
 			this.gradientFilledButton_back.EndColor = Konstanten.BackButtonEndColor;
 			this.gradientFilledButton_back.Text = Program.Texte.GetString("button_back_str");
 			this.gradientFilledButton_back.Click += new EventHandler(this.gradientFilledButton_back_Click);
 
-			this.gradientFilledButton_schlecht.Bounds = new Rectangle(357, 340, 240, 60);
+			this.gradientFilledButton_schlecht.Bounds = new Rectangle(160, 0, 80, 36);
 			this.gradientFilledButton_schlecht.StartColor = Konstanten.StopButtonStartColor;
 			this.gradientFilledButton_schlecht.EndColor = Konstanten.StopButtonEndColor;
 			this.gradientFilledButton_schlecht.Text = Program.Texte.GetString("auto_frm_str_label_schlecht");
 			this.gradientFilledButton_schlecht.Click += new EventHandler(this.gradientFilledButton_schlecht_Click);
 
-			this.gradientFilledButton_ok.Bounds = new Rectangle(715, 340, 240, 60);
+			this.gradientFilledButton_ok.Bounds = new Rectangle(240, 0, 80, 36);
 			this.gradientFilledButton_ok.StartColor = Konstanten.StartButtonStartColor;
 			this.gradientFilledButton_ok.EndColor = Konstanten.StartButtonEndColor;
 			this.gradientFilledButton_ok.Click += new EventHandler(this.gradientFilledButton_ok_Click);
 
-			this.ClientSize = new Size(955, 408);
+			this.Width = 320;
+			this.Height = 240;
 			this.ControlBox = false;
 			this.FormBorderStyle = FormBorderStyle.FixedSingle;
 			this.Controls.Add(this.label_titel);
 			this.Controls.Add(this.textBox_info);
 			this.Controls.Add(this.panel_optionen);
-			this.Controls.Add(this.gradientFilledButton_back);
-			this.Controls.Add(this.gradientFilledButton_schlecht);
-			this.Controls.Add(this.gradientFilledButton_ok);
+			this.Controls.Add(this.panel_main_tasten);
 			this.Name = "InfoForm";
 			this.VisibleChanged += new EventHandler(this.InfoForm_VisibleChanged);
 			this.Closing += new System.ComponentModel.CancelEventHandler(this.InfoForm_Closing);

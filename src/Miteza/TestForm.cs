@@ -30,6 +30,7 @@ namespace Miteza
 		private Label label_gw;
 		private Label label_mw;
 		private Label label_zeit;
+		private Panel panel_main_tasten;
 		private GradientFilledButton gradientFilledButton_back;
 		private GradientFilledButton gradientFilledButton_start;
 		private GradientFilledButton gradientFilledButton_ok;
@@ -330,57 +331,64 @@ namespace Miteza
 			this.label_gw = new Label();
 			this.label_mw = new Label();
 			this.label_zeit = new Label();
+			this.panel_main_tasten = new Panel();
 			this.gradientFilledButton_back = new GradientFilledButton();
 			this.gradientFilledButton_start = new GradientFilledButton();
 			this.gradientFilledButton_ok = new GradientFilledButton();
 			this.SuspendLayout();
 
-			this.label_titel.Font = new Font("Arial", 14F, FontStyle.Bold);
-			this.label_titel.Bounds = new Rectangle(10, 10, 935, 40);
+			// Hand-held-Bildschirm 320 x 240: Inhalt oberhalb y 179, darunter die Tastenleiste.
+			this.label_titel.Font = new Font("Arial", 9F, FontStyle.Bold);
+			this.label_titel.Bounds = new Rectangle(4, 2, 312, 20);
 			this.label_titel.BackColor = Color.Transparent;
 
-			this.label_gw.Font = new Font("Arial", 14F, FontStyle.Bold);
-			this.label_gw.Bounds = new Rectangle(10, 70, 300, 40);
+			this.label_gw.Font = new Font("Arial", 9F, FontStyle.Bold);
+			this.label_gw.Bounds = new Rectangle(4, 26, 312, 20);
 			this.label_gw.BackColor = Color.Transparent;
 
-			this.label_mw.Font = new Font("Arial", 28F, FontStyle.Bold);
-			this.label_mw.Bounds = new Rectangle(320, 60, 400, 80);
+			this.label_mw.Font = new Font("Arial", 20F, FontStyle.Bold);
+			this.label_mw.Bounds = new Rectangle(30, 56, 260, 60);
 			this.label_mw.TextAlign = ContentAlignment.MiddleCenter;
 			this.label_mw.BackColor = Color.White;
 
-			this.label_zeit.Font = new Font("Arial", 14F, FontStyle.Bold);
-			this.label_zeit.Bounds = new Rectangle(320, 160, 400, 40);
+			this.label_zeit.Font = new Font("Arial", 9F, FontStyle.Bold);
+			this.label_zeit.Bounds = new Rectangle(30, 124, 260, 24);
 			this.label_zeit.TextAlign = ContentAlignment.MiddleCenter;
 			this.label_zeit.BackColor = Color.Transparent;
 
-			this.gradientFilledButton_back.Bounds = new Rectangle(0, 340, 240, 60);
+			this.panel_main_tasten.Bounds = new Rectangle(0, 179, 320, 36);
+			this.panel_main_tasten.Font = new Font("Arial", 9F, FontStyle.Bold);
+			this.panel_main_tasten.Controls.Add(this.gradientFilledButton_back);
+			this.panel_main_tasten.Controls.Add(this.gradientFilledButton_start);
+			this.panel_main_tasten.Controls.Add(this.gradientFilledButton_ok);
+
+			this.gradientFilledButton_back.Bounds = new Rectangle(0, 0, 80, 36);
 			this.gradientFilledButton_back.StartColor = Konstanten.BackButtonStartColor;
 			this.gradientFilledButton_back.EndColor = Konstanten.BackButtonEndColor;
 			this.gradientFilledButton_back.Text = Program.Texte.GetString("button_back_str");
 			this.gradientFilledButton_back.Click += new EventHandler(this.gradientFilledButton_back_Click);
 
-			this.gradientFilledButton_start.Bounds = new Rectangle(357, 340, 240, 60);
+			this.gradientFilledButton_start.Bounds = new Rectangle(160, 0, 80, 36);
 			this.gradientFilledButton_start.StartColor = Konstanten.StartButtonStartColor;
 			this.gradientFilledButton_start.EndColor = Konstanten.StartButtonEndColor;
 			this.gradientFilledButton_start.Text = "Start";
 			this.gradientFilledButton_start.Click += new EventHandler(this.gradientFilledButton_start_Click);
 
-			this.gradientFilledButton_ok.Bounds = new Rectangle(715, 340, 240, 60);
+			this.gradientFilledButton_ok.Bounds = new Rectangle(240, 0, 80, 36);
 			this.gradientFilledButton_ok.StartColor = Konstanten.OkButtonStartColor;
 			this.gradientFilledButton_ok.EndColor = Konstanten.OkButtonEndColor;
 			this.gradientFilledButton_ok.Text = "OK";
 			this.gradientFilledButton_ok.Click += new EventHandler(this.gradientFilledButton_ok_Click);
 
-			this.ClientSize = new Size(955, 408);
+			this.Width = 320;
+			this.Height = 240;
 			this.ControlBox = false;
 			this.FormBorderStyle = FormBorderStyle.FixedSingle;
 			this.Controls.Add(this.label_titel);
 			this.Controls.Add(this.label_gw);
 			this.Controls.Add(this.label_mw);
 			this.Controls.Add(this.label_zeit);
-			this.Controls.Add(this.gradientFilledButton_back);
-			this.Controls.Add(this.gradientFilledButton_start);
-			this.Controls.Add(this.gradientFilledButton_ok);
+			this.Controls.Add(this.panel_main_tasten);
 			this.Name = "TestForm";
 			this.VisibleChanged += new EventHandler(this.TestForm_VisibleChanged);
 			this.Closing += new System.ComponentModel.CancelEventHandler(this.TestForm_Closing);
