@@ -155,21 +155,30 @@ public class PruefablaufTests : IDisposable
         }
     }
 
+    // A new database on the memory card (as Setup makes one) with one customer and its appliances; returns its file.
+    static string Datenbank(string name, string kunde, params GeraeteDat[] geraete)
+    {
+        DatenBank db = MainForm.myMitezaDB;
+        string datei = Path.GetDirectoryName(typeof(DatenBank).Assembly.Location) + "/SDCard/" + name + ".sdf";
+        Directory.CreateDirectory(Path.GetDirectoryName(datei));
+        File.Delete(datei);
+        ComboBox kb = new ComboBox();
+        Bediene(() => Assert.True(db.DBCreateNewDatenbank(name)), null);
+        Bediene(() => Assert.True(db.DBAddNewKundeDB(ref kb, new KundenDat { name = kunde, strasse = "Weg 1", plz = "1", wohnort = "Ort" }, new KundenDat(), 0)), null);
+        db.DBCountKundenRow = 0;
+        foreach (GeraeteDat g in geraete)
+            Bediene(() => Assert.True(db.DBAddNewGeraetDB(kb, name, 0, kunde, g)), null);
+        return datei;
+    }
+
     // Database, customer, department and appliance picked in AutoForm; its sequence (visual check, connection test,
     // protective-conductor resistance, insulation) runs, the result is saved and the next due date set 12 months on.
     [Fact]
     public void Automatische_Pruefung_speichert_Ergebnis_und_naechsten_Termin()
     {
         DatenBank db = MainForm.myMitezaDB;
-        string datei = Path.GetDirectoryName(typeof(DatenBank).Assembly.Location) + "/SDCard/TestAuto.sdf";
-        Directory.CreateDirectory(Path.GetDirectoryName(datei));
-        File.Delete(datei);
-        ComboBox kb = new ComboBox();
-        Bediene(() => Assert.True(db.DBCreateNewDatenbank("TestAuto")), null);
-        Bediene(() => Assert.True(db.DBAddNewKundeDB(ref kb, new KundenDat { name = "Auto", strasse = "Weg 1", plz = "1", wohnort = "Ort" }, new KundenDat(), 0)), null);
-        db.DBCountKundenRow = 0;
-        Bediene(() => Assert.True(db.DBAddNewGeraetDB(kb, "TestAuto", 0, "Auto", new GeraeteDat { ident_nr = "A-1", abteilung = "Lager", pr_ablauf_name = "VDE 0701-0702 SK I", pr_ablauf_index = 1,
-            pr_ablauf = 0x01200017UL, pruefintervall = 12, pr_datum = DateTime.Today.AddYears(-1), next_pruefung = DateTime.Today })), null);
+        string datei = Datenbank("TestAuto", "Auto", new GeraeteDat { ident_nr = "A-1", abteilung = "Lager", pr_ablauf_name = "VDE 0701-0702 SK I", pr_ablauf_index = 1,
+            pr_ablauf = 0x01200017UL, pruefintervall = 12, pr_datum = DateTime.Today.AddYears(-1), next_pruefung = DateTime.Today });
         using (AutoForm a = new AutoForm())
         {
             a.Show();
@@ -182,6 +191,7 @@ public class PruefablaufTests : IDisposable
         Assert.Equal(1L, Convert.ToInt64(db.ExeCuteSQLCE("SELECT COUNT(*) AS n FROM Ergebnisse", "n", null, null, datei)));
         Assert.Equal(DateTime.Today.AddMonths(12), Convert.ToDateTime(db.ExeCuteSQLCE("SELECT Geraete_Datum_Naechste_Pruefung AS d FROM Geraete", "d", null, null, datei)).Date);
     }
+
     // Issue 20: manual tests saved through the appliance selection into the database TestHand, customer Hand with H1
     // (VDE 0701-0702 SK I) and H2 (SK II). Each save picks the first appliance listed; the listed idents are returned.
     static string[] HandSpeichern(MainForm m, string klasse)
@@ -208,19 +218,10 @@ public class PruefablaufTests : IDisposable
 
     static string HandDatenbank()
     {
-        DatenBank db = MainForm.myMitezaDB;
-        string datei = Path.GetDirectoryName(typeof(DatenBank).Assembly.Location) + "/SDCard/TestHand.sdf";
-        Directory.CreateDirectory(Path.GetDirectoryName(datei));
-        File.Delete(datei);
-        ComboBox kb = new ComboBox();
-        Bediene(() => Assert.True(db.DBCreateNewDatenbank("TestHand")), null);
-        Bediene(() => Assert.True(db.DBAddNewKundeDB(ref kb, new KundenDat { name = "Hand", strasse = "Weg 2", plz = "1", wohnort = "Ort" }, new KundenDat(), 0)), null);
-        db.DBCountKundenRow = 0;
         IniConfig.DatenbankKundenName = "Hand";
-        foreach (var (id, index, name, ablauf) in new[] { ("H1", 1UL, "VDE 0701-0702 SK I", 19005591UL), ("H2", 2UL, "VDE 0701-0702 SK II", 21104659UL) })
-            Bediene(() => Assert.True(db.DBAddNewGeraetDB(kb, "TestHand", 0, "Hand", new GeraeteDat { ident_nr = id, abteilung = "Lager", pr_ablauf_name = name,
-                pr_ablauf_index = index, pr_ablauf = ablauf, pruefintervall = 12, pr_datum = DateTime.Today, next_pruefung = DateTime.Today })), null);
-        return datei;
+        return Datenbank("TestHand", "Hand", new (string id, ulong index, string name, ulong ablauf)[] { ("H1", 1UL, "VDE 0701-0702 SK I", 19005591UL), ("H2", 2UL, "VDE 0701-0702 SK II", 21104659UL) }
+            .Select(g => new GeraeteDat { ident_nr = g.id, abteilung = "Lager", pr_ablauf_name = g.name, pr_ablauf_index = g.index, pr_ablauf = g.ablauf,
+                pruefintervall = 12, pr_datum = DateTime.Today, next_pruefung = DateTime.Today }).ToArray());
     }
 
     // The result of a manual test carries the ident of the appliance picked when saving.
