@@ -8,7 +8,9 @@ namespace Miteza
 		//****************************************
 		// Hilfethemen (HilfeForm); die Zahlen, die die Masken direkt übergeben:
 		// 0 allgemein, 4 PC, 7 Scanner, 11 RFID, 16 Drucker, 23 Test, 0x21 Auto,
-		// 0x23 neuer Prüfling, 36 Prüfer, 0x25 Kunde, 75 Kalibrierung
+		// 0x23 neuer Prüfling, 36 Prüfer, 0x25 Kunde, 75 Kalibrierung;
+		// Setup: 46 Auswahl, 48-55 Grenzwert-Seiten, 57 Datenbank, 60 neue Datenbank,
+		// 61 Kunde, 62 Prüfling, 68 System, 69 Systemdaten
 		//****************************************
 		public const int ALLGEMEIN = 0;
 		public const int GERAET_IN_BETRIEB = 1;
@@ -16,7 +18,7 @@ namespace Miteza
 		public const int MESSUNGEN_MANUELL = 3;
 		public const int AUTO = 33;
 		public const int PRUEFABLAUF = 6;
-		public const int SETUP = 8;
+		public const int SETUP = 46;
 		public const int DATENBANK = 9;
 		public const int PC = 4;
 		public const int BARCODE_LESER = 7;
@@ -48,50 +50,50 @@ namespace Miteza
 		public const int PRUEFABLAUF_751_SK1 = 34;
 		public const int PRUEFABLAUF_751_SK2 = 38;
 		public const int GRENZWERTVORGABEN = 39;
-		public const int SYSTEM = 40;
-		public const int DATENBANK_SETUP = 41;
+		public const int SYSTEM = 68;
+		public const int DATENBANK_SETUP = 57;
 		public const int EXPERTEN_EINSTELLUNGEN = 42;
 		public const int SYSTEM_DATE_TIME = 43;
 		public const int SYSTEM_KALIBRIEREN = 75;
 		public const int DATENBANK_INHALT = 44;
 		public const int DATENBANK_NEUANLEGEN = 45;
-		public const int NEUE_DATENBANK = 46;
+		public const int NEUE_DATENBANK = 60;
 		public const int NEUER_KUNDE = 37;
 		public const int DATENBANK_BEARBEITEN = 47;
-		public const int DATENBANK_KUNDE = 48;
-		public const int DATENBANK_PRUEFLING = 49;
-		public const int DATENBANK_EMPFEHLUNGEN = 50;
-		public const int DB_SICHERN = 51;
-		public const int SYSTEM_DAT = 52;
-		public const int DEFAULT_WERTE = 53;
-		public const int SPRACH_SETUP = 54;
-		public const int PASSWORT_SETUP = 55;
+		public const int DATENBANK_KUNDE = 61;
+		public const int DATENBANK_PRUEFLING = 62;
+		public const int DATENBANK_EMPFEHLUNGEN = 8;
+		public const int DB_SICHERN = 40;
+		public const int SYSTEM_DAT = 69;
+		public const int DEFAULT_WERTE = 41;
+		public const int SPRACH_SETUP = 73;
+		public const int PASSWORT_SETUP = 74;
 		public const int GRENZWERTVORGABEN_EXPERTE = 56;
-		public const int PRUEFABLAEUFE_EXPERTE = 57;
+		public const int PRUEFABLAEUFE_EXPERTE = 76;
 		public const int PRUEFLISTE_FIRMA = 58;
 		public const int BOOT_KONTROLLER_EXPERTE = 59;
-		public const int BOOT_CE_EXPERTE = 60;
-		public const int SYSTEM_LOESCHEN = 61;
-		public const int BARCODE_SPEZIELLE = 62;
+		public const int BOOT_CE_EXPERTE = 77;
+		public const int SYSTEM_LOESCHEN = 78;
+		public const int BARCODE_SPEZIELLE = 79;
 		public const int BARCODE_BEDIENUNG = 63;
 		public const int BARCODE_PROGRAMMIERUNG = 64;
 		public const int RFID_SPEZIELLE = 65;
 		public const int RFID_BEDIENUNG = 66;
 		public const int DRUCKER_BATTERIE = 67;
-		public const int DRUCKER_ROLLE_WECHSEL = 68;
-		public const int DRUCKER_SPEZIELLE = 69;
+		public const int DRUCKER_ROLLE_WECHSEL = 80;
+		public const int DRUCKER_SPEZIELLE = 81;
 		public const int DRUCKER_BEDIENUNG = 70;
 		// dasselbe Thema wie NEUEN_PRUEFLING (0x23), unter dem Namen, den die Textauswahl liest
 		public const int NEUANLEGEN = NEUEN_PRUEFLING;
 		public const int NEUAUFNAHME = 72;
-		public const int RPE_EINSTELLUNGEN = 73;
-		public const int RISO_EINSTELLUNGEN = 74;
-		public const int IPE_EINSTELLUNGEN = 76;
-		public const int IABL_EINSTELLUNGEN = 77;
-		public const int IBER_EINSTELLUNGEN = 78;
-		public const int FUNKT_EINSTELLUNGEN = 79;
-		public const int PELV_EINSTELLUNGEN = 80;
-		public const int KABEL_EINSTELLUNGEN = 81;
+		public const int RPE_EINSTELLUNGEN = 48;
+		public const int RISO_EINSTELLUNGEN = 49;
+		public const int IPE_EINSTELLUNGEN = 50;
+		public const int IABL_EINSTELLUNGEN = 51;
+		public const int IBER_EINSTELLUNGEN = 52;
+		public const int FUNKT_EINSTELLUNGEN = 53;
+		public const int PELV_EINSTELLUNGEN = 54;
+		public const int KABEL_EINSTELLUNGEN = 55;
 		public const int COM1 = 82;
 
 		//****************************************

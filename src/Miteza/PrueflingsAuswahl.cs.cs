@@ -2404,6 +2404,7 @@ namespace Miteza
 			this.textBox_ger_pnenn.Size = new System.Drawing.Size(45, 19);
 			this.textBox_ger_pnenn.TabIndex = 7;
 			this.textBox_ger_pnenn.TextChanged += new System.EventHandler(this.textBox_TextChanged);
+			this.textBox_ger_pnenn.TextChanged += new System.EventHandler(this.textBox_ger_pnenn_TextChanged);
 			this.textBox_ger_pnenn.GotFocus += new System.EventHandler(this.textBox_GotFocus);
 			this.textBox_ger_pnenn.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.textBox_num_KeyPress);
 			// 

@@ -247,4 +247,26 @@ public class PruefablaufTests : IDisposable
             Assert.Equal(new[] { "H1" }, HandSpeichern(m, "gradientFilledButton_sk1_Click"));
         }
     }
+
+    // Issue 24: a new appliance made in the selection while saving keeps the nominal power typed for it.
+    [Fact]
+    public void Neues_Geraet_in_der_Auswahl_behaelt_P_Nenn()
+    {
+        string datei = HandDatenbank();
+        using (MainForm m = new MainForm())
+            Bediene(() =>
+            {
+                Rufe(m, "button_vde_701_702_Click");
+                Rufe(m, "gradientFilledButton_sk1_Click");
+                Rufe(m, "button_messwerte_Click");
+            }, w => Rufe(w, "button_save_Click"), p =>
+            {
+                Rufe(p, "button_new_ger_Click");
+                Feld<TextBox>(p, "textBox_ger_ident_nr").Text = "H3";
+                Feld<TextBox>(p, "textBox_ger_pnenn").Text = "800";
+                Rufe(p, "button_save_Click");
+            });
+        MainForm.StopPruefSchleife();
+        Assert.Equal(800f, Convert.ToSingle(MainForm.myMitezaDB.ExeCuteSQLCE("SELECT Geraete_Nennleistung AS p FROM Geraete WHERE Geraete_ID = @id", "p", "@id", "H3", datei)));
+    }
 }
