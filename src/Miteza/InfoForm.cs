@@ -144,6 +144,8 @@ namespace Miteza
 		private void InfoForm_Closing(object sender, System.ComponentModel.CancelEventArgs e)
 		{
 			form_in_aktion = false;
+			// Die Optionen oben lassen: eine gescrollt verlassene Liste stapelt Mono beim naechsten Anzeigen an einer Stelle.
+			panel_optionen.AutoScrollPosition = new Point(0, 0);
 		}
 
 		/// <summary>
