@@ -1550,12 +1550,17 @@ namespace Miteza
 
 		private void textBox_ger_pnenn_TextChanged(object sender, EventArgs e)
 		{
-			// Entering a non-numeric value throws here. Key filtering only limits which characters
-			// are accepted.
-			if(textBox_ger_pnenn.Text != "")
-				MainForm.eingabe_zusatzdat.p_nenn = Convert.ToSingle(textBox_ger_pnenn.Text);
-			else
-				MainForm.eingabe_zusatzdat.p_nenn = 0;
+			try
+			{
+				if(textBox_ger_pnenn.Text != "")
+					MainForm.eingabe_zusatzdat.p_nenn = Convert.ToSingle(textBox_ger_pnenn.Text);
+				else
+					MainForm.eingabe_zusatzdat.p_nenn = 0;
+			}
+			catch
+			{
+				// textBox_TextChanged meldet die ungültige Zahl schon
+			}
 		}
 
 		// Datum für nächste Prüfung neu berechnen

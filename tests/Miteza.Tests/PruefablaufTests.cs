@@ -60,6 +60,7 @@ public class PruefablaufTests : IDisposable
     static void Bediene(Action a, Action<MessWertAnzeige> ergebnis, Action<PrueflingsAuswahl> auswahl = null)
     {
         Tasten.Clear();
+        Exception fehler = null;   // thrown in the selection: closes it and fails the test
         Timer t = new Timer { Interval = 200 };
         t.Tick += (s, e) =>
         {
@@ -74,7 +75,7 @@ public class PruefablaufTests : IDisposable
             else if (d is PrueflingsAuswahl && d.Tag == null)
             {
                 d.Tag = 1;
-                d.BeginInvoke(new MethodInvoker(() => auswahl((PrueflingsAuswahl)d)));
+                d.BeginInvoke(new MethodInvoker(() => { try { auswahl((PrueflingsAuswahl)d); } catch (Exception ex) { fehler = ex; d.Close(); } }));
             }
             else if (d is MessWertAnzeige && d.Tag == null)
             {
@@ -84,6 +85,7 @@ public class PruefablaufTests : IDisposable
         };
         t.Start();
         try { a(); } finally { t.Stop(); }
+        if (fehler != null) throw fehler;
     }
 
     // VDE 0701/0702, class I: visual check, protective-conductor resistance 0.12 Ω (good), current 5 mA past 3.5 mA (fails).
@@ -248,7 +250,7 @@ public class PruefablaufTests : IDisposable
         }
     }
 
-    // Issue 24: a new appliance made in the selection while saving keeps the nominal power typed for it.
+    // Issues 24 and 27: a new appliance made in the selection while saving keeps the nominal power typed for it, also after a mistyped one.
     [Fact]
     public void Neues_Geraet_in_der_Auswahl_behaelt_P_Nenn()
     {
@@ -263,6 +265,7 @@ public class PruefablaufTests : IDisposable
             {
                 Rufe(p, "button_new_ger_Click");
                 Feld<TextBox>(p, "textBox_ger_ident_nr").Text = "H3";
+                Feld<TextBox>(p, "textBox_ger_pnenn").Text = "800,,";
                 Feld<TextBox>(p, "textBox_ger_pnenn").Text = "800";
                 Rufe(p, "button_save_Click");
             });
