@@ -60,8 +60,7 @@ namespace Miteza
 
 		~AkkuForm()
 		{
-			this.imageList.Dispose();
-			this.Dispose();
+			this.Dispose(false);
 		}
 
 		void AkkuForm_Load(object sender, System.EventArgs e)
@@ -127,6 +126,10 @@ namespace Miteza
 			if(disposing && components != null)
 			{
 				components.Dispose();
+			}
+			if(disposing)
+			{
+				this.imageList.Dispose();
 			}
 			base.Dispose(disposing);
 		}
