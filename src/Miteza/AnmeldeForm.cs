@@ -276,7 +276,7 @@ namespace Miteza
 
         ~AnmeldeForm()
         {
-            Dispose();
+            Dispose(false);
         }
         #endregion
 
