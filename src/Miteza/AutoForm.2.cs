@@ -50,10 +50,13 @@ namespace Miteza
                             {
                                 this.comboBox_ident_nr.Items.Remove(akt_ident_nr);
                                 // The handler is detached while the index is reset to 0, so that
-                                // resetting it does not load device data for entry 0. This assumes
-                                // at least one entry remains, or the assignment throws.
+                                // resetting it does not load device data for entry 0. The index is
+                                // only reset when at least one entry remains.
                                 this.comboBox_ident_nr.SelectedIndexChanged -= new EventHandler(this.comboBox_ident_nr_SelectedIndexChanged);
-                                this.comboBox_ident_nr.SelectedIndex = 0;
+                                if (this.comboBox_ident_nr.Items.Count > 0)
+                                {
+                                    this.comboBox_ident_nr.SelectedIndex = 0;
+                                }
                                 // The handler is always reattached, so later user selections are
                                 // handled again.
                                 this.comboBox_ident_nr.SelectedIndexChanged += new EventHandler(this.comboBox_ident_nr_SelectedIndexChanged);
@@ -90,7 +93,10 @@ namespace Miteza
                         {
                             this.comboBox_ident_nr.Items.Remove(akt_ident_nr);
                             this.comboBox_ident_nr.SelectedIndexChanged -= new EventHandler(this.comboBox_ident_nr_SelectedIndexChanged);
-                            this.comboBox_ident_nr.SelectedIndex = 0;
+                            if (this.comboBox_ident_nr.Items.Count > 0)
+                            {
+                                this.comboBox_ident_nr.SelectedIndex = 0;
+                            }
                             this.comboBox_ident_nr.SelectedIndexChanged += new EventHandler(this.comboBox_ident_nr_SelectedIndexChanged);
                         }
                     }
@@ -113,7 +119,10 @@ namespace Miteza
                             {
                                 this.comboBox_ident_nr.Items.Remove(akt_ident_nr);
                                 this.comboBox_ident_nr.SelectedIndexChanged -= new EventHandler(this.comboBox_ident_nr_SelectedIndexChanged);
-                                this.comboBox_ident_nr.SelectedIndex = 0;
+                                if (this.comboBox_ident_nr.Items.Count > 0)
+                                {
+                                    this.comboBox_ident_nr.SelectedIndex = 0;
+                                }
                                 this.comboBox_ident_nr.SelectedIndexChanged += new EventHandler(this.comboBox_ident_nr_SelectedIndexChanged);
                             }
                         }
