@@ -658,6 +658,7 @@ namespace Miteza
                 MainForm.InfoFrm.SetIDiff(false);
                 MainForm.InfoFrm.SetIDir(false);
                 MainForm.InfoFrm.SetIErs(false);
+                MainForm.InfoFrm.SetIZange(false);
                 if ((pr_ablauf & 0x10000UL) == 0x10000UL)
                 {
                     MainForm.InfoFrm.SetIZange(true);
@@ -861,9 +862,8 @@ namespace Miteza
             {
                 Application.DoEvents();
                 MainForm.WaitCursorOn();
-                // This lookup uses DBGetKundenRowsByName, not the indexed lookup at
-                // DBCountKundenRow.
-                i_row = MainForm.myMitezaDB.DBGetKundenRowsByName(comboBox_kunde.Text);
+                // This lookup uses the indexed lookup at DBCountKundenRow.
+                i_row = MainForm.myMitezaDB.DBGetKundenRowsIndexByName(MainForm.myMitezaDB.DBCountKundenRow, comboBox_kunde.Text);
                 comboBox_ident_nr.SelectedIndexChanged -= new EventHandler(comboBox_ident_nr_SelectedIndexChanged);
                 if (IniConfig.SystemAlleAnzeigen == true)
                 {
