@@ -74,8 +74,10 @@ namespace Miteza
                     }
                 }
             }
-            catch (Exception)
+            catch (Exception ex)
             {
+                MainForm.WaitCursorClr();
+                MainForm.myMessageBox.Show(ex.Message, Program.Texte.GetString("msg_str_caption_3"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1);
             }
         }
 
@@ -118,12 +120,12 @@ namespace Miteza
                 {
                     mygeraeteDat.p_nenn = 0f;
                 }
-                // These three fields are converted with no empty check, unlike p_nenn and u_ausg,
-                // so an empty or non-numeric text here throws. Inside SaveGerDaten the exception
-                // skips WaitCursorClr, and button_save_Click then swallows it.
-                mygeraeteDat.leit_laenge = Convert.ToSingle(this.textBox_ger_leit_laenge.Text);
-                mygeraeteDat.anz_leiter = Convert.ToSingle(this.textBox_ger_anz_leiter.Text);
-                mygeraeteDat.leit_quersch = Convert.ToSingle(this.textBox_ger_leit_quersch.Text);
+                // Like p_nenn and u_ausg, an empty field here is read as 0, and a non-numeric text
+                // throws. Inside SaveGerDaten the exception skips WaitCursorClr, and
+                // button_save_Click then clears the cursor and shows the error.
+                mygeraeteDat.leit_laenge = (this.textBox_ger_leit_laenge.Text != "") ? Convert.ToSingle(this.textBox_ger_leit_laenge.Text) : 0f;
+                mygeraeteDat.anz_leiter = (this.textBox_ger_anz_leiter.Text != "") ? Convert.ToSingle(this.textBox_ger_anz_leiter.Text) : 0f;
+                mygeraeteDat.leit_quersch = (this.textBox_ger_leit_quersch.Text != "") ? Convert.ToSingle(this.textBox_ger_leit_quersch.Text) : 0f;
                 if (this.textBox_ger_u_ausg.Text != "")
                 {
                     mygeraeteDat.u_ausg = Convert.ToSingle(this.textBox_ger_u_ausg.Text);
@@ -359,7 +361,10 @@ namespace Miteza
                         // its first entry without running comboBox_ident_nr_SelectedIndexChanged
                         // for it. SelectedIndex 0 needs at least one entry left in the list.
                         this.comboBox_ident_nr.SelectedIndexChanged -= new EventHandler(this.comboBox_ident_nr_SelectedIndexChanged);
-                        this.comboBox_ident_nr.SelectedIndex = 0;
+                        if (this.comboBox_ident_nr.Items.Count > 0)
+                        {
+                            this.comboBox_ident_nr.SelectedIndex = 0;
+                        }
                         this.comboBox_ident_nr.SelectedIndexChanged += new EventHandler(this.comboBox_ident_nr_SelectedIndexChanged);
                     }
                 }
