@@ -86,9 +86,15 @@ namespace Miteza
 
             if (textBox_ger_pnenn.Text != "")
             {
-                // Convert.ToSingle throws on text that is not a number, and there is no catch
-                // here. Empty text sets p_nenn to 0.
-                MainForm.eingabe_zusatzdat.p_nenn = Convert.ToSingle(textBox_ger_pnenn.Text);
+                // Convert.ToSingle throws on text that is not a number; p_nenn then keeps its
+                // previous value. Empty text sets p_nenn to 0.
+                try
+                {
+                    MainForm.eingabe_zusatzdat.p_nenn = Convert.ToSingle(textBox_ger_pnenn.Text);
+                }
+                catch
+                {
+                }
             }
             else
             {
