@@ -291,7 +291,7 @@ namespace Miteza
 
         ~AutoForm()
         {
-            base.Dispose();
+            base.Dispose(false);
         }
 
         private void AutoForm_Load(object sender, EventArgs e)
