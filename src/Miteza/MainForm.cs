@@ -2479,7 +2479,7 @@ namespace Miteza
               low_batt_timer = tempDT.AddMinutes(30);
 
               DateTime tempDT1 = DateTime.Now;
-              akku_delayTime = tempDT1.Ticks + Convert.ToInt64(30*1000);
+              akku_delayTime = tempDT1.Ticks + Convert.ToInt64(30*1000) * TimeSpan.TicksPerMillisecond;
 
               AkkuFrm.Text = Program.Texte.GetString("akku_msg_3");
               AkkuFrm.label_msg.Text = Program.Texte.GetString("akku_msg_5");

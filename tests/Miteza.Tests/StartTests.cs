@@ -142,6 +142,9 @@ public class StartTests : IClassFixture<StartTests.Ende>
             MainForm.Akku_Check(true);
             Assert.Equal(Program.Texte.GetString("akku_msg_3"), MainForm.AkkuFrm.Text);
             Assert.StartsWith("00:29:", MainForm.AkkuFrm.label_zeit.Text);
+            // The second stage waits 30 s after the first.
+            MainForm.Akku_Check(true);
+            Assert.Equal(Program.Texte.GetString("akku_msg_3"), MainForm.AkkuFrm.Text);
         }
         finally
         {
