@@ -486,8 +486,10 @@ namespace Miteza
 					comboBox_ident_nr.Focus();
 				}
 			}
-			catch(Exception)
+			catch(Exception ex)
 			{
+				MainForm.myMessageBox.Show(ex.Message, Program.Texte.GetString("msg_str_caption_3"),
+					MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1);
 			}
 			finally
 			{
@@ -517,8 +519,9 @@ namespace Miteza
 						comboBox_ident_nr.Items.Remove(akt_ident_nr);
 						comboBox_ident_nr.SelectedIndexChanged -= new EventHandler(comboBox_ident_nr_SelectedIndexChanged);
 						// Index 0 is set with the handler detached, so the device panel does not
-						// reopen right away.
-						comboBox_ident_nr.SelectedIndex = 0;
+						// reopen right away; an emptied list keeps no selection.
+						if(comboBox_ident_nr.Items.Count > 0)
+							comboBox_ident_nr.SelectedIndex = 0;
 						comboBox_ident_nr.SelectedIndexChanged += new EventHandler(comboBox_ident_nr_SelectedIndexChanged);
 					}
 				}
@@ -747,9 +750,10 @@ namespace Miteza
 				Application.DoEvents();
 				MainForm.WaitCursorOn();
 
-				// Uses the first customer row for this name, not DBCountKundenRow. This may differ
-				// from the customer selected among several with the same name.
-				myDataRow = MainForm.myMitezaDB.DBGetKundenRowsByName(comboBox_kunde.Text);
+				// Uses the customer row at DBCountKundenRow, i.e. the customer selected among
+				// several with the same name.
+				myDataRow = MainForm.myMitezaDB.DBGetKundenRowsIndexByName(MainForm.myMitezaDB.DBCountKundenRow,
+					comboBox_kunde.Text);
 
 				comboBox_ident_nr.SelectedIndexChanged -= new EventHandler(comboBox_ident_nr_SelectedIndexChanged);
 				MainForm.myMitezaDB.DBSetComboBoxIdentNr(ref comboBox_ident_nr, comboBox_datenbank.Text,
@@ -1263,12 +1267,12 @@ namespace Miteza
 						{
 							// The user declined to create the device, so the temporarily added
 							// ident is removed again. The selection is reset to index 0 with the
-							// handler detached, which throws if the list is now empty; the catch
-							// then cancels the dialog anyway.
+							// handler detached, unless the list is now empty.
 							if(comboBox_ident_nr.Items.Contains(ident_nr))
 								comboBox_ident_nr.Items.Remove(ident_nr);
 							comboBox_ident_nr.SelectedIndexChanged -= new EventHandler(comboBox_ident_nr_SelectedIndexChanged);
-							comboBox_ident_nr.SelectedIndex = 0;
+							if(comboBox_ident_nr.Items.Count > 0)
+								comboBox_ident_nr.SelectedIndex = 0;
 							comboBox_ident_nr.SelectedIndexChanged += new EventHandler(comboBox_ident_nr_SelectedIndexChanged);
 
 							form_in_aktion = false;
@@ -1330,12 +1334,11 @@ namespace Miteza
 					mygeraeteDat.p_nenn = Convert.ToSingle(textBox_ger_pnenn.Text);
 				else
 					mygeraeteDat.p_nenn = 0;
-				// Unlike the optional fields, these three are converted without an empty check, so
-				// an empty field throws. button_save_Click catches the exception and leaves the
-				// form open.
-				mygeraeteDat.leit_laenge = Convert.ToSingle(textBox_ger_leit_laenge.Text);
-				mygeraeteDat.anz_leiter = Convert.ToSingle(textBox_ger_anz_leiter.Text);
-				mygeraeteDat.leit_quersch = Convert.ToSingle(textBox_ger_leit_quersch.Text);
+				// Like the optional fields, an empty field here is read as 0; a non-numeric text
+				// throws, and button_save_Click shows the error and leaves the form open.
+				mygeraeteDat.leit_laenge = (textBox_ger_leit_laenge.Text != "") ? Convert.ToSingle(textBox_ger_leit_laenge.Text) : 0;
+				mygeraeteDat.anz_leiter = (textBox_ger_anz_leiter.Text != "") ? Convert.ToSingle(textBox_ger_anz_leiter.Text) : 0;
+				mygeraeteDat.leit_quersch = (textBox_ger_leit_quersch.Text != "") ? Convert.ToSingle(textBox_ger_leit_quersch.Text) : 0;
 				if(textBox_ger_u_ausg.Text != "")
 					mygeraeteDat.u_ausg = Convert.ToSingle(textBox_ger_u_ausg.Text);
 				else
@@ -1355,6 +1358,7 @@ namespace Miteza
 				if(MainForm.myMitezaDB.DBAddNewGeraetDB(comboBox_ident_nr, comboBox_datenbank.Text,
 					MainForm.myMitezaDB.DBCountKundenRow, comboBox_kunde.Text, mygeraeteDat) == true)
 				{
+					myResult = DialogResult.OK;
 					DataRow myDataRow = null;
 					myDataRow = MainForm.myMitezaDB.DBGetKundenRowsIndexByName(MainForm.myMitezaDB.DBCountKundenRow,
 						comboBox_kunde.Text);
@@ -1388,9 +1392,9 @@ namespace Miteza
 						// RFID write state changes.
 						MainForm.myRfid.SetReadWriteKennung(13, false);
 						MainForm.myRfid.WaitReadWriteChange(13, true);
+						myResult = DialogResult.OK;
 					}
 				}
-				myResult = DialogResult.OK;
 				MainForm.WaitCursorClr();
 			}
 			else

@@ -267,7 +267,9 @@ public class PruefablaufTests : IDisposable
                 Feld<TextBox>(p, "textBox_ger_ident_nr").Text = "H3";
                 Feld<TextBox>(p, "textBox_ger_pnenn").Text = "800,,";
                 Feld<TextBox>(p, "textBox_ger_pnenn").Text = "800";
+                Feld<TextBox>(p, "textBox_ger_leit_laenge").Text = "";   // an empty cable length is stored as 0
                 Rufe(p, "button_save_Click");
+                Assert.Equal(DialogResult.OK, p.DialogResult);
             });
         MainForm.StopPruefSchleife();
         Assert.Equal(800f, Convert.ToSingle(MainForm.myMitezaDB.ExeCuteSQLCE("SELECT Geraete_Nennleistung AS p FROM Geraete WHERE Geraete_ID = @id", "p", "@id", "H3", datei)));
