@@ -122,6 +122,7 @@ namespace Miteza
                             else
                             {
                                 MainForm.myRFIDPort.CloseRFIDPort();
+                                rfid_ready_count = 0;
                             }
                         }
                         else
@@ -643,9 +644,7 @@ namespace Miteza
                 if (CeckError() == 0 && MainForm.myRFIDPort.EmpfMessage.Substring(0, 5) != "m0100")
                 {
                     MainForm.myRfid.myRfidDat.uid = MainForm.myRFIDPort.EmpfMessage.Substring(5, 16);
-                    // Convert.ToByte without a base parses decimal, so a non-decimal pair throws
-                    // to the caller.
-                    MainForm.myRfid.myRfidDat.trp_type = System.Convert.ToByte(MainForm.myRFIDPort.EmpfMessage.Substring(7, 2));
+                    MainForm.myRfid.myRfidDat.trp_type = System.Convert.ToByte(MainForm.myRFIDPort.EmpfMessage.Substring(7, 2), 16);
                     return MainForm.myRFIDPort.EmpfMessage.Substring(5, 16);
                 }
                 return string.Empty;
@@ -670,9 +669,9 @@ namespace Miteza
             {
                 if (CeckError() == 0 && MainForm.myRFIDPort.EmpfMessage.Substring(0, 7) == referenz)
                 {
-                    // Takes the payload length from reply characters 1–2 as hex and subtracts the
-                    // 7-character header.
-                    int laenge = System.Convert.ToInt32(MainForm.myRFIDPort.EmpfMessage.Substring(1, 2), 16) - 7; 
+                    // Takes the byte count from reply characters 5–6 as hex; each byte is two hex
+                    // characters after the 7-character header.
+                    int laenge = System.Convert.ToInt32(MainForm.myRFIDPort.EmpfMessage.Substring(5, 2), 16) * 2; 
                     return MainForm.myRFIDPort.EmpfMessage.Substring(7, laenge);
                 }
                 return string.Empty;
