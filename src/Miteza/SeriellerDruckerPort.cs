@@ -92,7 +92,7 @@ namespace Miteza
         {
             try
             {
-                int len = SerDruckerPort.BytesToRead;
+                int len = Math.Min(SerDruckerPort.BytesToRead, mySerDatDruckerPort.r_buf.Length);
                 for(int i = 0; i < len; i++)
                 {
                     mySerDatDruckerPort.r_buf[i] = (byte)SerDruckerPort.ReadByte();
@@ -112,7 +112,7 @@ namespace Miteza
                     mySerDatDruckerPort.t_ready = true;
                 }
             }
-            catch (System.TimeoutException)
+            catch (System.Exception)
             {
             }
         }
@@ -230,7 +230,8 @@ namespace Miteza
             }
             catch (System.Exception)
             {
-                SerDruckerPort.Close();
+                if (SerDruckerPort != null)
+                    SerDruckerPort.Close();
             }
         }
         public void ClearDruckerPort()
