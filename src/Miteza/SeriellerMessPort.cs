@@ -313,8 +313,9 @@ namespace Miteza
     }
     else
     {
-     // In flash mode there is no resend. The port is just reset, and r_timeout stays false.
+     // In flash mode there is no resend. The port is just reset, and r_timeout is raised.
      InitMessPort();
+     mySerDatMessPort.r_timeout = true;
     }
    }
    catch (Exception)
