@@ -86,8 +86,8 @@ namespace Miteza
         {
             try
             {
-                // ReadLine blocks until the port's newline arrives; only a timeout is caught, any
-                // other exception leaves the handler.
+                // ReadLine blocks until the port's newline arrives; a timeout or any other
+                // exception is caught and the line is dropped.
                 string PackMsg = SerPcPort.ReadLine();
                 // Removes one framing character at each end, so "<123>" becomes "123"; a line
                 // shorter than two characters throws.
@@ -114,7 +114,7 @@ namespace Miteza
                     mySetupForm.Invoke(d, new object[] { PackMsg });
                 }
             }
-            catch (System.TimeoutException)
+            catch (System.Exception)
             {
             }
         }
