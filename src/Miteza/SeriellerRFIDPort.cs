@@ -204,7 +204,7 @@ namespace Miteza
                                 {
                                     case "m":
                                         mySerDatRFIDPort.uid = massage.Substring(5, 16);
-                                        mySerDatRFIDPort.trp_type = Convert.ToByte(massage.Substring(7, 2));
+                                        mySerDatRFIDPort.trp_type = Convert.ToByte(massage.Substring(7, 2), 16);
                                         break;
 
                                     default:
@@ -231,7 +231,7 @@ namespace Miteza
                                     try
                                     {
                                         mySerDatRFIDPort.uid = massage.Substring(8, 16);
-                                        mySerDatRFIDPort.trp_type = Convert.ToByte(massage.Substring(10, 2));
+                                        mySerDatRFIDPort.trp_type = Convert.ToByte(massage.Substring(10, 2), 16);
                                         mySerDatRFIDPort.empf_message = massage.Substring(7, mySerDatRFIDPort.data_len);
                                     }
                                     catch (System.Exception)
@@ -287,7 +287,7 @@ namespace Miteza
                                         {
                                             mySerDatRFIDPort.empf_message = massage.Substring(0, 16);    // TRP_ID ohne "0x"
                                             mySerDatRFIDPort.uid = massage.Substring(0, 16);
-                                            mySerDatRFIDPort.trp_type = Convert.ToByte(massage.Substring(2, 2));
+                                            mySerDatRFIDPort.trp_type = Convert.ToByte(massage.Substring(2, 2), 16);
 
                                             // Only passive reads restart the RFID timer.
                                             MainForm.myRfid.StartRfidTimer();
