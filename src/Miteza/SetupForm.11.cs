@@ -227,10 +227,11 @@ namespace Miteza
                         {
                             comboBox_ident_nr.Items.Remove(ident_nr);
                             // The handler is detached so that falling back to index 0 does not
-                            // load that entry. Index 0 assumes the list still holds at least one
-                            // item after the removal.
+                            // load that entry. Index 0 is set only if the list still holds at least
+                            // one item after the removal.
                             comboBox_ident_nr.SelectedIndexChanged -= new System.EventHandler(comboBox_ident_nr_SelectedIndexChanged);
-                            comboBox_ident_nr.SelectedIndex = 0;
+                            if (comboBox_ident_nr.Items.Count > 0)
+                                comboBox_ident_nr.SelectedIndex = 0;
                             comboBox_ident_nr.SelectedIndexChanged += new System.EventHandler(comboBox_ident_nr_SelectedIndexChanged);
                         }
                     }
@@ -491,7 +492,14 @@ namespace Miteza
         {
             if (textBox_ger_pnenn.Text != "")
             {
-                MainForm.eingabe_zusatzdat.p_nenn = (float)Convert.ToSingle(textBox_ger_pnenn.Text);
+                try
+                {
+                    MainForm.eingabe_zusatzdat.p_nenn = (float)Convert.ToSingle(textBox_ger_pnenn.Text);
+                }
+                catch (FormatException)
+                {
+                    MainForm.eingabe_zusatzdat.p_nenn = 0;
+                }
             }
             else
             {
