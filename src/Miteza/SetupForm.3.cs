@@ -253,7 +253,7 @@ namespace Miteza
 		}
 		~SetupForm()
 		{
-			Dispose();
+			Dispose(false);
 		}
 
 	}
