@@ -234,8 +234,8 @@ namespace Miteza
                         GeraeteDat geraeteDat = new GeraeteDat();
                         if (this.textBox_ger_ident_nr.Text != "" && char.IsLetterOrDigit(this.textBox_ger_ident_nr.Text, 0))
                         {
-                            // A conversion failure stops the filling part-way; the fields not yet
-                            // set keep their GeraeteDat defaults, and the save below still runs.
+                            // A conversion failure stops the filling part-way; it is reported and
+                            // the save below does not run.
                             try
                             {
                                 geraeteDat.ident_nr = this.textBox_ger_ident_nr.Text;
@@ -282,8 +282,10 @@ namespace Miteza
                                 // tab pages were saved.
                                 geraeteDat.pr_optionen = MainForm.eingabe_zusatzdat.zusatz_pruef;
                             }
-                            catch (Exception)
+                            catch (Exception ex)
                             {
+                                MainForm.myMessageBox.Show(ex.Message, Program.Texte.GetString("msg_str_caption_3"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1);
+                                return;
                             }
                             // The remembered entry defaults and the change flags are set only when
                             // the ident number or the department is not yet listed; a failed add
