@@ -203,7 +203,8 @@ namespace Miteza
                       // swallowed by the empty catch.
                       comboBox_ident_nr.SelectedIndexChanged-= 
                                               new System.EventHandler(comboBox_ident_nr_SelectedIndexChanged);
-                      comboBox_ident_nr.SelectedIndex = 0;
+                      if(comboBox_ident_nr.Items.Count>0)
+                         comboBox_ident_nr.SelectedIndex = 0;
                       comboBox_ident_nr.SelectedIndexChanged+= 
                                               new System.EventHandler(comboBox_ident_nr_SelectedIndexChanged);
                      }     
@@ -237,7 +238,8 @@ namespace Miteza
                     comboBox_ident_nr.Items.Remove(akt_ident_nr);
                       comboBox_ident_nr.SelectedIndexChanged-= 
                                          new System.EventHandler(comboBox_ident_nr_SelectedIndexChanged);
-                    comboBox_ident_nr.SelectedIndex = 0;
+                    if(comboBox_ident_nr.Items.Count>0)
+                       comboBox_ident_nr.SelectedIndex = 0;
                       comboBox_ident_nr.SelectedIndexChanged+= 
                                               new System.EventHandler(comboBox_ident_nr_SelectedIndexChanged);
                    }     
@@ -258,7 +260,8 @@ namespace Miteza
                     comboBox_ident_nr.Items.Remove(akt_ident_nr);
                       comboBox_ident_nr.SelectedIndexChanged-= 
                                          new System.EventHandler(comboBox_ident_nr_SelectedIndexChanged);
-                    comboBox_ident_nr.SelectedIndex = 0;
+                    if(comboBox_ident_nr.Items.Count>0)
+                       comboBox_ident_nr.SelectedIndex = 0;
                       comboBox_ident_nr.SelectedIndexChanged+= 
                                               new System.EventHandler(comboBox_ident_nr_SelectedIndexChanged);
                   }     
