@@ -301,9 +301,10 @@ namespace Miteza
                     }
                 }
             }
-            catch (Exception)
+            catch (Exception ex)
             {
-
+                if (write)
+                    MainForm.myMessageBox.Show(ex.Message, Program.Texte.GetString("msg_str_caption_2"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1);
             }
         }
 
@@ -429,13 +430,10 @@ namespace Miteza
                     MainForm.myMessPort.ReadDaten(false, (byte)1, 0);
 
                     Thread.Sleep(250);      // 250ms
-                    // The bar also ends the wait. With 60 steps at 250 ms plus the read time, the
-                    // loop stops after about 15 seconds, even without the flag and before the 30
-                    // second limit.
-                    if (progressBar_kalibr.Value >= progressBar_kalibr.Maximum)
-                        break;
-
-                    progressBar_kalibr.Value++;
+                    // With 60 steps at 250 ms plus the read time, the bar is full after about 15
+                    // seconds and then stays full while the wait may go on to the 30 second limit.
+                    if (progressBar_kalibr.Value < progressBar_kalibr.Maximum)
+                        progressBar_kalibr.Value++;
 
                 }
                 MainForm.StartWatchDog();
