@@ -111,7 +111,7 @@ namespace Miteza
           // Datei schließen
           reader.Close();
         }
-        catch (Exception ex) { }
+        catch (Exception ex) { throw; }
       }
 
       // A missing or empty file splits into one empty element, so line 1 exists and can be
