@@ -122,7 +122,7 @@ public class TransparentLabel : System.Windows.Forms.Control
                     if (ii == Text.Length - 1) { Ending = Convert.ToInt16(ii + 1); }
                     // A dash is kept at the end of the wrapped line. A space is dropped, and Start
                     // skips past it.
-                    if ((DashChar & OkToBreak) != false)
+                    if ((DashChar & OkToBreak) != false && Ending < Text.Length)
                     {
                         StrDisp = Text.Substring(Start, Ending - Start + 1);
                     }
@@ -157,7 +157,7 @@ public class TransparentLabel : System.Windows.Forms.Control
         }
         fmt.Dispose();
 
-        LabelG.Dispose();
+        BrushB.Dispose();
     }
 
 }
