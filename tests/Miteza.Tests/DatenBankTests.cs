@@ -7,7 +7,7 @@ using System.Windows.Forms;
 using Miteza;
 using Xunit;
 
-// Issue 10: Miteza's database, through MainForm.myMitezaDB as the forms call it.
+// Miteza's database, through MainForm.myMitezaDB as the forms call it.
 public class DatenBankTests
 {
     static readonly DatenBank db = MainForm.myMitezaDB;

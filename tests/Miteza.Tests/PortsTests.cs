@@ -10,7 +10,7 @@ using Xunit;
 // The port classes share MainForm's static devices, so no two tests may run at once.
 [assembly: CollectionBehavior(DisableTestParallelization = true)]
 
-// Issue 9: Miteza's port classes against the device stand-ins (stubs/Devices), started in this process.
+// Miteza's port classes against the device stand-ins (stubs/Devices), started in this process.
 public class PortsTests
 {
     static readonly string Pruefling = Path.GetTempFileName(), Druck = Path.GetTempFileName();

@@ -8,7 +8,7 @@ using System.Windows.Forms;
 using Miteza;
 using Xunit;
 
-// Issue 11: the manual and the automatic test as a user runs them, against the measuring-unit stand-in (COM3 on port 50403).
+// The manual and the automatic test as a user runs them, against the measuring-unit stand-in (COM3 on port 50403).
 public class PruefablaufTests : IDisposable
 {
     static readonly string Pruefling = Path.GetTempFileName();
@@ -114,7 +114,7 @@ public class PruefablaufTests : IDisposable
         }
     }
 
-    // Issue 17: VDE 0701/0702, class II: insulation 2 (1.5 MΩ) fails against the class II limit 2.0 MΩ, titled for class II.
+    // VDE 0701/0702, class II: insulation 2 (1.5 MΩ) fails against the class II limit 2.0 MΩ, titled for class II.
     [Fact]
     public void Schutzklasse_II_waehlt_Grenzwert_und_Titel()
     {
@@ -134,7 +134,7 @@ public class PruefablaufTests : IDisposable
         }
     }
 
-    // Issue 16: the results screen, shown again on the same instance, shows the second of two manual tests: a class I
+    // The results screen, shown again on the same instance, shows the second of two manual tests: a class I
     // test of the protective-conductor resistance (0.12 Ω, good), then one of the protective-conductor current (5 mA, bad).
     [Fact]
     public void Ergebnisanzeige_zeigt_die_zweite_Pruefung()
@@ -194,7 +194,7 @@ public class PruefablaufTests : IDisposable
         Assert.Equal(DateTime.Today.AddMonths(12), Convert.ToDateTime(db.ExeCuteSQLCE("SELECT Geraete_Datum_Naechste_Pruefung AS d FROM Geraete", "d", null, null, datei)).Date);
     }
 
-    // Issue 20: manual tests saved through the appliance selection into the database TestHand, customer Hand with H1
+    // Manual tests saved through the appliance selection into the database TestHand, customer Hand with H1
     // (VDE 0701-0702 SK I) and H2 (SK II). Each save picks the first appliance listed; the listed idents are returned.
     static string[] HandSpeichern(MainForm m, string klasse)
     {
@@ -250,7 +250,7 @@ public class PruefablaufTests : IDisposable
         }
     }
 
-    // Issues 24 and 27: a new appliance made in the selection while saving keeps the nominal power typed for it, also after a mistyped one.
+    // A new appliance made in the selection while saving keeps the nominal power typed for it, also after a mistyped one.
     [Fact]
     public void Neues_Geraet_in_der_Auswahl_behaelt_P_Nenn()
     {

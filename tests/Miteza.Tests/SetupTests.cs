@@ -6,7 +6,7 @@ using System.Windows.Forms;
 using Miteza;
 using Xunit;
 
-// Issue 11: the jobs of SetupForm, run through its own handlers against the measuring-unit stand-in (COM3 on port 50303).
+// The jobs of SetupForm, run through its own handlers against the measuring-unit stand-in (COM3 on port 50303).
 public class SetupTests : IDisposable
 {
     SetupForm f;
@@ -137,7 +137,7 @@ public class SetupTests : IDisposable
             Rufe(f, "button_save_Click");
             Assert.Equal(9600, IniConfig.BaudrateScanerPort);
 
-            // Issue 14: each port's screen shows its own settings, not the scanner's.
+            // Each port's screen shows its own settings, not the scanner's.
             Rufe(f, "button_pc_einst_Click");
             Feld<ComboBox>(f, "comboBox_baudrate").SelectedItem = "38400";
             Rufe(f, "button_save_Click");

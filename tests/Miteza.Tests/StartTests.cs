@@ -7,7 +7,7 @@ using System.Windows.Forms;
 using Miteza;
 using Xunit;
 
-// Issue 8: the start of Miteza and the hand-held's platform, driven through MainForm as a user would.
+// The start of Miteza and the hand-held's platform, driven through MainForm as a user would.
 public class StartTests : IClassFixture<StartTests.Ende>
 {
     static MainForm main;
@@ -115,7 +115,7 @@ public class StartTests : IClassFixture<StartTests.Ende>
         Assert.True(bild);
     }
 
-    // Issue 21: help on a new appliance (topic 0x23, as AutoForm's Info on its appliance panel and the help lists open it).
+    // Help on a new appliance (topic 0x23, as AutoForm's Info on its appliance panel and the help lists open it).
     [Fact]
     public void Hilfe_zum_neuen_Geraet()
     {

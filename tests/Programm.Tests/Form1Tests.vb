@@ -76,7 +76,7 @@ Namespace Programm.Tests
             f.Close()
         End Sub
 
-        ' Issue 14: superheated steam after a pipe break takes the steam density (rhoHF), not the air density.
+        ' Superheated steam after a pipe break takes the steam density (rhoHF), not the air density.
         <Fact>
         Public Sub RohrbruchDampfMitDampfdichte()
             Dim f = Gestartet("TD")
