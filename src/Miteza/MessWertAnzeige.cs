@@ -1200,7 +1200,7 @@ namespace Miteza
 								// count of months, for example 12 gives today plus one year.
 								// Convert.ToInt16 throws if the value does not fit, and the outer
 								// catch then ends the save without a message.
-								veltevex700Dat.GeraeteDat.next_pruefung = DateTime.Now.AddMonths((int)Convert.ToInt16(veltevex700Dat.GeraeteDat.pruefintervall));
+								veltevex700Dat.GeraeteDat.next_pruefung = DateTime.Now.AddMonths(Convert.ToInt16(veltevex700Dat.GeraeteDat.pruefintervall));
 							}
 							veltevex700Dat.Ergebnisse.pruefung = this.SetMaskeGerPruefung();
 							veltevex700Dat.Ergebnisse.bemerkung = this.textBox_erg_bemerkung.Text;

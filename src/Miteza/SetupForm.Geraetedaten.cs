@@ -494,7 +494,7 @@ namespace Miteza
             {
                 try
                 {
-                    MainForm.eingabe_zusatzdat.p_nenn = (float)Convert.ToSingle(textBox_ger_pnenn.Text);
+                    MainForm.eingabe_zusatzdat.p_nenn = Convert.ToSingle(textBox_ger_pnenn.Text);
                 }
                 catch (FormatException)
                 {
@@ -530,7 +530,7 @@ namespace Miteza
                 // Single-run resistance is length over 56 times cross-section, with no conductor
                 // factor. For example, 10 m at 2.5 mm² gives 10 / 140 ≈ 0.0714, shown as "0.071"
                 // in both boxes.
-                float r = (float)Convert.ToSingle(textBox_gw_rsl_laeng.Text) / (56 * Convert.ToSingle(textBox_gw_rsl_leit_quersch.Text));
+                float r = Convert.ToSingle(textBox_gw_rsl_laeng.Text) / (56 * Convert.ToSingle(textBox_gw_rsl_leit_quersch.Text));
                 textBox_gw_rsl_701_702.Text = r.ToString("0.###");
                 textBox_gw_rsl_751.Text = r.ToString("0.###");
             }

@@ -722,10 +722,10 @@ public partial class SetupForm : Form
             // The customer row is looked up again after the department list has been filled.
             Kdrow = MainForm.myMitezaDB.DBGetKundenRowsIndexByName(MainForm.myMitezaDB.DBCountKundenRow, this.comboBox_kunde.Text);
             save_abteilung = IniConfig.DatenbankAbteilung;
-            MainForm.myMitezaDB.DBSetComboBoxIdentNr(ref this.comboBox_ident_nr, (string)this.comboBox_datenbank.Text, (string)this.comboBox_abteilung.Text, akt_ident_nr, DateTime.MinValue, DateTime.MinValue, Kdrow, "", 0, true, false);
+            MainForm.myMitezaDB.DBSetComboBoxIdentNr(ref this.comboBox_ident_nr, this.comboBox_datenbank.Text, this.comboBox_abteilung.Text, akt_ident_nr, DateTime.MinValue, DateTime.MinValue, Kdrow, "", 0, true, false);
             // The shown ident number is copied to the form field and to AutoForm.
-            akt_ident_nr = (string)comboBox_ident_nr.Text;
-            AutoForm.akt_ident_nr = (string)comboBox_ident_nr.Text;
+            akt_ident_nr = comboBox_ident_nr.Text;
+            AutoForm.akt_ident_nr = comboBox_ident_nr.Text;
             this.comboBox_ident_nr.SelectedIndexChanged += new System.EventHandler(this.comboBox_ident_nr_SelectedIndexChanged);
             this.comboBox_abteilung.SelectedIndexChanged += new System.EventHandler(this.comboBox_abteilung_SelectedIndexChanged);
             // The no-data placeholder text counts as zero tests instead of one list entry.
