@@ -750,7 +750,7 @@ namespace Miteza
         
         while (j-- > 0 && i == 1)
         {
-          if (myMessPort.ReadDaten(read, 47, 0x00000800UL))
+          if (myMessPort.ReadDaten(read, 47, Daten.NACH_11_KALIB))
           {
             i++;
             break;
@@ -765,7 +765,7 @@ namespace Miteza
         
         while (j-- > 0 && i == 2)
         {
-          if (myMessPort.ReadDaten(read, 31, 0x00008000UL))
+          if (myMessPort.ReadDaten(read, 31, Daten.NACH_15_GW))
           {
             // Once this block has been read, the limit values are reset to the defaults from
             // CopyDefaultGwDat.
@@ -782,7 +782,7 @@ namespace Miteza
         
         while (j-- > 0 && i == 3)
         {
-          if (myMessPort.ReadDaten(read, 1, 0x00000001UL))
+          if (myMessPort.ReadDaten(read, 1, Daten.NACH_0_STEUER))
           {
             Thread.Sleep(250);
             i++;

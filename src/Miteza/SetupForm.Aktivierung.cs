@@ -193,7 +193,7 @@ namespace Miteza
             // Refresh the instrument's stored settings before the limit values are read on the
             // next step; DoEvents lets the UI process pending messages while the port reply is
             // awaited.
-            MainForm.myMessPort.ReadDaten(false, 16, 0);
+            MainForm.myMessPort.ReadDaten(false, 16, Daten.NACH_KEINE);
             Application.DoEvents();
 
             // Limit values are loaded only after the port read, so the fields filled from them

@@ -360,7 +360,7 @@ namespace Miteza
                     Thread.Sleep(250);      // 250ms
                     // Each pass reads status from the device so that CheckSysStatus can see the
                     // new flag.
-                    MainForm.myMessPort.ReadDaten(false, 1, 0);
+                    MainForm.myMessPort.ReadDaten(false, 1, Daten.NACH_KEINE);
 
                     // 140 steps at 250 ms is about 35 seconds. After that the bar stays full while
                     // the wait may go on to 60 seconds.
@@ -427,7 +427,7 @@ namespace Miteza
                 while (!MainForm.myDaten.CheckSysStatus((byte)Status.KALIBR_OK1) && endetime > DateTime.Now.Ticks)
                 {
                     Application.DoEvents(); // Anzeige aktualisieren zu lassen
-                    MainForm.myMessPort.ReadDaten(false, 1, 0);
+                    MainForm.myMessPort.ReadDaten(false, 1, Daten.NACH_KEINE);
 
                     Thread.Sleep(250);      // 250ms
                     // With 60 steps at 250 ms plus the read time, the bar is full after about 15

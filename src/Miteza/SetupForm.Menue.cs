@@ -99,7 +99,7 @@ namespace Miteza
                 // The message flag is cleared before the read request, so the wait that follows
                 // responds only to the new reply, for at most 1000 ms.
                 MainForm.myMessPort.ClrNachrOK(1);
-                MainForm.myMessPort.ReadDaten(false, 1, 0);
+                MainForm.myMessPort.ReadDaten(false, 1, Daten.NACH_KEINE);
                 MainForm.myTime.WaitSteuerDat(1000);
                 this.checkBox_nullkalibr.Checked = MainForm.myDaten.CheckSysStatus(64);
                 KalibrDat kalibr_dat = MainForm.myDaten.GetKalibrDat();
@@ -138,7 +138,7 @@ namespace Miteza
                 // Unlike the calibration read, this one is followed by a fixed 100 ms pause rather
                 // than waiting for a reply, so GetGwDat may return older values if the device
                 // answers late.
-                MainForm.myMessPort.ReadDaten(false, 16, 0);
+                MainForm.myMessPort.ReadDaten(false, 16, Daten.NACH_KEINE);
                 Thread.Sleep(100);
                 GwDat gw_dat = MainForm.myDaten.GetGwDat();
                 this.SetTabSetupValue(9, gw_dat);

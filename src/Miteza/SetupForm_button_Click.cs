@@ -52,7 +52,7 @@ public partial class SetupForm : Form
                 // Keeps the form painting and responsive while this handler blocks the UI thread.
                 Application.DoEvents();
                 // Polls the device so the error status checked in the loop condition can change.
-                MainForm.myMessPort.ReadDaten(false, 1, 0x0000);
+                MainForm.myMessPort.ReadDaten(false, 1, Daten.NACH_KEINE);
                 Thread.Sleep(250);
                 if (this.progressBar_kalibr.Value < this.progressBar_kalibr.Maximum)
                 {
@@ -72,7 +72,7 @@ public partial class SetupForm : Form
             MainForm.StartWatchDog();
             // The result is read from the calibration data after the loop, not from how the loop
             // ended. A timeout alone does not mark the calibration as failed.
-            MainForm.myMessPort.ReadDaten(false, 47, 0x0800);
+            MainForm.myMessPort.ReadDaten(false, 47, Daten.NACH_11_KALIB);
             KalibrDat KDaten = MainForm.myDaten.GetKalibrDat();
 
             // Bit 0 of kalibr_flag1 is the only thing that decides whether the cable calibration
@@ -112,7 +112,7 @@ public partial class SetupForm : Form
         {
             // The read must succeed before the defaults are copied. On failure the handler returns
             // with no limits or settings changed.
-            if (MainForm.myMessPort.ReadDaten(false, 31, 0x8000) == false)
+            if (MainForm.myMessPort.ReadDaten(false, 31, Daten.NACH_15_GW) == false)
             {
                 return;
             }
@@ -177,11 +177,11 @@ public partial class SetupForm : Form
             {
                 // Gives the device five seconds after command 126 before it is read again.
                 Thread.Sleep(5000);
-                if (MainForm.myMessPort.ReadDaten(false, 31, 0x8000))
+                if (MainForm.myMessPort.ReadDaten(false, 31, Daten.NACH_15_GW))
                 {
                     MainForm.myDaten.SetGwDat(MainForm.myDaten.CopyDefaultGwDat());
                 }
-                MainForm.myMessPort.ReadDaten(false, 1, 0x0000);
+                MainForm.myMessPort.ReadDaten(false, 1, Daten.NACH_KEINE);
             }
             // The system configuration is reset here, including the password, language, test
             // interval and next test date.
@@ -299,7 +299,7 @@ public partial class SetupForm : Form
         }
         // The defaults are loaded only after a successful device read. If the read fails, the
         // limits shown are not reloaded.
-        if (MainForm.myMessPort.ReadDaten(false, 31, 0x8000))
+        if (MainForm.myMessPort.ReadDaten(false, 31, Daten.NACH_15_GW))
         {
             MainForm.myDaten.SetGwDat(MainForm.myDaten.CopyDefaultGwDat());
             SetGrenzWerte(MainForm.myDaten.GetGwDat());
@@ -496,7 +496,7 @@ public partial class SetupForm : Form
         int counter = 3;
         while (counter-- > 0)
         {
-            if (MainForm.myMessPort.ReadDaten(false, 31, 0x8000))
+            if (MainForm.myMessPort.ReadDaten(false, 31, Daten.NACH_15_GW))
             {
                 MainForm.myDaten.SetGwDat(MainForm.myDaten.CopyDefaultGwDat());
                 break;
