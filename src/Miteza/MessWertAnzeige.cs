@@ -1352,11 +1352,11 @@ namespace Miteza
 		{
 			MwDat mwDat = MainForm.myDaten.GetMwDat();
 			Ergebnisse ergebnisse = MainForm.myDaten.GetErgebnisse();
-			// num is the next free 1-based row among the 16 label, limit and value slots. Each
-			// shown result takes one row, and num ends one past the last used row.
-			int num = 1;
-			bool flag = false;
-			bool flag2 = false;
+			// zeile is the next free 1-based row among the 16 label, limit and value slots. Each
+			// shown result takes one row, and zeile ends one past the last used row.
+			int zeile = 1;
+			bool iabl_gezeigt = false;
+			bool ib_gezeigt = false;
 			this.mw_label1.Visible = false;
 			this.mw_label2.Visible = false;
 			this.mw_label3.Visible = false;
@@ -1434,17 +1434,17 @@ namespace Miteza
 					MainForm.myMessageBox.Show(Program.Texte.GetString("msg_str_44"), Program.Texte.GetString("msg_str_caption_2"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1);
 				}
 			}
-			// num2 is the floor shown for leakage currents. With firmware below 2.0, a reading
+			// ableit_min is the floor shown for leakage currents. With firmware below 2.0, a reading
 			// under 0.085 mA is shown as "<0.085 mA". With firmware 2.0 or later the floor is 0,
 			// so no reading falls under it and "<" never appears.
-			float num2;
+			float ableit_min;
 			if (MainForm.ReadFirmwareVersion() < 2f)
 			{
-				num2 = 0.085f;
+				ableit_min = 0.085f;
 			}
 			else
 			{
-				num2 = 0f;
+				ableit_min = 0f;
 			}
 			this.label_datum.Text = ergebnisse.pr_datum.ToShortDateString();
 			this.label_text_prueffirma.Text = ergebnisse.pruef_firma;
@@ -1459,87 +1459,87 @@ namespace Miteza
 				// FindMwLabel and the two Find*TextBox methods return null above row 16. A
 				// sequence that fills more rows than that would fail here, so the total rows
 				// across all branches must stay at 16 or fewer.
-				Label label = this.FindMwLabel(num);
-				TextBox textBox = this.FindGwTextBox(num);
-				TextBox textBox2 = this.FindMwTextBox(num);
-				num++;
+				Label label = this.FindMwLabel(zeile);
+				TextBox textBox_gw = this.FindGwTextBox(zeile);
+				TextBox textBox_mw = this.FindMwTextBox(zeile);
+				zeile++;
 				label.Visible = true;
-				textBox2.Visible = true;
+				textBox_mw.Visible = true;
 				label.Text = Program.Texte.GetString("info_frm_sicht_tst_str");
-				textBox.Text = "";
+				textBox_gw.Text = "";
 				if ((mypr_ablauf_not_ok & 1uL) == 1uL)
 				{
-					textBox2.Text = Program.Texte.GetString("auto_frm_str_label_schlecht");
-					textBox2.BackColor = Color.Red;
+					textBox_mw.Text = Program.Texte.GetString("auto_frm_str_label_schlecht");
+					textBox_mw.BackColor = Color.Red;
 				}
 				else
 				{
-					textBox2.Text = Program.Texte.GetString("auto_frm_str_label_gut");
-					textBox2.BackColor = Color.Lime;
+					textBox_mw.Text = Program.Texte.GetString("auto_frm_str_label_gut");
+					textBox_mw.BackColor = Color.Lime;
 				}
 			}
 			if ((ergebnisse.pr_ablauf & 2uL) == 2uL && (mypr_ablauf_test & 2uL) == 2uL)
 			{
-				Label label = this.FindMwLabel(num);
-				TextBox textBox = this.FindGwTextBox(num);
-				TextBox textBox2 = this.FindMwTextBox(num);
-				num++;
+				Label label = this.FindMwLabel(zeile);
+				TextBox textBox_gw = this.FindGwTextBox(zeile);
+				TextBox textBox_mw = this.FindMwTextBox(zeile);
+				zeile++;
 				label.Visible = true;
-				textBox2.Visible = true;
+				textBox_mw.Visible = true;
 				label.Text = Program.Texte.GetString("info_frm_anschl_tst_str");
-				textBox.Text = "";
+				textBox_gw.Text = "";
 				if ((mypr_ablauf_not_ok & 2uL) == 2uL)
 				{
-					textBox2.Text = Program.Texte.GetString("auto_frm_str_label_schlecht");
-					textBox2.BackColor = Color.Red;
+					textBox_mw.Text = Program.Texte.GetString("auto_frm_str_label_schlecht");
+					textBox_mw.BackColor = Color.Red;
 				}
 				else
 				{
-					textBox2.Text = Program.Texte.GetString("auto_frm_str_label_gut");
-					textBox2.BackColor = Color.Lime;
+					textBox_mw.Text = Program.Texte.GetString("auto_frm_str_label_gut");
+					textBox_mw.BackColor = Color.Lime;
 				}
 			}
 			if (((ergebnisse.pr_ablauf & 4uL) == 4uL && (mypr_ablauf_test & 4uL) == 4uL) || ((ergebnisse.pr_ablauf & 8uL) == 8uL && (mypr_ablauf_test & 8uL) == 8uL))
 			{
-				Label label = this.FindMwLabel(num);
-				TextBox textBox = this.FindGwTextBox(num);
-				TextBox textBox2 = this.FindMwTextBox(num);
-				num++;
+				Label label = this.FindMwLabel(zeile);
+				TextBox textBox_gw = this.FindGwTextBox(zeile);
+				TextBox textBox_mw = this.FindMwTextBox(zeile);
+				zeile++;
 				label.Visible = true;
-				textBox.Visible = true;
-				textBox2.Visible = true;
+				textBox_gw.Visible = true;
+				textBox_mw.Visible = true;
 				label.Text = Program.Texte.GetString("test_frm_rsl_str");
 				// Readings at or above 30 Ω are marked with ">" in front of the number. This flags
 				// the value as the top of the range rather than an exact reading.
 				if (mwDat.RSLMwDat.mw_rsl_peak >= 30f)
 				{
-					textBox2.Text = ">";
+					textBox_mw.Text = ">";
 				}
 				else
 				{
-					textBox2.Text = "";
+					textBox_mw.Text = "";
 				}
-				textBox.Text = mwDat.RSLMwDat.gw_rsl.ToString("0.000") + " Ω";
-				textBox2.Text += mwDat.RSLMwDat.mw_rsl_peak.ToString("0.000");
-				textBox2.Text += " Ω";
+				textBox_gw.Text = mwDat.RSLMwDat.gw_rsl.ToString("0.000") + " Ω";
+				textBox_mw.Text += mwDat.RSLMwDat.mw_rsl_peak.ToString("0.000");
+				textBox_mw.Text += " Ω";
 				if ((mypr_ablauf_not_ok & 4uL) == 4uL || (mypr_ablauf_not_ok & 8uL) == 8uL)
 				{
-					textBox2.BackColor = Color.Red;
+					textBox_mw.BackColor = Color.Red;
 				}
 				else
 				{
-					textBox2.BackColor = Color.Lime;
+					textBox_mw.BackColor = Color.Lime;
 				}
 			}
 			if ((ergebnisse.pr_ablauf & 16uL) == 16uL && (mypr_ablauf_test & 16uL) == 16uL)
 			{
-				Label label = this.FindMwLabel(num);
-				TextBox textBox = this.FindGwTextBox(num);
-				TextBox textBox2 = this.FindMwTextBox(num);
-				num++;
+				Label label = this.FindMwLabel(zeile);
+				TextBox textBox_gw = this.FindGwTextBox(zeile);
+				TextBox textBox_mw = this.FindMwTextBox(zeile);
+				zeile++;
 				label.Visible = true;
-				textBox.Visible = true;
-				textBox2.Visible = true;
+				textBox_gw.Visible = true;
+				textBox_mw.Visible = true;
 				// The insulation label has three forms. Bit 8388608 is checked first, then
 				// 4194304, and the third form is used when neither is set. The same order is used
 				// for all three insulation rows.
@@ -1558,33 +1558,33 @@ namespace Miteza
 				// Insulation readings at or above 100 MΩ get a ">" prefix.
 				if (mwDat.RIsoMwDat.mw_riso_peak_prim_pe >= 100f)
 				{
-					textBox2.Text = ">";
+					textBox_mw.Text = ">";
 				}
 				else
 				{
-					textBox2.Text = "";
+					textBox_mw.Text = "";
 				}
-				textBox.Text = mwDat.RIsoMwDat.gw_riso_prim_pe.ToString("##0.0") + " MΩ";
-				textBox2.Text += mwDat.RIsoMwDat.mw_riso_peak_prim_pe.ToString("##0.0");
-				textBox2.Text += " MΩ";
+				textBox_gw.Text = mwDat.RIsoMwDat.gw_riso_prim_pe.ToString("##0.0") + " MΩ";
+				textBox_mw.Text += mwDat.RIsoMwDat.mw_riso_peak_prim_pe.ToString("##0.0");
+				textBox_mw.Text += " MΩ";
 				if ((mypr_ablauf_not_ok & 16uL) == 16uL)
 				{
-					textBox2.BackColor = Color.Red;
+					textBox_mw.BackColor = Color.Red;
 				}
 				else
 				{
-					textBox2.BackColor = Color.Lime;
+					textBox_mw.BackColor = Color.Lime;
 				}
 			}
 			if ((ergebnisse.pr_ablauf & 1073741824u) == 1073741824u && (mypr_ablauf_test & 1073741824u) == 1073741824u)
 			{
-				Label label = this.FindMwLabel(num);
-				TextBox textBox = this.FindGwTextBox(num);
-				TextBox textBox2 = this.FindMwTextBox(num);
-				num++;
+				Label label = this.FindMwLabel(zeile);
+				TextBox textBox_gw = this.FindGwTextBox(zeile);
+				TextBox textBox_mw = this.FindMwTextBox(zeile);
+				zeile++;
 				label.Visible = true;
-				textBox.Visible = true;
-				textBox2.Visible = true;
+				textBox_gw.Visible = true;
+				textBox_mw.Visible = true;
 				if ((ergebnisse.pr_ablauf & 8388608u) == 8388608u)
 				{
 					label.Text = Program.Texte.GetString("test_frm_riso2_str_sk3");
@@ -1599,33 +1599,33 @@ namespace Miteza
 				}
 				if (mwDat.RIsoMwDat.mw_riso_peak_sek_pe >= 100f)
 				{
-					textBox2.Text = ">";
+					textBox_mw.Text = ">";
 				}
 				else
 				{
-					textBox2.Text = "";
+					textBox_mw.Text = "";
 				}
-				textBox.Text = mwDat.RIsoMwDat.gw_riso_sek_pe.ToString("##0.0") + " MΩ";
-				textBox2.Text += mwDat.RIsoMwDat.mw_riso_peak_sek_pe.ToString("##0.0");
-				textBox2.Text += " MΩ";
+				textBox_gw.Text = mwDat.RIsoMwDat.gw_riso_sek_pe.ToString("##0.0") + " MΩ";
+				textBox_mw.Text += mwDat.RIsoMwDat.mw_riso_peak_sek_pe.ToString("##0.0");
+				textBox_mw.Text += " MΩ";
 				if ((mypr_ablauf_not_ok & 1073741824u) == 1073741824u)
 				{
-					textBox2.BackColor = Color.Red;
+					textBox_mw.BackColor = Color.Red;
 				}
 				else
 				{
-					textBox2.BackColor = Color.Lime;
+					textBox_mw.BackColor = Color.Lime;
 				}
 			}
 			if ((ergebnisse.pr_ablauf & 2147483648u) == 2147483648u && (mypr_ablauf_test & 2147483648u) == 2147483648u)
 			{
-				Label label = this.FindMwLabel(num);
-				TextBox textBox = this.FindGwTextBox(num);
-				TextBox textBox2 = this.FindMwTextBox(num);
-				num++;
+				Label label = this.FindMwLabel(zeile);
+				TextBox textBox_gw = this.FindGwTextBox(zeile);
+				TextBox textBox_mw = this.FindMwTextBox(zeile);
+				zeile++;
 				label.Visible = true;
-				textBox.Visible = true;
-				textBox2.Visible = true;
+				textBox_gw.Visible = true;
+				textBox_mw.Visible = true;
 				if ((ergebnisse.pr_ablauf & 8388608u) == 8388608u)
 				{
 					label.Text = Program.Texte.GetString("test_frm_riso3_str_sk3");
@@ -1640,48 +1640,48 @@ namespace Miteza
 				}
 				if (mwDat.RIsoMwDat.mw_riso_peak_prim_sek >= 100f)
 				{
-					textBox2.Text = ">";
+					textBox_mw.Text = ">";
 				}
 				else
 				{
-					textBox2.Text = "";
+					textBox_mw.Text = "";
 				}
-				textBox.Text = mwDat.RIsoMwDat.gw_riso_prim_sek.ToString("##0.0") + " MΩ";
-				textBox2.Text += mwDat.RIsoMwDat.mw_riso_peak_prim_sek.ToString("##0.0");
-				textBox2.Text += " MΩ";
+				textBox_gw.Text = mwDat.RIsoMwDat.gw_riso_prim_sek.ToString("##0.0") + " MΩ";
+				textBox_mw.Text += mwDat.RIsoMwDat.mw_riso_peak_prim_sek.ToString("##0.0");
+				textBox_mw.Text += " MΩ";
 				if ((mypr_ablauf_not_ok & 2147483648u) == 2147483648u)
 				{
-					textBox2.BackColor = Color.Red;
+					textBox_mw.BackColor = Color.Red;
 				}
 				else
 				{
-					textBox2.BackColor = Color.Lime;
+					textBox_mw.BackColor = Color.Lime;
 				}
 			}
 			if (((ergebnisse.pr_ablauf & 32uL) == 32uL && (mypr_ablauf_test & 32uL) == 32uL) || ((ergebnisse.pr_ablauf & 64uL) == 64uL && (mypr_ablauf_test & 64uL) == 64uL) || ((ergebnisse.pr_ablauf & 128uL) == 128uL && (mypr_ablauf_test & 128uL) == 128uL) || ((ergebnisse.pr_ablauf & 256uL) == 256uL && (mypr_ablauf_test & 256uL) == 256uL))
 			{
-				Label label = this.FindMwLabel(num);
-				TextBox textBox = this.FindGwTextBox(num);
-				TextBox textBox2 = this.FindMwTextBox(num);
-				num++;
+				Label label = this.FindMwLabel(zeile);
+				TextBox textBox_gw = this.FindGwTextBox(zeile);
+				TextBox textBox_mw = this.FindMwTextBox(zeile);
+				zeile++;
 				label.Visible = true;
-				textBox.Visible = true;
-				textBox2.Visible = true;
-				if ((ergebnisse.pr_ablauf & 32uL) == 32uL && (mypr_ablauf_test & 32uL) == 32uL && mwDat.IABLMwDat.mw_iabl_peak < num2)
+				textBox_gw.Visible = true;
+				textBox_mw.Visible = true;
+				if ((ergebnisse.pr_ablauf & 32uL) == 32uL && (mypr_ablauf_test & 32uL) == 32uL && mwDat.IABLMwDat.mw_iabl_peak < ableit_min)
 				{
-					textBox2.Text = "<";
+					textBox_mw.Text = "<";
 					// The stored peak is raised to the floor. Everything that reads MwDat after
 					// this, including the record saved later, sees the floor value and not the raw
 					// reading.
-					mwDat.IABLMwDat.mw_iabl_peak = num2;
+					mwDat.IABLMwDat.mw_iabl_peak = ableit_min;
 				}
 				else if (mwDat.IABLMwDat.mw_iabl_peak >= 25f)
 				{
-					textBox2.Text = ">";
+					textBox_mw.Text = ">";
 				}
 				else
 				{
-					textBox2.Text = "";
+					textBox_mw.Text = "";
 				}
 				if ((ergebnisse.pr_ablauf & 2097152u) == 2097152u)
 				{
@@ -1692,134 +1692,134 @@ namespace Miteza
 					label.Text = Program.Texte.GetString("test_frm_ib_str");
 				}
 				label.Text = Program.Texte.GetString("test_frm_ifehler_str");
-				textBox.Text = mwDat.IABLMwDat.gw_iabl.ToString("#0.000 mA");
-				textBox2.Text += mwDat.IABLMwDat.mw_iabl_peak.ToString("#0.000 mA");
+				textBox_gw.Text = mwDat.IABLMwDat.gw_iabl.ToString("#0.000 mA");
+				textBox_mw.Text += mwDat.IABLMwDat.mw_iabl_peak.ToString("#0.000 mA");
 				if ((mypr_ablauf_not_ok & 32uL) == 32uL || (mypr_ablauf_not_ok & 64uL) == 64uL || (mypr_ablauf_not_ok & 128uL) == 128uL || (mypr_ablauf_not_ok & 256uL) == 256uL)
 				{
-					textBox2.BackColor = Color.Red;
+					textBox_mw.BackColor = Color.Red;
 				}
 				else
 				{
-					textBox2.BackColor = Color.Lime;
+					textBox_mw.BackColor = Color.Lime;
 				}
-				// flag and flag2 record that a leakage row and a bypass-current row were already
+				// iabl_gezeigt and ib_gezeigt record that a leakage row and a bypass-current row were already
 				// shown. The function-test block uses them so the same current is not listed
 				// twice.
-				flag = true;
+				iabl_gezeigt = true;
 			}
 			if (((ergebnisse.pr_ablauf & 8192uL) == 8192uL && (mypr_ablauf_test & 8192uL) == 8192uL) || ((ergebnisse.pr_ablauf & 16384uL) == 16384uL && (mypr_ablauf_test & 16384uL) == 16384uL) || ((ergebnisse.pr_ablauf & 32768uL) == 32768uL && (mypr_ablauf_test & 32768uL) == 32768uL) || ((ergebnisse.pr_ablauf & 65536uL) == 65536uL && (mypr_ablauf_test & 65536uL) == 65536uL))
 			{
-				Label label = this.FindMwLabel(num);
-				TextBox textBox = this.FindGwTextBox(num);
-				TextBox textBox2 = this.FindMwTextBox(num);
-				num++;
+				Label label = this.FindMwLabel(zeile);
+				TextBox textBox_gw = this.FindGwTextBox(zeile);
+				TextBox textBox_mw = this.FindMwTextBox(zeile);
+				zeile++;
 				label.Visible = true;
-				textBox.Visible = true;
-				textBox2.Visible = true;
-				if ((ergebnisse.pr_ablauf & 32uL) == 32uL && (mypr_ablauf_test & 32uL) == 32uL && mwDat.IABLMwDat.mw_iabl_peak < num2)
+				textBox_gw.Visible = true;
+				textBox_mw.Visible = true;
+				if ((ergebnisse.pr_ablauf & 32uL) == 32uL && (mypr_ablauf_test & 32uL) == 32uL && mwDat.IABLMwDat.mw_iabl_peak < ableit_min)
 				{
-					textBox2.Text = "<";
-					mwDat.IABLMwDat.mw_iabl_peak = num2;
+					textBox_mw.Text = "<";
+					mwDat.IABLMwDat.mw_iabl_peak = ableit_min;
 				}
 				else if (mwDat.IABLMwDat.mw_iabl_peak >= 25f)
 				{
-					textBox2.Text = ">";
+					textBox_mw.Text = ">";
 				}
 				else
 				{
-					textBox2.Text = "";
+					textBox_mw.Text = "";
 				}
 				label.Text = Program.Texte.GetString("test_frm_iabl_str");
-				textBox.Text = mwDat.IABLMwDat.gw_iabl.ToString("#0.000 mA");
-				textBox2.Text += mwDat.IABLMwDat.mw_iabl_peak.ToString("#0.000 mA");
+				textBox_gw.Text = mwDat.IABLMwDat.gw_iabl.ToString("#0.000 mA");
+				textBox_mw.Text += mwDat.IABLMwDat.mw_iabl_peak.ToString("#0.000 mA");
 				if ((mypr_ablauf_not_ok & 8192uL) == 8192uL || (mypr_ablauf_not_ok & 16384uL) == 16384uL || (mypr_ablauf_not_ok & 32768uL) == 32768uL || (mypr_ablauf_not_ok & 65536uL) == 65536uL)
 				{
-					textBox2.BackColor = Color.Red;
+					textBox_mw.BackColor = Color.Red;
 				}
 				else
 				{
-					textBox2.BackColor = Color.Lime;
+					textBox_mw.BackColor = Color.Lime;
 				}
-				flag = true;
+				iabl_gezeigt = true;
 			}
 			if (((ergebnisse.pr_ablauf & 67108864u) == 67108864u && (mypr_ablauf_test & 67108864u) == 67108864u) || ((ergebnisse.pr_ablauf & 134217728u) == 134217728u && (mypr_ablauf_test & 134217728u) == 134217728u))
 			{
-				Label label = this.FindMwLabel(num);
-				TextBox textBox = this.FindGwTextBox(num);
-				TextBox textBox2 = this.FindMwTextBox(num);
-				num++;
+				Label label = this.FindMwLabel(zeile);
+				TextBox textBox_gw = this.FindGwTextBox(zeile);
+				TextBox textBox_mw = this.FindMwTextBox(zeile);
+				zeile++;
 				label.Visible = true;
-				textBox.Visible = true;
-				textBox2.Visible = true;
+				textBox_gw.Visible = true;
+				textBox_mw.Visible = true;
 				if (mwDat.IABLMwDat.mw_pabl_peak >= 25f)
 				{
-					textBox2.Text = ">";
+					textBox_mw.Text = ">";
 				}
 				else
 				{
-					textBox2.Text = "";
+					textBox_mw.Text = "";
 				}
 				label.Text = Program.Texte.GetString("test_frm_pabl_str");
-				textBox.Text = mwDat.IABLMwDat.gw_pabl.ToString("#0.000 mA");
-				textBox2.Text += mwDat.IABLMwDat.mw_pabl_peak.ToString("#0.000 mA");
+				textBox_gw.Text = mwDat.IABLMwDat.gw_pabl.ToString("#0.000 mA");
+				textBox_mw.Text += mwDat.IABLMwDat.mw_pabl_peak.ToString("#0.000 mA");
 				if ((mypr_ablauf_not_ok & 67108864u) == 67108864u || (mypr_ablauf_not_ok & 134217728u) == 134217728u)
 				{
-					textBox2.BackColor = Color.Red;
+					textBox_mw.BackColor = Color.Red;
 				}
 				else
 				{
-					textBox2.BackColor = Color.Lime;
+					textBox_mw.BackColor = Color.Lime;
 				}
 			}
 			if (((ergebnisse.pr_ablauf & 512uL) == 512uL && (mypr_ablauf_test & 512uL) == 512uL) || ((ergebnisse.pr_ablauf & 1024uL) == 1024uL && (mypr_ablauf_test & 1024uL) == 1024uL) || ((ergebnisse.pr_ablauf & 2048uL) == 2048uL && (mypr_ablauf_test & 2048uL) == 2048uL) || ((ergebnisse.pr_ablauf & 4096uL) == 4096uL && (mypr_ablauf_test & 4096uL) == 4096uL))
 			{
-				Label label = this.FindMwLabel(num);
-				TextBox textBox = this.FindGwTextBox(num);
-				TextBox textBox2 = this.FindMwTextBox(num);
-				num++;
+				Label label = this.FindMwLabel(zeile);
+				TextBox textBox_gw = this.FindGwTextBox(zeile);
+				TextBox textBox_mw = this.FindMwTextBox(zeile);
+				zeile++;
 				label.Visible = true;
-				textBox.Visible = true;
-				textBox2.Visible = true;
-				if ((ergebnisse.pr_ablauf & 512uL) == 512uL && (mypr_ablauf_test & 512uL) == 512uL && mwDat.IBMwDat.mw_ib_peak < num2)
+				textBox_gw.Visible = true;
+				textBox_mw.Visible = true;
+				if ((ergebnisse.pr_ablauf & 512uL) == 512uL && (mypr_ablauf_test & 512uL) == 512uL && mwDat.IBMwDat.mw_ib_peak < ableit_min)
 				{
-					textBox2.Text = "<";
-					mwDat.IBMwDat.mw_ib_peak = num2;
+					textBox_mw.Text = "<";
+					mwDat.IBMwDat.mw_ib_peak = ableit_min;
 				}
 				else if (mwDat.IBMwDat.mw_ib_peak >= 25f)
 				{
-					textBox2.Text = ">";
+					textBox_mw.Text = ">";
 				}
 				else
 				{
-					textBox2.Text = "";
+					textBox_mw.Text = "";
 				}
 				label.Text = Program.Texte.GetString("test_frm_ib_str");
-				textBox.Text = mwDat.IBMwDat.gw_ib.ToString("#0.000 mA");
-				textBox2.Text += mwDat.IBMwDat.mw_ib_peak.ToString("#0.000 mA");
+				textBox_gw.Text = mwDat.IBMwDat.gw_ib.ToString("#0.000 mA");
+				textBox_mw.Text += mwDat.IBMwDat.mw_ib_peak.ToString("#0.000 mA");
 				if ((mypr_ablauf_not_ok & 512uL) == 512uL || (mypr_ablauf_not_ok & 1024uL) == 1024uL || (mypr_ablauf_not_ok & 2048uL) == 2048uL || (mypr_ablauf_not_ok & 4096uL) == 4096uL)
 				{
-					textBox2.BackColor = Color.Red;
+					textBox_mw.BackColor = Color.Red;
 				}
 				else
 				{
-					textBox2.BackColor = Color.Lime;
+					textBox_mw.BackColor = Color.Lime;
 				}
-				flag2 = true;
+				ib_gezeigt = true;
 			}
 			if (((ergebnisse.pr_ablauf & 131072uL) == 131072uL && (mypr_ablauf_test & 131072uL) == 131072uL) || ((ergebnisse.pr_ablauf & 262144uL) == 262144uL && (mypr_ablauf_test & 262144uL) == 262144uL))
 			{
 				// The fault-current and function-result rows appear only when no matching current
-				// row was shown earlier. That means no flag when bit 2097152 is set, or no flag2
+				// row was shown earlier. That means no iabl_gezeigt when bit 2097152 is set, or no ib_gezeigt
 				// when bit 4194304 is set. Voltage, current and power below always appear.
-				if ((!flag && (ergebnisse.pr_ablauf & 2097152u) == 2097152u) || (!flag2 && (ergebnisse.pr_ablauf & 4194304u) == 4194304u))
+				if ((!iabl_gezeigt && (ergebnisse.pr_ablauf & 2097152u) == 2097152u) || (!ib_gezeigt && (ergebnisse.pr_ablauf & 4194304u) == 4194304u))
 				{
-					Label label = this.FindMwLabel(num);
-					TextBox textBox = this.FindGwTextBox(num);
-					TextBox textBox2 = this.FindMwTextBox(num);
-					num++;
+					Label label = this.FindMwLabel(zeile);
+					TextBox textBox_gw = this.FindGwTextBox(zeile);
+					TextBox textBox_mw = this.FindMwTextBox(zeile);
+					zeile++;
 					label.Visible = true;
-					textBox.Visible = true;
-					textBox2.Visible = true;
+					textBox_gw.Visible = true;
+					textBox_mw.Visible = true;
 					if ((ergebnisse.pr_ablauf & 33554432u) == 33554432u)
 					{
 						label.Text = Program.Texte.GetString("test_frm_iabl_str");
@@ -1832,21 +1832,21 @@ namespace Miteza
 					{
 						label.Text = Program.Texte.GetString("test_frm_ib_str");
 					}
-					if ((ergebnisse.pr_ablauf & 131072uL) == 131072uL && (mypr_ablauf_test & 131072uL) == 131072uL && mwDat.FunktMwDat.mw_funkt_ifehler_peak < num2)
+					if ((ergebnisse.pr_ablauf & 131072uL) == 131072uL && (mypr_ablauf_test & 131072uL) == 131072uL && mwDat.FunktMwDat.mw_funkt_ifehler_peak < ableit_min)
 					{
-						textBox2.Text = "<";
-						mwDat.FunktMwDat.mw_funkt_ifehler_peak = num2;
+						textBox_mw.Text = "<";
+						mwDat.FunktMwDat.mw_funkt_ifehler_peak = ableit_min;
 					}
 					else if (mwDat.FunktMwDat.mw_funkt_ifehler_peak >= 25f)
 					{
-						textBox2.Text = ">";
+						textBox_mw.Text = ">";
 					}
 					else
 					{
-						textBox2.Text = "";
+						textBox_mw.Text = "";
 					}
-					textBox.Text = mwDat.FunktMwDat.gw_funkt_ifehler.ToString("#0.000 mA");
-					textBox2.Text += mwDat.FunktMwDat.mw_funkt_ifehler_peak.ToString("#0.000 mA");
+					textBox_gw.Text = mwDat.FunktMwDat.gw_funkt_ifehler.ToString("#0.000 mA");
+					textBox_mw.Text += mwDat.FunktMwDat.mw_funkt_ifehler_peak.ToString("#0.000 mA");
 					if ((mypr_ablauf_not_ok & 131072uL) == 131072uL || (mypr_ablauf_not_ok & 262144uL) == 262144uL)
 					{
 						// A failed function bit still shows green when mw_funkt_test_ok is
@@ -1854,128 +1854,128 @@ namespace Miteza
 						// row below shows the failure instead.
 						if (mwDat.FunktMwDat.mw_funkt_test_ok < 0f && mwDat.FunktMwDat.mw_funkt_ifehler_peak <= mwDat.FunktMwDat.gw_funkt_ifehler)
 						{
-							textBox2.BackColor = Color.Lime;
+							textBox_mw.BackColor = Color.Lime;
 						}
 						else
 						{
-							textBox2.BackColor = Color.Red;
+							textBox_mw.BackColor = Color.Red;
 						}
 					}
 					else
 					{
-						textBox2.BackColor = Color.Lime;
+						textBox_mw.BackColor = Color.Lime;
 					}
 					// The function result takes its own row with no limit box. The limit box for
 					// this row stays hidden.
-					label = this.FindMwLabel(num);
-					textBox = this.FindGwTextBox(num);
-					textBox2 = this.FindMwTextBox(num);
-					num++;
+					label = this.FindMwLabel(zeile);
+					textBox_gw = this.FindGwTextBox(zeile);
+					textBox_mw = this.FindMwTextBox(zeile);
+					zeile++;
 					label.Visible = true;
-					textBox2.Visible = true;
+					textBox_mw.Visible = true;
 					label.Text = Program.Texte.GetString("test_frm_funkt_str");
 					if (mwDat.FunktMwDat.mw_funkt_test_ok < 0f)
 					{
-						textBox2.Text = Program.Texte.GetString("test_frm_funkt_not_ok_test_str");
-						textBox2.BackColor = Color.Red;
+						textBox_mw.Text = Program.Texte.GetString("test_frm_funkt_not_ok_test_str");
+						textBox_mw.BackColor = Color.Red;
 					}
 					else
 					{
-						textBox2.Text = Program.Texte.GetString("test_frm_funkt_ok_test_str");
-						textBox2.BackColor = Color.Lime;
+						textBox_mw.Text = Program.Texte.GetString("test_frm_funkt_ok_test_str");
+						textBox_mw.BackColor = Color.Lime;
 					}
 				}
 				// Input voltage, input current and power are shown only as information. They have
 				// no limit and are always green.
-				Label label2 = this.FindMwLabel(num);
-				TextBox textBox3 = this.FindGwTextBox(num);
-				TextBox textBox4 = this.FindMwTextBox(num);
-				num++;
-				label2.Visible = true;
-				textBox4.Visible = true;
-				textBox4.BackColor = Color.Lime;
-				label2.Text = Program.Texte.GetString("test_frm_u_eing_str");
-				textBox4.Text = mwDat.FunktMwDat.mw_funkt_u_l1.ToString("##0.0 V");
-				label2 = this.FindMwLabel(num);
-				textBox3 = this.FindGwTextBox(num);
-				textBox4 = this.FindMwTextBox(num);
-				num++;
-				label2.Visible = true;
-				textBox4.Visible = true;
-				textBox4.BackColor = Color.Lime;
-				label2.Text = Program.Texte.GetString("test_frm_i_eing_str");
-				textBox4.Text = mwDat.FunktMwDat.mw_funkt_i_l1.ToString("#0.00 A");
-				label2 = this.FindMwLabel(num);
-				textBox3 = this.FindGwTextBox(num);
-				textBox4 = this.FindMwTextBox(num);
-				num++;
-				label2.Visible = true;
-				textBox4.Visible = true;
-				textBox4.BackColor = Color.Lime;
-				label2.Text = Program.Texte.GetString("test_frm_pverbr_str");
-				textBox4.Text = mwDat.FunktMwDat.mw_funkt_p.ToString("###0 W");
+				Label label_info = this.FindMwLabel(zeile);
+				TextBox textBox_gw_info = this.FindGwTextBox(zeile);
+				TextBox textBox_mw_info = this.FindMwTextBox(zeile);
+				zeile++;
+				label_info.Visible = true;
+				textBox_mw_info.Visible = true;
+				textBox_mw_info.BackColor = Color.Lime;
+				label_info.Text = Program.Texte.GetString("test_frm_u_eing_str");
+				textBox_mw_info.Text = mwDat.FunktMwDat.mw_funkt_u_l1.ToString("##0.0 V");
+				label_info = this.FindMwLabel(zeile);
+				textBox_gw_info = this.FindGwTextBox(zeile);
+				textBox_mw_info = this.FindMwTextBox(zeile);
+				zeile++;
+				label_info.Visible = true;
+				textBox_mw_info.Visible = true;
+				textBox_mw_info.BackColor = Color.Lime;
+				label_info.Text = Program.Texte.GetString("test_frm_i_eing_str");
+				textBox_mw_info.Text = mwDat.FunktMwDat.mw_funkt_i_l1.ToString("#0.00 A");
+				label_info = this.FindMwLabel(zeile);
+				textBox_gw_info = this.FindGwTextBox(zeile);
+				textBox_mw_info = this.FindMwTextBox(zeile);
+				zeile++;
+				label_info.Visible = true;
+				textBox_mw_info.Visible = true;
+				textBox_mw_info.BackColor = Color.Lime;
+				label_info.Text = Program.Texte.GetString("test_frm_pverbr_str");
+				textBox_mw_info.Text = mwDat.FunktMwDat.mw_funkt_p.ToString("###0 W");
 			}
 			if ((ergebnisse.pr_ablauf & 524288uL) == 524288uL && (mypr_ablauf_test & 524288uL) == 524288uL)
 			{
-				Label label = this.FindMwLabel(num);
-				TextBox textBox = this.FindGwTextBox(num);
-				TextBox textBox2 = this.FindMwTextBox(num);
-				num++;
+				Label label = this.FindMwLabel(zeile);
+				TextBox textBox_gw = this.FindGwTextBox(zeile);
+				TextBox textBox_mw = this.FindMwTextBox(zeile);
+				zeile++;
 				label.Visible = true;
-				textBox.Visible = true;
-				textBox2.Visible = true;
+				textBox_gw.Visible = true;
+				textBox_mw.Visible = true;
 				if (mwDat.KabelMwDat.mw_kabel_rleitung_peak >= 30f)
 				{
-					textBox2.Text = ">";
+					textBox_mw.Text = ">";
 				}
 				else
 				{
-					textBox2.Text = "";
+					textBox_mw.Text = "";
 				}
 				label.Text = Program.Texte.GetString("test_frm_rleitung_str");
-				textBox.Text = mwDat.KabelMwDat.gw_kabel_rleitung.ToString("#0.000");
-				textBox.Text += " Ω";
+				textBox_gw.Text = mwDat.KabelMwDat.gw_kabel_rleitung.ToString("#0.000");
+				textBox_gw.Text += " Ω";
 				if ((mypr_ablauf_not_ok & 524288uL) == 524288uL)
 				{
-					bool flag3 = false;
+					bool kabel_fehler = false;
 					// For the three listed landeskenner values, a negative mw_kabel_u_verpolt
 					// shows a swapped-conductor text instead of the resistance. For every other
 					// code the resistance is shown and judged against its limit.
-					uint num3 = ergebnisse.landeskenner;
-					if (num3 != 2055u && num3 != 3081u && num3 != 5129u)
+					uint landeskenner = ergebnisse.landeskenner;
+					if (landeskenner != 2055u && landeskenner != 3081u && landeskenner != 5129u)
 					{
-						textBox2.Text += mwDat.KabelMwDat.mw_kabel_rleitung_peak.ToString("#0.000");
-						textBox2.Text += " Ω";
+						textBox_mw.Text += mwDat.KabelMwDat.mw_kabel_rleitung_peak.ToString("#0.000");
+						textBox_mw.Text += " Ω";
 						if (mwDat.KabelMwDat.mw_kabel_rleitung_peak > mwDat.KabelMwDat.gw_kabel_rleitung)
 						{
-							flag3 = true;
+							kabel_fehler = true;
 						}
 					}
 					else if (mwDat.KabelMwDat.mw_kabel_u_verpolt >= 0.0)
 					{
-						textBox2.Text += mwDat.KabelMwDat.mw_kabel_rleitung_peak.ToString("#0.000");
-						textBox2.Text += " Ω";
+						textBox_mw.Text += mwDat.KabelMwDat.mw_kabel_rleitung_peak.ToString("#0.000");
+						textBox_mw.Text += " Ω";
 						if (mwDat.KabelMwDat.mw_kabel_rleitung_peak > mwDat.KabelMwDat.gw_kabel_rleitung)
 						{
-							flag3 = true;
+							kabel_fehler = true;
 						}
 					}
 					else
 					{
-						textBox2.Text = Program.Texte.GetString("test_frm_l_n_verpolt_str");
-						textBox2.BackColor = Color.Red;
-						flag3 = true;
+						textBox_mw.Text = Program.Texte.GetString("test_frm_l_n_verpolt_str");
+						textBox_mw.BackColor = Color.Red;
+						kabel_fehler = true;
 					}
-					if (flag3)
+					if (kabel_fehler)
 					{
-						textBox2.BackColor = Color.Red;
+						textBox_mw.BackColor = Color.Red;
 					}
 				}
 				else
 				{
-					textBox2.Text += mwDat.KabelMwDat.mw_kabel_rleitung_peak.ToString("#0.000");
-					textBox2.Text += " Ω";
-					textBox2.BackColor = Color.Lime;
+					textBox_mw.Text += mwDat.KabelMwDat.mw_kabel_rleitung_peak.ToString("#0.000");
+					textBox_mw.Text += " Ω";
+					textBox_mw.BackColor = Color.Lime;
 				}
 				// The separate L, N and PE resistances are only available from firmware 2.0. Each
 				// one takes an extra row.
@@ -1984,105 +1984,105 @@ namespace Miteza
 					// The per-conductor limit is the total cable limit shared evenly over
 					// anz_leiter. For example, 0.300 Ω over 3 conductors gives 0.100 Ω each. An
 					// anz_leiter of 0 gives an infinite limit, so every conductor shows green.
-					float num4 = (float)(mwDat.KabelMwDat.gw_kabel_rleitung / (double)myGerDaten.anz_leiter);
-					label = this.FindMwLabel(num);
-					textBox = this.FindGwTextBox(num);
-					textBox2 = this.FindMwTextBox(num);
-					num++;
+					float gw_r_leiter = (float)(mwDat.KabelMwDat.gw_kabel_rleitung / (double)myGerDaten.anz_leiter);
+					label = this.FindMwLabel(zeile);
+					textBox_gw = this.FindGwTextBox(zeile);
+					textBox_mw = this.FindMwTextBox(zeile);
+					zeile++;
 					label.Visible = true;
-					textBox.Visible = true;
-					textBox2.Visible = true;
+					textBox_gw.Visible = true;
+					textBox_mw.Visible = true;
 					label.Text = Program.Texte.GetString("test_frm_rleitung_l_str");
-					textBox.Text = num4.ToString("#0.000") + " Ω";
-					textBox2.Text = mwDat.KabelMwDat.mw_kabel_r_l.ToString("#0.000") + " Ω";
-					if (mwDat.KabelMwDat.mw_kabel_r_l <= num4)
+					textBox_gw.Text = gw_r_leiter.ToString("#0.000") + " Ω";
+					textBox_mw.Text = mwDat.KabelMwDat.mw_kabel_r_l.ToString("#0.000") + " Ω";
+					if (mwDat.KabelMwDat.mw_kabel_r_l <= gw_r_leiter)
 					{
-						textBox2.BackColor = Color.Lime;
+						textBox_mw.BackColor = Color.Lime;
 					}
 					else
 					{
-						textBox2.BackColor = Color.Red;
+						textBox_mw.BackColor = Color.Red;
 					}
-					label = this.FindMwLabel(num);
-					textBox = this.FindGwTextBox(num);
-					textBox2 = this.FindMwTextBox(num);
-					num++;
+					label = this.FindMwLabel(zeile);
+					textBox_gw = this.FindGwTextBox(zeile);
+					textBox_mw = this.FindMwTextBox(zeile);
+					zeile++;
 					label.Visible = true;
-					textBox.Visible = true;
-					textBox2.Visible = true;
+					textBox_gw.Visible = true;
+					textBox_mw.Visible = true;
 					label.Text = Program.Texte.GetString("test_frm_rleitung_n_str");
-					textBox.Text = num4.ToString("#0.000") + " Ω";
-					textBox2.Text = mwDat.KabelMwDat.mw_kabel_r_n.ToString("#0.000") + " Ω";
-					if (mwDat.KabelMwDat.mw_kabel_r_n <= num4)
+					textBox_gw.Text = gw_r_leiter.ToString("#0.000") + " Ω";
+					textBox_mw.Text = mwDat.KabelMwDat.mw_kabel_r_n.ToString("#0.000") + " Ω";
+					if (mwDat.KabelMwDat.mw_kabel_r_n <= gw_r_leiter)
 					{
-						textBox2.BackColor = Color.Lime;
+						textBox_mw.BackColor = Color.Lime;
 					}
 					else
 					{
-						textBox2.BackColor = Color.Red;
+						textBox_mw.BackColor = Color.Red;
 					}
-					label = this.FindMwLabel(num);
-					textBox = this.FindGwTextBox(num);
-					textBox2 = this.FindMwTextBox(num);
-					num++;
+					label = this.FindMwLabel(zeile);
+					textBox_gw = this.FindGwTextBox(zeile);
+					textBox_mw = this.FindMwTextBox(zeile);
+					zeile++;
 					label.Visible = true;
-					textBox.Visible = true;
-					textBox2.Visible = true;
+					textBox_gw.Visible = true;
+					textBox_mw.Visible = true;
 					label.Text = Program.Texte.GetString("test_frm_rleitung_pe_str");
-					textBox.Text = num4.ToString("#0.000") + " Ω";
-					textBox2.Text = mwDat.KabelMwDat.mw_kabel_r_pe.ToString("#0.000") + " Ω";
-					if (mwDat.KabelMwDat.mw_kabel_r_pe <= num4)
+					textBox_gw.Text = gw_r_leiter.ToString("#0.000") + " Ω";
+					textBox_mw.Text = mwDat.KabelMwDat.mw_kabel_r_pe.ToString("#0.000") + " Ω";
+					if (mwDat.KabelMwDat.mw_kabel_r_pe <= gw_r_leiter)
 					{
-						textBox2.BackColor = Color.Lime;
+						textBox_mw.BackColor = Color.Lime;
 					}
 					else
 					{
-						textBox2.BackColor = Color.Red;
+						textBox_mw.BackColor = Color.Red;
 					}
 				}
 			}
 			if ((ergebnisse.pr_ablauf & 1048576uL) == 1048576uL && (mypr_ablauf_test & 1048576uL) == 1048576uL)
 			{
-				Label label = this.FindMwLabel(num);
-				TextBox textBox = this.FindGwTextBox(num);
-				TextBox textBox2 = this.FindMwTextBox(num);
-				num++;
+				Label label = this.FindMwLabel(zeile);
+				TextBox textBox_gw = this.FindGwTextBox(zeile);
+				TextBox textBox_mw = this.FindMwTextBox(zeile);
+				zeile++;
 				label.Visible = true;
-				textBox.Visible = true;
-				textBox2.Visible = true;
+				textBox_gw.Visible = true;
+				textBox_mw.Visible = true;
 				label.Text = Program.Texte.GetString("test_frm_upelv_str");
-				textBox.Text = mwDat.PelvMwDat.gw_pelv_upe.ToString("##0.0 V");
-				textBox2.Text = mwDat.PelvMwDat.mw_pelv_upe_peak.ToString("##0.0 V");
+				textBox_gw.Text = mwDat.PelvMwDat.gw_pelv_upe.ToString("##0.0 V");
+				textBox_mw.Text = mwDat.PelvMwDat.mw_pelv_upe_peak.ToString("##0.0 V");
 				// mw_pelv_reserve4 selects the suffix: 1 adds "AC", 2 adds "DC", and any other
 				// value shows the voltage with no suffix.
 				if (mwDat.PelvMwDat.mw_pelv_reserve4 == 1f)
 				{
-					textBox2.Text = mwDat.PelvMwDat.mw_pelv_upe_peak.ToString("##0.0 V") + " AC";
+					textBox_mw.Text = mwDat.PelvMwDat.mw_pelv_upe_peak.ToString("##0.0 V") + " AC";
 				}
 				else if (mwDat.PelvMwDat.mw_pelv_reserve4 == 2f)
 				{
-					textBox2.Text = mwDat.PelvMwDat.mw_pelv_upe_peak.ToString("##0.0 V") + " DC";
+					textBox_mw.Text = mwDat.PelvMwDat.mw_pelv_upe_peak.ToString("##0.0 V") + " DC";
 				}
 				else
 				{
-					textBox2.Text = mwDat.PelvMwDat.mw_pelv_upe_peak.ToString("##0.0 V");
+					textBox_mw.Text = mwDat.PelvMwDat.mw_pelv_upe_peak.ToString("##0.0 V");
 				}
 				if ((mypr_ablauf_not_ok & 1048576uL) == 1048576uL)
 				{
-					textBox2.BackColor = Color.Red;
+					textBox_mw.BackColor = Color.Red;
 				}
 				else
 				{
-					textBox2.BackColor = Color.Lime;
+					textBox_mw.BackColor = Color.Lime;
 				}
 			}
 			// The test-type panel, remark, company and tester are moved to start at the first
 			// unused row, so they follow directly below the last shown result. If all 16 rows are
 			// used, they keep the positions given by the designer.
-			if (num <= 16)
+			if (zeile <= 16)
 			{
-				TextBox textBox = this.FindGwTextBox(num);
-				this.panel_pruefung.Bounds = new Rectangle(0, textBox.Bounds.Location.Y, 300, 60);
+				TextBox textBox_gw = this.FindGwTextBox(zeile);
+				this.panel_pruefung.Bounds = new Rectangle(0, textBox_gw.Bounds.Location.Y, 300, 60);
 				// Each block below is placed under the one above it. Keep this order, because
 				// every line reads the position of the control set just before.
 				this.label_erg_bemerkung.Bounds = new Rectangle(4, this.panel_pruefung.Bounds.Location.Y + this.panel_pruefung.Height, 94, 20);
@@ -2102,15 +2102,15 @@ namespace Miteza
 		{
 			MwDat mwDat = MainForm.myDaten.GetMwDat();
 			Ergebnisse ergebnisse = MainForm.myDaten.GetErgebnisse();
-			bool flag = false;
-			float num;
+			bool iabl_gedruckt = false;
+			float ableit_min;
 			if (MainForm.ReadFirmwareVersion() < 2f)
 			{
-				num = 0.085f;
+				ableit_min = 0.085f;
 			}
 			else
 			{
-				num = 0f;
+				ableit_min = 0f;
 			}
 			MainForm.myDrucker.SetCharGermany();
 			MainForm.myDrucker.SetCenter();
@@ -2244,11 +2244,11 @@ namespace Miteza
 			{
 				MainForm.myDrucker.WriteString(Program.Texte.GetString("test_frm_ifehler_str") + ":");
 				MainForm.myDrucker.SetHorizTab(15);
-				if ((ergebnisse.pr_ablauf & 32uL) == 32uL && (mypr_ablauf_test & 32uL) == 32uL && mwDat.IABLMwDat.mw_iabl_peak < num)
+				if ((ergebnisse.pr_ablauf & 32uL) == 32uL && (mypr_ablauf_test & 32uL) == 32uL && mwDat.IABLMwDat.mw_iabl_peak < ableit_min)
 				{
 					// Below the floor, the floor itself is printed with "<". The stored reading is
 					// not changed here.
-					MainForm.myDrucker.WriteString("<" + num.ToString("#0.000 mA"));
+					MainForm.myDrucker.WriteString("<" + ableit_min.ToString("#0.000 mA"));
 				}
 				else if (mwDat.IABLMwDat.mw_iabl_peak >= 25f)
 				{
@@ -2260,15 +2260,15 @@ namespace Miteza
 				}
 				MainForm.myDrucker.SetHorizTab(25);
 				MainForm.myDrucker.WriteString(mwDat.IABLMwDat.gw_iabl.ToString("#0.0## mA") + "\r\n");
-				flag = true;
+				iabl_gedruckt = true;
 			}
 			if (((ergebnisse.pr_ablauf & 8192uL) == 8192uL && (mypr_ablauf_test & 8192uL) == 8192uL) || ((ergebnisse.pr_ablauf & 16384uL) == 16384uL && (mypr_ablauf_test & 16384uL) == 16384uL) || ((ergebnisse.pr_ablauf & 32768uL) == 32768uL && (mypr_ablauf_test & 32768uL) == 32768uL) || ((ergebnisse.pr_ablauf & 65536uL) == 65536uL && (mypr_ablauf_test & 65536uL) == 65536uL))
 			{
 				MainForm.myDrucker.WriteString(Program.Texte.GetString("test_frm_iabl_str") + ":");
 				MainForm.myDrucker.SetHorizTab(15);
-				if ((ergebnisse.pr_ablauf & 8192uL) == 8192uL && (mypr_ablauf_test & 8192uL) == 8192uL && mwDat.IABLMwDat.mw_iabl_peak < num)
+				if ((ergebnisse.pr_ablauf & 8192uL) == 8192uL && (mypr_ablauf_test & 8192uL) == 8192uL && mwDat.IABLMwDat.mw_iabl_peak < ableit_min)
 				{
-					MainForm.myDrucker.WriteString("<" + num.ToString("#0.000 mA"));
+					MainForm.myDrucker.WriteString("<" + ableit_min.ToString("#0.000 mA"));
 				}
 				else if (mwDat.IABLMwDat.mw_iabl_peak >= 25f)
 				{
@@ -2280,7 +2280,7 @@ namespace Miteza
 				}
 				MainForm.myDrucker.SetHorizTab(25);
 				MainForm.myDrucker.WriteString(mwDat.IABLMwDat.gw_iabl.ToString("#0.0## mA") + "\r\n");
-				flag = true;
+				iabl_gedruckt = true;
 			}
 			if (((ergebnisse.pr_ablauf & 67108864u) == 67108864u && (mypr_ablauf_test & 67108864u) == 67108864u) || ((ergebnisse.pr_ablauf & 134217728u) == 134217728u && (mypr_ablauf_test & 134217728u) == 134217728u))
 			{
@@ -2301,9 +2301,9 @@ namespace Miteza
 			{
 				MainForm.myDrucker.WriteString(Program.Texte.GetString("test_frm_ib_str") + ":");
 				MainForm.myDrucker.SetHorizTab(15);
-				if ((ergebnisse.pr_ablauf & 512uL) == 512uL && (mypr_ablauf_test & 512uL) == 512uL && mwDat.IBMwDat.mw_ib_peak < num)
+				if ((ergebnisse.pr_ablauf & 512uL) == 512uL && (mypr_ablauf_test & 512uL) == 512uL && mwDat.IBMwDat.mw_ib_peak < ableit_min)
 				{
-					MainForm.myDrucker.WriteString("<" + num.ToString("#0.000 mA"));
+					MainForm.myDrucker.WriteString("<" + ableit_min.ToString("#0.000 mA"));
 				}
 				else if (mwDat.IBMwDat.mw_ib_peak >= 25f)
 				{
@@ -2320,7 +2320,7 @@ namespace Miteza
 			{
 				// The fault current and function result are printed only when no leakage row was
 				// printed above, so the current is not listed twice.
-				if (!flag)
+				if (!iabl_gedruckt)
 				{
 					if ((ergebnisse.pr_ablauf & 33554432u) == 33554432u)
 					{
@@ -2331,9 +2331,9 @@ namespace Miteza
 						MainForm.myDrucker.WriteString(Program.Texte.GetString("test_frm_ifehler_str") + ":");
 					}
 					MainForm.myDrucker.SetHorizTab(15);
-					if ((ergebnisse.pr_ablauf & 131072uL) == 131072uL && (mypr_ablauf_test & 131072uL) == 131072uL && mwDat.FunktMwDat.mw_funkt_ifehler_peak < num)
+					if ((ergebnisse.pr_ablauf & 131072uL) == 131072uL && (mypr_ablauf_test & 131072uL) == 131072uL && mwDat.FunktMwDat.mw_funkt_ifehler_peak < ableit_min)
 					{
-						MainForm.myDrucker.WriteString("<" + num.ToString("#0.000 mA"));
+						MainForm.myDrucker.WriteString("<" + ableit_min.ToString("#0.000 mA"));
 					}
 					else if (mwDat.FunktMwDat.mw_funkt_ifehler_peak >= 25f)
 					{
@@ -2372,8 +2372,8 @@ namespace Miteza
 				MainForm.myDrucker.SetHorizTab(15);
 				if ((mypr_ablauf_not_ok & 524288uL) == 524288uL)
 				{
-					uint num2 = ergebnisse.landeskenner;
-					if (num2 != 2055u && num2 != 3081u && num2 != 5129u)
+					uint landeskenner = ergebnisse.landeskenner;
+					if (landeskenner != 2055u && landeskenner != 3081u && landeskenner != 5129u)
 					{
 						if (mwDat.KabelMwDat.mw_kabel_rleitung_peak >= 30f)
 						{
@@ -2414,22 +2414,22 @@ namespace Miteza
 				{
 					// This uses the same even share of the cable limit over anz_leiter as the
 					// display.
-					float num3 = (float)(mwDat.KabelMwDat.gw_kabel_rleitung / (double)myGerDaten.anz_leiter);
+					float gw_r_leiter = (float)(mwDat.KabelMwDat.gw_kabel_rleitung / (double)myGerDaten.anz_leiter);
 					MainForm.myDrucker.WriteString(Program.Texte.GetString("test_frm_rleitung_l_str") + ":");
 					MainForm.myDrucker.SetHorizTab(15);
 					MainForm.myDrucker.WriteString(mwDat.KabelMwDat.mw_kabel_r_l.ToString("#0.000") + " Ω");
 					MainForm.myDrucker.SetHorizTab(25);
-					MainForm.myDrucker.WriteString(num3.ToString("#0.0##") + " Ω\r\n");
+					MainForm.myDrucker.WriteString(gw_r_leiter.ToString("#0.0##") + " Ω\r\n");
 					MainForm.myDrucker.WriteString(Program.Texte.GetString("test_frm_rleitung_n_str") + ":");
 					MainForm.myDrucker.SetHorizTab(15);
 					MainForm.myDrucker.WriteString(mwDat.KabelMwDat.mw_kabel_r_n.ToString("#0.000") + " Ω");
 					MainForm.myDrucker.SetHorizTab(25);
-					MainForm.myDrucker.WriteString(num3.ToString("#0.0##") + " Ω\r\n");
+					MainForm.myDrucker.WriteString(gw_r_leiter.ToString("#0.0##") + " Ω\r\n");
 					MainForm.myDrucker.WriteString(Program.Texte.GetString("test_frm_rleitung_pe_str") + ":");
 					MainForm.myDrucker.SetHorizTab(15);
 					MainForm.myDrucker.WriteString(mwDat.KabelMwDat.mw_kabel_r_pe.ToString("#0.000") + " Ω");
 					MainForm.myDrucker.SetHorizTab(25);
-					MainForm.myDrucker.WriteString(num3.ToString("#0.0##") + " Ω\r\n");
+					MainForm.myDrucker.WriteString(gw_r_leiter.ToString("#0.0##") + " Ω\r\n");
 				}
 			}
 			if ((ergebnisse.pr_ablauf & 1048576uL) == 1048576uL && (mypr_ablauf_test & 1048576uL) == 1048576uL)
