@@ -52,6 +52,7 @@ HAQ0:
         ' ooo holds the error text shown at ENDE1. It is emptied here so that a successful load
         ' does not repeat a message from an earlier click.
         ooo = "" : oo = ""
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose() : PictureBox1.Image = Nothing
 
         If Lastfall = "P" Then
             TextBox24.Text = "Modul 2: Zuströmung von Wasser durch ungeregelte Pumpenförderung"
