@@ -53,6 +53,7 @@ Partial Public Class Form1
         Datei = Objektbezeichnung + "Behaelter.dat"
         ' Input mode fails if the file does not exist yet.
         FileOpen(1, Datei, OpenMode.Input)
+        Try
         Input(1, V)
         Input(1, SG)
         Input(1, DP)
@@ -85,7 +86,9 @@ Partial Public Class Form1
             Input(1, D(i))
         Next
         Input(1, imax)
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
     End Sub
 End Class
 End Namespace

@@ -105,6 +105,10 @@ Namespace Programm.Tests
             Klick(f, "Button6")
             Assert.Equal(Form4.fo24(0.2!), K(f, "TextBox17").Text)
             Assert.Equal(Form4.fo34(f.mW1P), K(f, "TextBox23").Text)
+            ' A cut-off container file stops the display, but the file is closed again for saving.
+            File.WriteAllText("TABehaelter.dat", "1,")
+            Assert.ThrowsAny(Of Exception)(Sub() Klick(f, "Button6"))
+            f.SPEICHERUNG_Behaelter()
             f.Close()
         End Sub
 
