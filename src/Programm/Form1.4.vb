@@ -70,6 +70,7 @@ Partial Public Class Form1
         ' Lastfall is cleared first so that a code from an earlier click cannot remain when no
         ' case is selected now.
         Lastfall = ""
+        ooo = ""
         ' The checks run in the order RadioButton1 to RadioButton17, and the first checked button
         ' decides the case. Each one sets Lastfall and jumps to its label, so no later check runs
         ' after a match.
@@ -107,7 +108,7 @@ L1:
         ' Programmdatei is prepended with no separator, so it must already end in one.
         ' Image.FromFile throws if the file is missing or is not a valid image. The exception ends
         ' the handler before NULLEINTRAG and the resets run.
-        PictureBox1.Image = Image.FromFile(Programmdatei & "Pumpenzufluss.jpg")
+        LastfallBildLaden(Programmdatei & "Pumpenzufluss.jpg")
         PictureBox1.Visible = True
         NULLEINTRAG()
         ' Every input and result of case P is reset to -1000 after NULLEINTRAG. So -1000 is the
@@ -164,7 +165,7 @@ L2:     '#######################################################################
 
 
         TextBox24.Text = "Modul 2: Zuströmung von Wasser durch ungeregeltes Stellventil" 'Programmablauf
-        PictureBox1.Image = Image.FromFile(Programmdatei & "Ventilzufluss.jpg")
+        LastfallBildLaden(Programmdatei & "Ventilzufluss.jpg")
         PictureBox1.Visible = True
         NULLEINTRAG()
         pV = -1000
@@ -198,7 +199,7 @@ L4:     '#######################################################################
         TextBox130.Text = ""
 
         TextBox24.Text = "Modul 2: Zuströmung von Druckmedium durch ungeregelten Druckminderer" 'Für alle Druckmedien Art 1:Wasser  2:Wasserdampf; Prozedurname Druckmedienzufluss
-        PictureBox1.Image = Image.FromFile(Programmdatei & "Druckmedienzufluss.jpg")
+        LastfallBildLaden(Programmdatei & "Druckmedienzufluss.jpg")
         PictureBox1.Visible = True
         NULLEINTRAG()
         pM = -1000            'Druck vor dem Druckminderer
@@ -244,7 +245,7 @@ L6:     '#######################################################################
         TextBox130.Text = ""
 
         TextBox24.Text = "Modul 2: Zuströmung von Wasser durch Rohrbruch" 'Programmablauf
-        PictureBox1.Image = Image.FromFile(Programmdatei & "Rohrbruch.jpg")
+        LastfallBildLaden(Programmdatei & "Rohrbruch.jpg")
         PictureBox1.Visible = True
         NULLEINTRAG()
         pR = -1000
@@ -277,7 +278,7 @@ L7Dampf:     '##################################################################
         TextBox130.Text = ""
 
         TextBox24.Text = "Modul 2: Zuströmung von Wasserdampf durch Rohrbruch_Dampf" 'Programmablauf
-        PictureBox1.Image = Image.FromFile(Programmdatei & "Rohrbruch_Dampf.jpg")
+        LastfallBildLaden(Programmdatei & "Rohrbruch_Dampf.jpg")
         PictureBox1.Visible = True
         'Modul 2 G1*    : Zuströmung von Medium durch Rohrbruch
         NULLEINTRAG()
@@ -308,7 +309,7 @@ L9:     '#######################################################################
 
         ' H1 asks only for QH and tmax. Its four results start at -1000.
         TextBox24.Text = "Modul 2: Aufheizung des abgesperrten Behälterinhalts H1"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H1.jpg")
+        LastfallBildLaden(Programmdatei & "H1.jpg")
         PictureBox1.Visible = True
         NULLEINTRAG()
         QH = -1000              'Temp.-unabhäng.zuge.Wärmeleistung
@@ -338,7 +339,7 @@ L10a:
         TextBox130.Text = ""
 
         TextBox24.Text = "Modul 2: Aufheizung des abgesperrten Behälterinhalts H2"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H2.jpg")
+        LastfallBildLaden(Programmdatei & "H2.jpg")
         PictureBox1.Visible = True
         NULLEINTRAG()
         tH = -1000              'Konstante Temperatur im Fall einer latenten Wärmeentbindung
@@ -367,7 +368,7 @@ L11a: '#########################################################################
         TextBox130.Text = ""
 
         TextBox24.Text = "Modul 2: Aufheizung des abgesperrten Behälterinhalts H3"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H3.jpg")
+        LastfallBildLaden(Programmdatei & "H3.jpg")
         PictureBox1.Visible = True
         NULLEINTRAG()
         tH = -1000                     'Konstante Temperatur im Fall einer latenten Wärmeentbindung
@@ -404,7 +405,7 @@ L12a:   '#######################################################################
         TextBox130.Text = ""
 
         TextBox24.Text = "Modul 2: Aufheizung des zirkulierenden Anlageninhalts bei verhinderter Wärmeabfuhr H4"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H4.jpg")
+        LastfallBildLaden(Programmdatei & "H4.jpg")
         PictureBox1.Visible = True
         NULLEINTRAG()
         QH = -1000              'Temp.-unabhäng.zuge.Wärmeleistung
@@ -433,7 +434,7 @@ L13a:   '#######################################################################
         TextBox130.Text = ""
 
         TextBox24.Text = "Modul 2: Aufheizung des zirkulierenden Anlageninhalts bei verhinderter Wärmeabfuhr H5"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H5.jpg")
+        LastfallBildLaden(Programmdatei & "H5.jpg")
         PictureBox1.Visible = True
 
         NULLEINTRAG()
@@ -463,7 +464,7 @@ L14a:   '#######################################################################
         TextBox130.Text = ""
 
         TextBox24.Text = "Modul 2: Aufheizung des zirkulierenden Anlageninhalts bei verhinderter Wärmeabfuhr H6"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H6.jpg")
+        LastfallBildLaden(Programmdatei & "H6.jpg")
         PictureBox1.Visible = True
 
         'Modul 2 H6
@@ -502,7 +503,7 @@ L15a: '#########################################################################
         ooo = "" : oo = ""
 
         TextBox24.Text = "Modul 2: Verdampfen des abgesperrten Behälterinhalts H7"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H7.jpg")
+        LastfallBildLaden(Programmdatei & "H7.jpg")
         PictureBox1.Visible = True
 
         ' The picture and heading have already switched to the new case by this point. If
@@ -531,7 +532,7 @@ L16a:   '#######################################################################
         ooo = "" : oo = ""
 
         TextBox24.Text = "Modul 2: Verdampfen des abgesperrten Behälterinhalts H8"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H8.jpg")
+        LastfallBildLaden(Programmdatei & "H8.jpg")
         PictureBox1.Visible = True
 
         If System.IO.File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo Weiter
@@ -561,7 +562,7 @@ L17a:  '########################################################################
         ooo = "" : oo = ""
 
         TextBox24.Text = "Modul 2: Verdampfen des abgesperrten Behälterinhalts H9"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H9.jpg")
+        LastfallBildLaden(Programmdatei & "H9.jpg")
         PictureBox1.Visible = True
 
         If System.IO.File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo Weiter
@@ -595,7 +596,7 @@ L18a:   '#######################################################################
         ooo = "" : oo = ""
 
         TextBox24.Text = "Modul 2: Aufheizen/Verdampfen des Behälterinhalts bei konstanter Zuströmung H10"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H10.jpg")
+        LastfallBildLaden(Programmdatei & "H10.jpg")
         PictureBox1.Visible = True
 
         ' Same existence check and jump as in H7, so a missing file leaves the previous labels in
@@ -631,7 +632,7 @@ L19a:   '#######################################################################
         ooo = "" : oo = ""
 
         TextBox24.Text = "Modul 2: Aufheizen/Verdampfen des Behälterinhalts bei konstanter Zuströmung H11"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H11.jpg")
+        LastfallBildLaden(Programmdatei & "H11.jpg")
         PictureBox1.Visible = True
 
         If System.IO.File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo Weiter
@@ -674,7 +675,7 @@ L20a:   '#######################################################################
         ooo = "" : oo = ""
 
         TextBox24.Text = "Modul 2: Aufheizen/Verdampfen des Behälterinhalts bei konstanter Zuströmung H12"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H12.jpg")
+        LastfallBildLaden(Programmdatei & "H12.jpg")
         PictureBox1.Visible = True
 
         If System.IO.File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo Weiter
@@ -718,6 +719,12 @@ Weiter: '#######################################################################
         ' This overwrites any text written to TextBox130 earlier in the same click. Inside this
         ' handler only the failed Behaelter.dat check gets here with ooo set.
         If ooo <> "" Then TextBox130.Text = ooo : Beep()
+    End Sub
+
+    Private Sub LastfallBildLaden(ByVal Datei As String)
+        Dim altesBild As Image = PictureBox1.Image
+        PictureBox1.Image = Image.FromFile(Datei)
+        If altesBild IsNot Nothing Then altesBild.Dispose()
     End Sub
 
 

@@ -141,7 +141,7 @@ Partial Public Class Form1
         ' Objektbezeichnung are joined to the file names with no separator added, so they must
         ' already form the full prefix. The picture is loaded before the container file check, so
         ' it also appears when that check aborts.
-        PictureBox1.Image = Image.FromFile(Programmdatei & "Pumpenzufluss.jpg")
+        LastfallBildLaden(Programmdatei & "Pumpenzufluss.jpg")
         PictureBox1.Visible = True
 
         ' Without the container file the case stops here, before LADEN_Behaelter is called.
@@ -409,7 +409,7 @@ Partial Public Class Form1
         oo = ""
 
         TextBox24.Text = "Modul 2: Zuströmung von Wasser durch ungeregeltes Stellventil"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "Ventilzufluss.jpg")
+        LastfallBildLaden(Programmdatei & "Ventilzufluss.jpg")
         PictureBox1.Visible = True
 
         If File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo 46
@@ -653,7 +653,7 @@ Partial Public Class Form1
         oo = ""
 
         TextBox24.Text = "Modul 2: Zuströmung von Druckmedium durch ungeregelten Druckminderer"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "Druckmedienzufluss.jpg")
+        LastfallBildLaden(Programmdatei & "Druckmedienzufluss.jpg")
         PictureBox1.Visible = True
 
         If File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo 46
@@ -938,7 +938,7 @@ coM:
         oo = ""
 
         TextBox24.Text = "Modul 2: Zuströmung von Wasser durch Rohrbruch"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "Rohrbruch.jpg")
+        LastfallBildLaden(Programmdatei & "Rohrbruch.jpg")
         PictureBox1.Visible = True
 
         If File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo 46
@@ -1163,7 +1163,7 @@ coM:
         oo = ""
 
         TextBox24.Text = "Modul 2: Zuströmung von Wasserdampf durch Rohrbruch_Dampf"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "Rohrbruch_Dampf.jpg")
+        LastfallBildLaden(Programmdatei & "Rohrbruch_Dampf.jpg")
         PictureBox1.Visible = True
 
         If File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo 46
@@ -1305,7 +1305,7 @@ coM:
         oo = ""
 
         TextBox24.Text = "Modul 2: Aufheizung des abgesperrten Behälterinhalts H1"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H1.jpg")
+        LastfallBildLaden(Programmdatei & "H1.jpg")
         PictureBox1.Visible = True
 
         If File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo 46
@@ -1428,7 +1428,7 @@ coM:
         oo = ""
 
         TextBox24.Text = "Modul 2: Aufheizung des abgesperrten Behälterinhalts H2"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H2.jpg")
+        LastfallBildLaden(Programmdatei & "H2.jpg")
         PictureBox1.Visible = True
 
         If File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo 46
@@ -1551,7 +1551,7 @@ coM:
         oo = ""
 
         TextBox24.Text = "Modul 2: Aufheizung des abgesperrten Behälterinhalts H3"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H3.jpg")
+        LastfallBildLaden(Programmdatei & "H3.jpg")
         PictureBox1.Visible = True
 
         If File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo 46
@@ -1697,7 +1697,7 @@ coM:
         oo = ""
 
         TextBox24.Text = "Modul 2: Aufheizung des zirkulierenden Anlageninhalts bei verhinderter Wärmeabfuhr H4"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H4.jpg")
+        LastfallBildLaden(Programmdatei & "H4.jpg")
         PictureBox1.Visible = True
 
         If File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo 46
@@ -1819,7 +1819,7 @@ coM:
         oo = ""
 
         TextBox24.Text = "Modul 2: Aufheizung des zirkulierenden Anlageninhalts bei verhinderter Wärmeabfuhr H5"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H5.jpg")
+        LastfallBildLaden(Programmdatei & "H5.jpg")
         PictureBox1.Visible = True
 
         If File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo 46
@@ -1949,7 +1949,7 @@ coM:
         oo = ""
 
         TextBox24.Text = "Modul 2: Aufheizung des zirkulierenden Anlageninhalts bei verhinderter Wärmeabfuhr H6"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H6.jpg")
+        LastfallBildLaden(Programmdatei & "H6.jpg")
         PictureBox1.Visible = True
 
         If File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo 46
@@ -2105,7 +2105,7 @@ coM:
         oo = ""
 
         TextBox24.Text = "Modul 2: Verdampfen des abgesperrten Behälterinhalts H7"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H7.jpg")
+        LastfallBildLaden(Programmdatei & "H7.jpg")
         PictureBox1.Visible = True
 
         If File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo 46
@@ -2192,7 +2192,7 @@ coM:
         oo = ""
 
         TextBox24.Text = "Modul 2: Verdampfen des abgesperrten Behälterinhalts H8"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H8.jpg")
+        LastfallBildLaden(Programmdatei & "H8.jpg")
         PictureBox1.Visible = True
 
         If File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo 46
@@ -2289,7 +2289,7 @@ coM:
         oo = ""
 
         TextBox24.Text = "Modul 2: Verdampfen des abgesperrten Behälterinhalts H9"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H9.jpg")
+        LastfallBildLaden(Programmdatei & "H9.jpg")
         PictureBox1.Visible = True
 
         If File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo 46
@@ -2404,7 +2404,7 @@ coM:
         oo = ""
 
         TextBox24.Text = "Modul 2: Aufheizen/Verdampfen des Behälterinhalts bei konstanter Zuströmung H10"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H10.jpg")
+        LastfallBildLaden(Programmdatei & "H10.jpg")
         PictureBox1.Visible = True
 
         If File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo 46
@@ -2569,7 +2569,7 @@ coM:
         ooo = ""
         oo = ""
         TextBox24.Text = "Modul 2: Aufheizen/Verdampfen des Behälterinhalts bei konstanter Zuströmung H11"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H11.jpg")
+        LastfallBildLaden(Programmdatei & "H11.jpg")
         PictureBox1.Visible = True
 
         If File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo 46
@@ -2750,7 +2750,7 @@ coM:
         oo = ""
 
         TextBox24.Text = "Modul 2: Aufheizen/Verdampfen des Behälterinhalts bei konstanter Zuströmung H12"
-        PictureBox1.Image = Image.FromFile(Programmdatei & "H12.jpg")
+        LastfallBildLaden(Programmdatei & "H12.jpg")
         PictureBox1.Visible = True
 
         If File.Exists(Objektbezeichnung & "Behaelter.dat") = False Then ooo = "Behälterdatei nicht vorhanden! Variante Druckabsicherung erstellen!" : Beep() : GoTo 46

@@ -93,6 +93,12 @@ Namespace Programm.Tests
             Eingabe(f, "RadioButton1")
             Klick(f, "Button9")
             Assert.Equal("Druck pRP falsch! (pRP >= 0,1)", K(f, "TextBox130").Text)
+            ' The missing container file reported for H7 is not repeated for the next case.
+            File.Delete("TLBehaelter.dat")
+            Eingabe(f, "RadioButton12")
+            Assert.StartsWith("Behälterdatei nicht vorhanden!", K(f, "TextBox130").Text)
+            Eingabe(f, "RadioButton1")
+            Assert.Equal("", K(f, "TextBox130").Text)
             f.Close()
         End Sub
 
