@@ -50,6 +50,7 @@ Partial Public Class Form1
         ' any variable is changed.
         FileOpen(1, Datei, OpenMode.Input)
 
+        Try
         ' Input converts each item to the variable's declared type. A file with fewer items raises
         ' an end-of-file error after the earlier variables have already been overwritten.
         Input(1, pRP)
@@ -69,7 +70,9 @@ Partial Public Class Form1
         Input(1, rhoW1P)
         Input(1, rhoW2P)
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
 
     End Sub
 	
@@ -97,6 +100,7 @@ Partial Public Class Form1
 	Sub LADEN_Ventilzufluss()
         Datei = Objektbezeichnung & "Ventilzufluss" & ".dat"
         FileOpen(1, Datei, OpenMode.Input)
+        Try
 
         Input(1, pV)
         Input(1, HV)
@@ -111,7 +115,9 @@ Partial Public Class Form1
         Input(1, rhoW1V)
         Input(1, rhoW2V)
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
 
     End Sub
 	
@@ -143,6 +149,7 @@ Partial Public Class Form1
 	Sub LADEN_Druckmedienzufluss()
         Datei = Objektbezeichnung & "Druckmedienzufluss" & ".dat"
         FileOpen(1, Datei, OpenMode.Input)
+        Try
 
         Input(1, pM)
         Input(1, HM)
@@ -160,7 +167,9 @@ Partial Public Class Form1
         Input(1, rhoD2M)
         Input(1, rhoW2M)
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
 
     End Sub
 	
@@ -188,6 +197,7 @@ Partial Public Class Form1
 	Sub LADEN_Rohrbruch()
         Datei = Objektbezeichnung & "Rohrbruch" & ".dat"
         FileOpen(1, Datei, OpenMode.Input)
+        Try
 
         Input(1, pR)
         Input(1, HR)
@@ -202,7 +212,9 @@ Partial Public Class Form1
         Input(1, rhoW1R)
         Input(1, rhoW2R)
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
 
     End Sub
 	
@@ -223,6 +235,7 @@ Partial Public Class Form1
 	Sub LADEN_Rohrbruch_Dampf()
         Datei = Objektbezeichnung & "Rohrbruch_Dampf" & ".dat"
         FileOpen(1, Datei, OpenMode.Input)
+        Try
 
         Input(1, pRD)
         Input(1, tRD)
@@ -230,7 +243,9 @@ Partial Public Class Form1
         Input(1, mWD1RD)
         Input(1, rhoWD1RD)
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
 
     End Sub
 	
@@ -256,6 +271,7 @@ Partial Public Class Form1
 	Sub LADEN_H1()
         Datei = Objektbezeichnung & "H1" & ".dat"
         FileOpen(1, Datei, OpenMode.Input)
+        Try
 
         Input(1, QH)
         Input(1, tmax)
@@ -264,7 +280,9 @@ Partial Public Class Form1
         Input(1, rhoW1H1)
         Input(1, rhoW2H1)
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
 
     End Sub
 	
@@ -293,6 +311,7 @@ Partial Public Class Form1
 
         Datei = Objektbezeichnung & "H2" & ".dat"
         FileOpen(1, Datei, OpenMode.Input)
+        Try
 
         Input(1, tH)
         Input(1, A1s)
@@ -302,7 +321,9 @@ Partial Public Class Form1
         Input(1, rhoW1H2)
         Input(1, rhoW2H2)
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
 
     End Sub
 	
@@ -328,6 +349,7 @@ Partial Public Class Form1
 	Sub LADEN_H3()
         Datei = Objektbezeichnung & "H3" & ".dat"
         FileOpen(1, Datei, OpenMode.Input)
+        Try
 
         Input(1, tH)
         Input(1, A1s)
@@ -340,7 +362,9 @@ Partial Public Class Form1
         Input(1, rhoW1H3)
         Input(1, rhoW2H3)
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
 
     End Sub
 	
@@ -362,6 +386,7 @@ Partial Public Class Form1
 	Sub LADEN_H4()
         Datei = Objektbezeichnung & "H4" & ".dat"
         FileOpen(1, Datei, OpenMode.Input)
+        Try
 
         Input(1, QH)
         Input(1, tmax)
@@ -370,7 +395,9 @@ Partial Public Class Form1
         Input(1, rhoW1H4)
         Input(1, rhoW2H4)
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
 
     End Sub
 	

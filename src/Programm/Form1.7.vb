@@ -31,6 +31,7 @@ Partial Public Class Form1
         Datei = Objektbezeichnung & "H5.dat"
         ' Input mode needs the file to exist, so a case that was never saved cannot be loaded.
         FileOpen(1, Datei, OpenMode.Input)
+        Try
 
         Input(1, tH)
         Input(1, A1s)
@@ -44,7 +45,9 @@ Partial Public Class Form1
 
         ' File number 1 is used by every save and load, so it must be closed before another of
         ' these routines opens it.
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
     End Sub
 
 
@@ -69,6 +72,7 @@ Partial Public Class Form1
     Sub LADEN_H6()
         Datei = Objektbezeichnung & "H6.dat"
         FileOpen(1, Datei, OpenMode.Input)
+        Try
 
         Input(1, tH)
         Input(1, A1s)
@@ -82,7 +86,9 @@ Partial Public Class Form1
         Input(1, rhoW1H6)
         Input(1, rhoW2H6)
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
     End Sub
 
 
@@ -99,12 +105,15 @@ Partial Public Class Form1
     Sub LADEN_H7()
         Datei = Objektbezeichnung & "H7.dat"
         FileOpen(1, Datei, OpenMode.Input)
+        Try
 
         Input(1, QH)
         Input(1, mWD1H7)
         Input(1, rhoWD1H7)
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
     End Sub
 
     Sub SPEICHERUNG_H8()
@@ -122,6 +131,7 @@ Partial Public Class Form1
     Sub LADEN_H8()
         Datei = Objektbezeichnung & "H8.dat"
         FileOpen(1, Datei, OpenMode.Input)
+        Try
 
         Input(1, tH)
         Input(1, A2s)
@@ -129,7 +139,9 @@ Partial Public Class Form1
         Input(1, mWD1H8)
         Input(1, rhoWD1H8)
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
     End Sub
 
     Sub SPEICHERUNG_H9()
@@ -150,6 +162,7 @@ Partial Public Class Form1
     Sub LADEN_H9()
         Datei = Objektbezeichnung & "H9.dat"
         FileOpen(1, Datei, OpenMode.Input)
+        Try
 
         Input(1, tH)
         Input(1, A2s)
@@ -160,7 +173,9 @@ Partial Public Class Form1
         Input(1, mWD1H9)
         Input(1, rhoWD1H9)
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
     End Sub
 
     Sub SPEICHERUNG_H10()
@@ -182,6 +197,7 @@ Partial Public Class Form1
     Sub LADEN_H10()
         Datei = Objektbezeichnung & "H10.dat"
         FileOpen(1, Datei, OpenMode.Input)
+        Try
 
         Input(1, QH)
         Input(1, tZ)
@@ -193,7 +209,9 @@ Partial Public Class Form1
         Input(1, mWD1H10)
         Input(1, rhoWD1H10)
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
     End Sub
 
     Sub SPEICHERUNG_H11()
@@ -218,6 +236,7 @@ Partial Public Class Form1
     Sub LADEN_H11()
         Datei = Objektbezeichnung & "H11.dat"
         FileOpen(1, Datei, OpenMode.Input)
+        Try
 
         Input(1, tH)
         Input(1, AG)
@@ -232,7 +251,9 @@ Partial Public Class Form1
         Input(1, mWD1H11)
         Input(1, rhoWD1H11)
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
     End Sub
 
     Sub SPEICHERUNG_H12()
@@ -261,6 +282,7 @@ Partial Public Class Form1
     Sub LADEN_H12()
         Datei = Objektbezeichnung & "H12.dat"
         FileOpen(1, Datei, OpenMode.Input)
+        Try
 
         Input(1, tH)
         Input(1, AG)
@@ -278,7 +300,9 @@ Partial Public Class Form1
         Input(1, mWD1H12)
         Input(1, rhoWD1H12)
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
     End Sub
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         LADEN_Behaelter()
