@@ -64,6 +64,7 @@ Partial Public Class Form2
         ' These Input calls must mirror the Write calls one for one. Write puts strings in quotes,
         ' and Input strips them again.
         FileOpen(1, Datei, OpenMode.Input)
+        Try
         Input(1, V) : Input(1, SG) : Input(1, DP)
         Input(1, pA1) : Input(1, pA2) : Input(1, pAnl)
         Input(1, H1) : Input(1, H2) : Input(1, W)
@@ -81,7 +82,9 @@ Partial Public Class Form2
 
         ' Reads the last of the 300 fields.
         Input(1, imax)
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
     End Sub
     ''' <summary>
     ''' Fills the grid from the data file, not from the values already in memory. The load therefore

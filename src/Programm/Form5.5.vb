@@ -44,9 +44,12 @@ Partial Public Class Form5
     End Sub
     Private Sub LADEN_Zuleitung(ByVal Name As String)
         FileOpen(1, Name, OpenMode.Input)
+        Try
         Input(1, lZ) : Input(1, ZetaZ) : Input(1, dZ) : Input(1, DpZ0q) : Input(1, DpZq)
         Input(1, wW) : Input(1, wD) : Input(1, wND) : Input(1, p)
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
     End Sub
     Private Sub SPEICHERN_Zuleitung(ByVal Name As String)
         FileOpen(1, Name, OpenMode.Output)
@@ -70,11 +73,14 @@ Partial Public Class Form5
     End Sub
     Private Sub LADEN_Abblasesystem(ByVal Name As String)
         FileOpen(1, Name, OpenMode.Input)
+        Try
         Input(1, Ausschrift)
         Input(1, pFG) : Input(1, SYS) : Input(1, epsA) : Input(1, lAb) : Input(1, ZetaAb) : Input(1, dAb) : Input(1, dWF)
         Input(1, lDA) : Input(1, ZetaDA) : Input(1, dDA) : Input(1, pGf) : Input(1, pGg) : Input(1, pGfg)
         Input(1, hWV) : Input(1, hWV0) : Input(1, wW) : Input(1, wAW) : Input(1, wD) : Input(1, wA)
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
     End Sub
     Private Sub SPEICHERN_Abblasesystem(ByVal Name As String)
         FileOpen(1, Name, OpenMode.Output)
