@@ -73,15 +73,15 @@ Partial Public Class Form4
     End Function
     Public Function fo52(ByVal x) As Object
         Dim v As Single = Math.Abs(x)
-        If v < 9.95 And x >= 0 Then fo52 = Format(v, "    0.00")
-        If v < 9.95 And x < 0 Then fo52 = Format(v, "   -0.00")
-        If v >= 9.95 And x >= 0 Then fo52 = Format(v, "   00.00")
-        If v >= 9.95 And x < 0 Then fo52 = Format(v, "  -00.00")
-        If v >= 99.95 And x >= 0 Then fo52 = Format(v, "  000.00")
-        If v >= 99.95 And x < 0 Then fo52 = Format(v, " -000.00")
-        If v >= 999.95 And x >= 0 Then fo52 = Format(v, " 0000.00")
-        If v >= 999.95 And x < 0 Then fo52 = Format(v, "-0000.00")
-        If v >= 9999.95 And x >= 0 Then fo52 = Format(v, "00000.00")
+        If v < 9.995 And x >= 0 Then fo52 = Format(v, "    0.00")
+        If v < 9.995 And x < 0 Then fo52 = Format(v, "   -0.00")
+        If v >= 9.995 And x >= 0 Then fo52 = Format(v, "   00.00")
+        If v >= 9.995 And x < 0 Then fo52 = Format(v, "  -00.00")
+        If v >= 99.995 And x >= 0 Then fo52 = Format(v, "  000.00")
+        If v >= 99.995 And x < 0 Then fo52 = Format(v, " -000.00")
+        If v >= 999.995 And x >= 0 Then fo52 = Format(v, " 0000.00")
+        If v >= 999.995 And x < 0 Then fo52 = Format(v, "-0000.00")
+        If v >= 9999.995 And x >= 0 Then fo52 = Format(v, "00000.00")
     End Function
     Public Function fo50(ByVal x) As Object
         Dim v As Single = Math.Abs(x)
