@@ -8,7 +8,9 @@ Partial Public Class Form5
         TextBox322.Text = ""
         Call NULLEINTRAG()
 
+        Dim altesBild As Image = PictureBox1.Image
         PictureBox1.Image = Image.FromFile(Programmdatei & "Abblasesysteme.jpg")
+        If altesBild IsNot Nothing Then altesBild.Dispose()
         PictureBox1.Visible = True
         ' N stays 0 when no button is checked, which triggers the warning. If several are checked,
         ' the last test that matches wins.

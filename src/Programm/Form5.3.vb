@@ -23,7 +23,9 @@ Partial Public Class Form5
         'Behälterdaten aus Datei übertragen
 
         '########Laden des Übersichtsbildes Abblasesysteme.jpg 
+        Dim altesBild As Image = PictureBox1.Image
         PictureBox1.Image = Image.FromFile(Programmdatei & "Abblasesysteme.jpg")
+        If altesBild IsNot Nothing Then altesBild.Dispose()
         'dieKurzbeschreibungder Systeme kann angezeigt werden.
         PictureBox1.Visible = True
         ' Clears the selection and any old message so that a message from the previous run is not
