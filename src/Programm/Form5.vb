@@ -81,7 +81,9 @@ Partial Public Class Form5
             LADEN_Behaelter()
             ' Abblasesysteme.jpg must exist under Programmdatei. Unlike the data files, its
             ' presence is not tested first, and Image.FromFile throws when the file is missing.
+            Dim altesBild As Image = PictureBox1.Image
             PictureBox1.Image = Image.FromFile(Programmdatei & "Abblasesysteme.jpg")
+            If altesBild IsNot Nothing Then altesBild.Dispose()
             PictureBox1.Visible = True
             Dim wert As Boolean
             ' N is a public field that keeps its value between clicks, so it must be reset here.
