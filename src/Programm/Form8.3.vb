@@ -39,6 +39,7 @@ Partial Public Class Form8
         ' repaint of the window can erase the chart until the next click.
         dc = CreateGraphics()
         dc.Clear(BackColor)
+        dc.Dispose()
 
         Korrekturzahl_BQ = 0
 
