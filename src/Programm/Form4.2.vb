@@ -42,6 +42,10 @@ Partial Public Class Form4
         If y >= 9.5 And x >= 0 Then
             fo20 = Format(y, "00")
         End If
+
+        If y >= 9.5 And x < 0 Then
+            fo20 = Format(y, "-00")
+        End If
     End Function
 #End Region
 
@@ -199,6 +203,10 @@ Partial Public Class Form4
         If y >= 9.995 And x >= 0 Then
             fo22 = Format(y, "00.00")
         End If
+
+        If y >= 9.995 And x < 0 Then
+            fo22 = Format(y, "-00.00")
+        End If
     End Function
 #End Region
 
@@ -218,6 +226,10 @@ Partial Public Class Form4
         If y >= 9.9995 And x >= 0 Then
             fo23 = Format(y, "00.000")
         End If
+
+        If y >= 9.9995 And x < 0 Then
+            fo23 = Format(y, "-00.000")
+        End If
     End Function
 #End Region
 
@@ -236,6 +248,10 @@ Partial Public Class Form4
 
         If y >= 9.99995 And x >= 0 Then
             fo24 = Format(y, "00.0000")
+        End If
+
+        If y >= 9.99995 And x < 0 Then
+            fo24 = Format(y, "-00.0000")
         End If
     End Function
 #End Region

@@ -58,6 +58,7 @@ Partial Public Class Form5
         If y < 9.5 And x >= 0 Then a = Format(y, " 0")
         If y < 9.5 And x < 0 Then a = Format(y, "-0")
         If y >= 9.5 And x >= 0 Then a = Format(y, "00")
+        If y >= 9.5 And x < 0 Then a = Format(y, "-00")
         Return a
     End Function
 
@@ -125,6 +126,7 @@ Partial Public Class Form5
         If y < 9.995 And x >= 0 Then a = Format(y, " 0.00")
         If y < 9.995 And x < 0 Then a = Format(y, "-0.00")
         If y >= 9.995 And x >= 0 Then a = Format(y, "00.00")
+        If y >= 9.995 And x < 0 Then a = Format(y, "-00.00")
         Return a
     End Function
 
@@ -134,6 +136,7 @@ Partial Public Class Form5
         If y < 9.9995 And x >= 0 Then a = Format(y, " 0.000")
         If y < 9.9995 And x < 0 Then a = Format(y, "-0.000")
         If y >= 9.9995 And x >= 0 Then a = Format(y, "00.000")
+        If y >= 9.9995 And x < 0 Then a = Format(y, "-00.000")
         Return a
     End Function
 
@@ -143,6 +146,7 @@ Partial Public Class Form5
         If y < 9.99995 And x >= 0 Then a = Format(y, " 0.0000")
         If y < 9.99995 And x < 0 Then a = Format(y, "-0.0000")
         If y >= 9.99995 And x >= 0 Then a = Format(y, "00.0000")
+        If y >= 9.99995 And x < 0 Then a = Format(y, "-00.0000")
         Return a
     End Function
 

@@ -10,6 +10,7 @@ Partial Public Class Form8
         If Sperre = 1 Then Exit Sub
         Dim f As Graphics = CreateGraphics()
         f.Clear(BackColor)
+        f.Dispose()
         Korrekturzahl_BT = 0
         ' Kontrolle keeps the results file from being read more than once. Button7 does not reset
         ' it.
@@ -177,6 +178,7 @@ Partial Public Class Form8
         If Netz = 6 Then f.DrawLine(f7, x1, y1, x2, y2) : f.Dispose()
         If Netz = 7 Then f.DrawLine(f9, x1, y1, x2, y2) : f.Dispose()
         If Netz = 10 Then f.DrawLine(f0, x1, y1, x2, y2) : f.Dispose()
+        f1.Dispose() : f6.Dispose() : f2.Dispose() : f3.Dispose() : f4.Dispose() : f7.Dispose() : f8.Dispose() : f9.Dispose() : f0.Dispose() : f.Dispose()
     End Sub
 
     Private Sub dwl1(ByVal dx1 As Double, ByVal dy1 As Double, ByVal dx2 As Double, ByVal dy2 As Double)
@@ -203,6 +205,7 @@ Partial Public Class Form8
         If Netz = 6 Then f.DrawLine(f7, x1, y1, x2, y2) : f.Dispose()
         If Netz = 7 Then f.DrawLine(f9, x1, y1, x2, y2) : f.Dispose()
         If Netz = 10 Then f.DrawLine(f0, x1, y1, x2, y2) : f.Dispose()
+        f1.Dispose() : f6.Dispose() : f2.Dispose() : f3.Dispose() : f4.Dispose() : f7.Dispose() : f8.Dispose() : f9.Dispose() : f0.Dispose() : f.Dispose()
     End Sub
 
     Private Sub drawRahmen()
@@ -237,6 +240,7 @@ Partial Public Class Form8
         ' The read order below must match the writer of Ergebnis.dat value by value. Each Input
         ' consumes the next field, so dropping or reordering one shifts every later value.
         FileOpen(1, Datei, OpenMode.Input)
+        Try
         Input(1, BSmax) : Input(1, Betriebmax)
         Input(1, iKollektor) : Input(1, imax) : Input(1, kmax)
         ' Values read into mist are thrown away but must still be read to keep the file position
@@ -282,7 +286,9 @@ Input_Elemente:
         Next Jahre
         Input(1, Tiefe1) : Input(1, Tiefe2) : Input(1, Tiefe3) : Input(1, Tiefe4)
         Input(1, Breite1) : Input(1, Breite2) : Input(1, Breite3) : Input(1, Breite4)
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
         ' Widths are shown multiplied by 1000, e.g. 0.25 becomes 250. Depths are shown as stored.
         TextBox8.Text = fo30(Breite1 * 1000) 'b1
         TextBox23.Text = fo30(Breite2 * 1000)
@@ -305,8 +311,8 @@ Input_Elemente:
         Stundemax = TextBox15.Text : Stundemin = TextBox10.Text
         Teilung = TextBox16.Text
         ' This only stores the new scale; drawing happens on Button4. A difference below 2, or
-        ' Teilung of 0 or less, sets Sperre.
-        If tmax >= tmin + 2 And Stundemax >= Stundemin + 2 And Teilung > 0 Then Exit Sub
+        ' Teilung of 0 or less, or hours outside 0 to BSmax once data is loaded, sets Sperre.
+        If tmax >= tmin + 2 And Stundemax >= Stundemin + 2 And Teilung > 0 And Stundemin >= 0 And (Kontrolle = 0 Or Stundemax <= BSmax) Then Exit Sub
         TextBox18.Text = "Falsche Maßstabseingabe! (Unterschied <2)"
         Sperre = 1
     End Sub
@@ -353,6 +359,7 @@ Input_Elemente:
         If xBetrag < 9.995 And x >= 0 Then fo22 = Format(xBetrag, " 0.00")
         If xBetrag < 9.995 And x < 0 Then fo22 = Format(xBetrag, "-0.00")
         If xBetrag >= 9.995 And x >= 0 Then fo22 = Format(xBetrag, "00.00")
+        If xBetrag >= 9.995 And x < 0 Then fo22 = Format(xBetrag, "-00.00")
     End Function
 
     Private Sub Form8_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -27,6 +27,12 @@ Namespace Programm.Tests
             Assert.Equal("Falsche Maßstabseingabe! (Unterschied <2)", C(f, "TextBox18").Text)
             Klick(f, "Button7")
             Assert.Equal("", C(f, "TextBox18").Text)
+            ' Hours before the first loaded hour are refused, so the curves are not drawn from them.
+            Klick(f, "Button4")
+            Klick(f, "Button5", "TextBox10", "-2")
+            Assert.Equal("Falsche Maßstabseingabe! (Unterschied <2)", C(f, "TextBox18").Text)
+            Klick(f, "Button4")
+            Assert.Equal("-12,50", f.fo22(-12.5))
             Klick(f, "Button2")
             Assert.True(f.IsDisposed)
         End Sub
