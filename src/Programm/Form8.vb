@@ -46,6 +46,7 @@ Partial Public Class Form8
         ' Clearing to the form's own background colour removes drawing left from an earlier run
         ' before new values are shown.
         g.Clear(Me.BackColor)
+        g.Dispose()
         '               Setzen von Initialisierungszahlen
         Korrekturzahl_BT = 0
         Korrekturzahl_BQ = 0
