@@ -27,9 +27,7 @@ Partial Public Class Form1
             Hilf = Hilf + 1
             ' Hilf alternates between 1 and 0: odd clicks show the second diagram, even clicks the
             ' first.
-            Dim altesBild As Image = PictureBox1.Image
-            If Hilf = 1 Then PictureBox1.Image = Image.FromFile(Programmdatei & "Pumpenzufluss_2.jpg") Else PictureBox1.Image = Image.FromFile(Programmdatei & "Pumpenzufluss.jpg")
-            If altesBild IsNot Nothing Then altesBild.Dispose()
+            If Hilf = 1 Then LastfallBildLaden(Programmdatei & "Pumpenzufluss_2.jpg") Else LastfallBildLaden(Programmdatei & "Pumpenzufluss.jpg")
             PictureBox1.Visible = True
             ' Resetting after the second click keeps Hilf at 0 or 1.
             If Hilf = 2 Then Hilf = 0
