@@ -154,42 +154,42 @@ Partial Public Class Form1
         'Randbedingungen:
         xyz = TextBox17.Text
         ' The same text boxes hold different quantities in each load case; TextBox17 is pRP here
-        ' and pV, pM, pR, QH or tH elsewhere. An empty box becomes the -1000 marker. Any other
-        ' text goes through CSng, which uses the current culture's decimal separator and throws on
-        ' text it cannot convert.
-        If xyz = "" Then pRP = -1000 : GoTo 5
+        ' and pV, pM, pR, QH or tH elsewhere. An empty box, or text that is no number in the
+        ' current culture, becomes the -1000 marker, so the checks below report it. A number goes
+        ' through CSng, which uses the current culture's decimal separator.
+        If Not IsNumeric(xyz) Then pRP = -1000 : GoTo 5
         pRP = CSng(xyz)    'Eintrittsdruck in Pumpe in MPa
 5:
         xyz = TextBox19.Text
-        If xyz = "" Then HRP = -1000 : GoTo 6
+        If Not IsNumeric(xyz) Then HRP = -1000 : GoTo 6
         HRP = CSng(xyz)    'Höhe Pumpenwasserniveau in mNN
 6:
         xyz = TextBox29.Text
-        If xyz = "" Then tP = -1000 : GoTo 10
+        If Not IsNumeric(xyz) Then tP = -1000 : GoTo 10
         tP = CSng(xyz)    'Zuströmtemperatur in Pumpenbehältervariante in °C
 10:
         xyz = TextBox30.Text
-        If xyz = "" Then HP = -1000 : GoTo 11
+        If Not IsNumeric(xyz) Then HP = -1000 : GoTo 11
         HP = CSng(xyz)    'Höhe Pumpeneintrittsstutzen in mNN
 11:
         xyz = TextBox31.Text
-        If xyz = "" Then apK = -1000 : GoTo 37
+        If Not IsNumeric(xyz) Then apK = -1000 : GoTo 37
         apK = CSng(xyz)    'Koeffizient in Pumpendruckförderkurve
 37:
         xyz = TextBox32.Text
-        If xyz = "" Then bpK = -1000 : GoTo 38
+        If Not IsNumeric(xyz) Then bpK = -1000 : GoTo 38
         bpK = CSng(xyz)    'Koeffizient in Pumpendruckförderkurve
 38:
         xyz = TextBox33.Text
-        If xyz = "" Then cpK = -1000 : GoTo 39
+        If Not IsNumeric(xyz) Then cpK = -1000 : GoTo 39
         cpK = CSng(xyz)    'Koeffizient in Pumpendruckförderkurve
 39:
         xyz = TextBox34.Text
-        If xyz = "" Then dpK = -1000 : GoTo 40
+        If Not IsNumeric(xyz) Then dpK = -1000 : GoTo 40
         dpK = CSng(xyz)    'Koeffizient in Pumpendruckförderkurve
 40:
         xyz = TextBox35.Text
-        If xyz = "" Then VMAX = -1000 : GoTo 48
+        If Not IsNumeric(xyz) Then VMAX = -1000 : GoTo 48
         VMAX = CSng(xyz)    'Max. Pumpenförderstrom bei Pumpendruckförderhöhe Null
 48:
         'späterer Test beim Einsatz für das Modul Sicherheitsventile:
@@ -224,7 +224,7 @@ Partial Public Class Form1
         If bpK = -1000 Then ooo = "Koeffizient bp falsch! " : GoTo 46
         If cpK = -1000 Then ooo = "Koeffizient cp falsch! " : GoTo 46
         If dpK = -1000 Then ooo = "Koeffizient dp falsch! " : GoTo 46
-        If VMAX < 0 Then ooo = "Max. Pumpenförderstrom VMAX falsch! " : GoTo 46
+        If VMAX <= 0 Then ooo = "Max. Pumpenförderstrom VMAX falsch! " : GoTo 46
 
         ' Steuerung = 0 is the first pass. For W < 1 the code returns to label 12 with Steuerung =
         ' 1, and label 23 then uses the flag to send the same pump flow to the SV1 blow-off
@@ -250,8 +250,8 @@ Partial Public Class Form1
         ' and rhoW, gives metres of water, to which the height difference is added.
         HFstern = (pA1 - pP) / g / rhoW * 1000000 + Hq - HP    'Druckhöhe in mWS
 121:
-        ' For V > 1 this replaces the value above with one based on pA2 and H2.
-        If V > 1 Then HFstern = (pA2 - pP) / g / rhoW * 1000000 + H2 - HP    'Druckhöhe in mWS
+        ' On the first pass for V > 1 this replaces the value above with one based on pA2 and H2.
+        If V > 1 And Steuerung = 0 Then HFstern = (pA2 - pP) / g / rhoW * 1000000 + H2 - HP    'Druckhöhe in mWS
         ' A required head of zero or less means the case does not apply.
         If HFstern <= 0 Then ooo = "Lastfall unzutreffend!" : Beep() : GoTo 46
 
@@ -422,19 +422,19 @@ Partial Public Class Form1
 
         xyz = TextBox17.Text
         ' These are the same boxes as in the pump case, read here as pV, HV, tV and kvstern.
-        If xyz = "" Then pV = -1000 : GoTo 2029
+        If Not IsNumeric(xyz) Then pV = -1000 : GoTo 2029
         pV = CSng(xyz)    'Druck in MPa
 2029:
         xyz = TextBox19.Text
-        If xyz = "" Then HV = -1000 : GoTo 2030
+        If Not IsNumeric(xyz) Then HV = -1000 : GoTo 2030
         HV = CSng(xyz)    'Höhe in mNN
 2030:
         xyz = TextBox29.Text
-        If xyz = "" Then tV = -1000 : GoTo 2033
+        If Not IsNumeric(xyz) Then tV = -1000 : GoTo 2033
         tV = CSng(xyz)    'Temperatur in °C
 2033:
         xyz = TextBox30.Text
-        If xyz = "" Then kvstern = -1000 : GoTo 2034
+        If Not IsNumeric(xyz) Then kvstern = -1000 : GoTo 2034
         kvstern = CSng(xyz)    'Kennreihe kv*
 2034:
         'späterer Test beim Einsatz für das Modul Sicherheitsventile:
@@ -664,41 +664,41 @@ Partial Public Class Form1
         'Eingabedaten holen:
         'Randbedingungen:
         xyz = TextBox17.Text
-        If xyz = "" Then pM = -1000 : GoTo 3020
+        If Not IsNumeric(xyz) Then pM = -1000 : GoTo 3020
         pM = CSng(xyz)    'Druck des Medienbehälters in MPa
 3020:
         xyz = TextBox19.Text
-        If xyz = "" Then HM = -1000 : GoTo 3021
+        If Not IsNumeric(xyz) Then HM = -1000 : GoTo 3021
         HM = CSng(xyz)    'Höhe Medienbehälter in mNN
 3021:
         xyz = TextBox29.Text
-        If xyz = "" Then tM = -1000 : GoTo 3022
+        If Not IsNumeric(xyz) Then tM = -1000 : GoTo 3022
         tM = CSng(xyz)    'Druckmediumtemperatur in °C
 3022:
         xyz = TextBox30.Text
-        If xyz = "" Then CHARM = -1000 : GoTo 3025
+        If Not IsNumeric(xyz) Then CHARM = -1000 : GoTo 3025
         ' CInt rounds a decimal entry to a whole number, with .5 going to the even number, so
         ' "2.5" becomes 2.
         CHARM = CInt(xyz)    'Charakteristik des Druckminderers
 3025:
         xyz = TextBox20.Text
-        If xyz = "" Then kvsternM = -1000 : GoTo 3027
+        If Not IsNumeric(xyz) Then kvsternM = -1000 : GoTo 3027
         kvsternM = CSng(xyz)    'Kennreihe kv* bei CHAR = 1
 3027:
         xyz = TextBox31.Text
-        If xyz = "" Then xT = -1000 : GoTo 3028
+        If Not IsNumeric(xyz) Then xT = -1000 : GoTo 3028
         xT = CSng(xyz)    'Kennzahl der kritischen Druckverhältniss bei CHAR = 1
 3028:
         xyz = TextBox32.Text
-        If xyz = "" Then dD = -1000 : GoTo 3029
+        If Not IsNumeric(xyz) Then dD = -1000 : GoTo 3029
         dD = CSng(xyz)    'innerer Durchmesser bei CHAR = 2
 3029:
         xyz = TextBox33.Text
-        If xyz = "" Then dinnen = -1000 : GoTo 3030
+        If Not IsNumeric(xyz) Then dinnen = -1000 : GoTo 3030
         dinnen = CSng(xyz)    'äußerer Durchmesser bei CHAR = 2
 3030:
         xyz = TextBox34.Text
-        If xyz = "" Then A = -1000 : GoTo 3031
+        If Not IsNumeric(xyz) Then A = -1000 : GoTo 3031
         A = CSng(xyz)    'Druckabzugs-Querschnittsfläche bei CHAR = 3
 3031:
         'Später beim Einsatz im Programm Modul Sicherheitsventile:
@@ -950,19 +950,19 @@ coM:
         'Randbedingungen:
         xyz = TextBox17.Text
         ' These are the same boxes as before, read here as pR, HR, tR and dR.
-        If xyz = "" Then pR = -1000 : GoTo 4035
+        If Not IsNumeric(xyz) Then pR = -1000 : GoTo 4035
         pR = CSng(xyz)    'Druck des Betriebsmediums in (MPa)
 4035:
         xyz = TextBox19.Text
-        If xyz = "" Then HR = -1000 : GoTo 4036
+        If Not IsNumeric(xyz) Then HR = -1000 : GoTo 4036
         HR = CSng(xyz)    'Höhe Medienbehälter in mNN
 4036:
         xyz = TextBox29.Text
-        If xyz = "" Then tR = -1000 : GoTo 4044
+        If Not IsNumeric(xyz) Then tR = -1000 : GoTo 4044
         tR = CSng(xyz)    'Medientemperatur vor Rohrbruch in °C
 4044:
         xyz = TextBox30.Text
-        If xyz = "" Then dR = -1000 : GoTo 4045
+        If Not IsNumeric(xyz) Then dR = -1000 : GoTo 4045
         dR = CSng(xyz)    'Rohrleitungsdurchmesser in m
 4045:
         'Später beim Einsatz im Programm Modul Sicherheitsventile:
@@ -1174,15 +1174,15 @@ coM:
         'Eingabedaten holen:
         'Randbedingungen:
         xyz = TextBox17.Text
-        If xyz = "" Then pRD = -1000 : GoTo 5037
+        If Not IsNumeric(xyz) Then pRD = -1000 : GoTo 5037
         pRD = CSng(xyz)    '(MPa)
 5037:
         xyz = TextBox19.Text
-        If xyz = "" Then tRD = -1000 : GoTo 5038
+        If Not IsNumeric(xyz) Then tRD = -1000 : GoTo 5038
         tRD = CSng(xyz)    'Dampftemperatur vor Rohrbruch
 5038:
         xyz = TextBox29.Text
-        If xyz = "" Then dRD = -1000 : GoTo 5040
+        If Not IsNumeric(xyz) Then dRD = -1000 : GoTo 5040
         dRD = CSng(xyz)    'Rohrleitungsdurchmesser in m
 5040:
         'Später beim Einsatz im Programm Modul Sicherheitsventile:
@@ -1316,11 +1316,11 @@ coM:
         'Eingabedaten holen:
         'Randbedingungen:
         xyz = TextBox17.Text
-        If xyz = "" Then QH = -1000 : GoTo 6045
+        If Not IsNumeric(xyz) Then QH = -1000 : GoTo 6045
         QH = CSng(xyz)    'Wärmeleistung in W
 6045:
         xyz = TextBox19.Text
-        If xyz = "" Then tmax = -1000 : GoTo 6060
+        If Not IsNumeric(xyz) Then tmax = -1000 : GoTo 6060
         tmax = CSng(xyz)    'max. Wasserinnentemperatur in °C
 6060:
         'Später beim Einsatz im Programm Modul Sicherheitsventile:
@@ -1439,15 +1439,15 @@ coM:
         'Eingabedaten holen:
         'Randbedingungen:
         xyz = TextBox17.Text
-        If xyz = "" Then tH = -1000 : GoTo 7061
+        If Not IsNumeric(xyz) Then tH = -1000 : GoTo 7061
         tH = CSng(xyz)    'Temperatur in °C
 7061:
         xyz = TextBox19.Text
-        If xyz = "" Then A1s = -1000 : GoTo 7064
+        If Not IsNumeric(xyz) Then A1s = -1000 : GoTo 7064
         A1s = CSng(xyz)    'Heizfläche A' in m^2
 7064:
         xyz = TextBox29.Text
-        If xyz = "" Then k1s = -1000 : GoTo 7065
+        If Not IsNumeric(xyz) Then k1s = -1000 : GoTo 7065
         k1s = CSng(xyz)    'Wärmedurchgangskoeffizient k' in W/(m^2 * K)
 7065:
         'Später beim Einsatz im Programm Modul Sicherheitsventile:
@@ -1562,27 +1562,27 @@ coM:
         'Eingabedaten holen:
         'Randbedingungen:
         xyz = TextBox17.Text
-        If xyz = "" Then tH = -1000 : GoTo 8080
+        If Not IsNumeric(xyz) Then tH = -1000 : GoTo 8080
         tH = CSng(xyz)    'Temperatur in °C
 8080:
         xyz = TextBox19.Text
-        If xyz = "" Then A1s = -1000 : GoTo 8081
+        If Not IsNumeric(xyz) Then A1s = -1000 : GoTo 8081
         A1s = CSng(xyz)    'Heizfläche A' mit Wärmedurchgangskoeffizient k' in m^2
 8081:
         xyz = TextBox29.Text
-        If xyz = "" Then k1s = -1000 : GoTo 8082
+        If Not IsNumeric(xyz) Then k1s = -1000 : GoTo 8082
         k1s = CSng(xyz)    'Wärmedurchgangskoeffizient k' mit Heizfläche A' in W/(m^2 * K)
 8082:
         xyz = TextBox30.Text
-        If xyz = "" Then mH = -1000 : GoTo 8083
+        If Not IsNumeric(xyz) Then mH = -1000 : GoTo 8083
         mH = CSng(xyz)    'Heizmedienstrom in kg/s
 8083:
         xyz = TextBox20.Text
-        If xyz = "" Then HMED = -1000 : GoTo 8084
+        If Not IsNumeric(xyz) Then HMED = -1000 : GoTo 8084
         HMED = CInt(xyz)    'Art des Heizmediums (1 = Wasserheizung; 2 = Zirkulationsheizung)
 8084:
         xyz = TextBox31.Text
-        If xyz = "" Then cH = -1000 : GoTo 8085
+        If Not IsNumeric(xyz) Then cH = -1000 : GoTo 8085
         cH = CSng(xyz)    'Wärmekapazität des Heizmediums in J/(kg * K)
 8085:
         'Später beim Einsatz im Programm Modul Sicherheitsventile:
@@ -1708,15 +1708,15 @@ coM:
         'Eingabedaten holen:
         'Randbedingungen:
         xyz = TextBox17.Text
-        If xyz = "" Then QH = -1000 : GoTo 9040
+        If Not IsNumeric(xyz) Then QH = -1000 : GoTo 9040
         QH = CSng(xyz)    'Wärmeleistung in W
 9040:
         xyz = TextBox19.Text
-        If xyz = "" Then tmax = -1000 : GoTo 9041
+        If Not IsNumeric(xyz) Then tmax = -1000 : GoTo 9041
         tmax = CSng(xyz)    'max. Wasserinnentemperatur in °C
 9041:
         xyz = TextBox29.Text
-        If xyz = "" Then mZ = -1000 : GoTo 9042
+        If Not IsNumeric(xyz) Then mZ = -1000 : GoTo 9042
         mZ = CSng(xyz)    'Wasserzufluss in kg/s
 9042:
         'Später beim Einsatz im Programm Modul Sicherheitsventile:
@@ -1830,19 +1830,19 @@ coM:
         'Eingabedaten holen:
         'Randbedingungen:
         xyz = TextBox17.Text
-        If xyz = "" Then tH = -1000 : GoTo 10089
+        If Not IsNumeric(xyz) Then tH = -1000 : GoTo 10089
         tH = CSng(xyz)    'Temperatur in °C
 10089:
         xyz = TextBox19.Text
-        If xyz = "" Then A1s = -1000 : GoTo 10090
+        If Not IsNumeric(xyz) Then A1s = -1000 : GoTo 10090
         A1s = CSng(xyz)    'Heizfläche A' mit Wärmedurchgangskoeffizient k' in m^2
 10090:
         xyz = TextBox29.Text
-        If xyz = "" Then k1s = -1000 : GoTo 10091
+        If Not IsNumeric(xyz) Then k1s = -1000 : GoTo 10091
         k1s = CSng(xyz)    'Wärmedurchgangskoeffizient k' mit Heizfläche A' in W/(m^2 * K)
 10091:
         xyz = TextBox30.Text
-        If xyz = "" Then mZ = -1000 : GoTo 10092
+        If Not IsNumeric(xyz) Then mZ = -1000 : GoTo 10092
         mZ = CSng(xyz)    'Wasserzufluss in kg/s
 10092:
         'Später beim Einsatz im Programm Modul Sicherheitsventile:
@@ -1960,31 +1960,31 @@ coM:
         'Eingabedaten holen:
         'Randbedingungen:
         xyz = TextBox17.Text
-        If xyz = "" Then tH = -1000 : GoTo 11094
+        If Not IsNumeric(xyz) Then tH = -1000 : GoTo 11094
         tH = CSng(xyz)    'Temperatur in °C
 11094:
         xyz = TextBox19.Text
-        If xyz = "" Then A1s = -1000 : GoTo 11095
+        If Not IsNumeric(xyz) Then A1s = -1000 : GoTo 11095
         A1s = CSng(xyz)    'Heizfläche A' mit Wärmedurchgangskoeffizient k' in m^2
 11095:
         xyz = TextBox29.Text
-        If xyz = "" Then k1s = -1000 : GoTo 11096
+        If Not IsNumeric(xyz) Then k1s = -1000 : GoTo 11096
         k1s = CSng(xyz)    'Wärmedurchgangskoeffizient k' mit Heizfläche A' in W/(m^2 * K)
 11096:
         xyz = TextBox30.Text
-        If xyz = "" Then mH = -1000 : GoTo 11097
+        If Not IsNumeric(xyz) Then mH = -1000 : GoTo 11097
         mH = CSng(xyz)    'Heizmedienstrom
 11097:
         xyz = TextBox20.Text
-        If xyz = "" Then HMED = -1000 : GoTo 11098
+        If Not IsNumeric(xyz) Then HMED = -1000 : GoTo 11098
         HMED = CInt(xyz)    'Art des Heizmediums (1 = Wasserheizung; 2 = Zirkulationsheizung)
 11098:
         xyz = TextBox31.Text
-        If xyz = "" Then cH = -1000 : GoTo 11099
+        If Not IsNumeric(xyz) Then cH = -1000 : GoTo 11099
         cH = CSng(xyz)    'Wärmekapazität des Heizmediums in J/(kg * K)
 11099:
         xyz = TextBox32.Text
-        If xyz = "" Then mZ = -1000 : GoTo 11100
+        If Not IsNumeric(xyz) Then mZ = -1000 : GoTo 11100
         mZ = CSng(xyz)    'Wasserzufluss in kg/s
 11100:
         'Später beim Einsatz im Programm Modul Sicherheitsventile:
@@ -2116,7 +2116,7 @@ coM:
         'Eingabedaten holen:
         'Randbedingungen:
         xyz = TextBox17.Text
-        If xyz = "" Then QH = -1000 : GoTo 12101
+        If Not IsNumeric(xyz) Then QH = -1000 : GoTo 12101
         QH = CSng(xyz)    'Wärmeleistung in W
 12101:
         'Später beim Einsatz im Programm Modul Sicherheitsventile:
@@ -2203,15 +2203,15 @@ coM:
         'Eingabedaten holen:
         'Randbedingungen:
         xyz = TextBox17.Text
-        If xyz = "" Then tH = -1000 : GoTo 13105
+        If Not IsNumeric(xyz) Then tH = -1000 : GoTo 13105
         tH = CSng(xyz)    'Temperatur in °C
 13105:
         xyz = TextBox19.Text
-        If xyz = "" Then A2s = -1000 : GoTo 13111
+        If Not IsNumeric(xyz) Then A2s = -1000 : GoTo 13111
         A2s = CSng(xyz)    'Heizfläche A'' in m^2
 13111:
         xyz = TextBox29.Text
-        If xyz = "" Then k2s = -1000 : GoTo 13112
+        If Not IsNumeric(xyz) Then k2s = -1000 : GoTo 13112
         k2s = CSng(xyz)    'Wärmedurchgangskoeffizient k'' in W/(m^2 * K)
 13112:
         'Später beim Einsatz im Programm Modul Sicherheitsventile:
@@ -2300,27 +2300,27 @@ coM:
         'Eingabedaten holen:
         'Randbedingungen:
         xyz = TextBox17.Text
-        If xyz = "" Then tH = -1000 : GoTo 14113
+        If Not IsNumeric(xyz) Then tH = -1000 : GoTo 14113
         tH = CSng(xyz)    'Temperatur in °C
 14113:
         xyz = TextBox19.Text
-        If xyz = "" Then A2s = -1000 : GoTo 14114
+        If Not IsNumeric(xyz) Then A2s = -1000 : GoTo 14114
         A2s = CSng(xyz)    'Heizfläche A'' in m^2
 14114:
         xyz = TextBox29.Text
-        If xyz = "" Then k2s = -1000 : GoTo 14115
+        If Not IsNumeric(xyz) Then k2s = -1000 : GoTo 14115
         k2s = CSng(xyz)    'Wärmedurchgangskoeffizient k'' in W/(m^2 * K)
 14115:
         xyz = TextBox30.Text
-        If xyz = "" Then mH = -1000 : GoTo 14116
+        If Not IsNumeric(xyz) Then mH = -1000 : GoTo 14116
         mH = CSng(xyz)    'Heizmedienstrom in kg/s
 14116:
         xyz = TextBox20.Text
-        If xyz = "" Then HMED = -1000 : GoTo 14117
+        If Not IsNumeric(xyz) Then HMED = -1000 : GoTo 14117
         HMED = CInt(xyz)    'Art des Heizmediums (1 oder 2)
 14117:
         xyz = TextBox31.Text
-        If xyz = "" Then cH = -1000 : GoTo 14118
+        If Not IsNumeric(xyz) Then cH = -1000 : GoTo 14118
         cH = CSng(xyz)    'Wärmekapazität des Heizmediums in J/(kg * K)
 14118:
         'Später beim Einsatz im Programm Modul Sicherheitsventile:
@@ -2415,15 +2415,15 @@ coM:
         'Eingabedaten holen:
         'Randbedingungen:
         xyz = TextBox17.Text
-        If xyz = "" Then QH = -1000 : GoTo 15030
+        If Not IsNumeric(xyz) Then QH = -1000 : GoTo 15030
         QH = CSng(xyz)    'Wärmeleistung in W
 15030:
         xyz = TextBox19.Text
-        If xyz = "" Then mZ = -1000 : GoTo 15045
+        If Not IsNumeric(xyz) Then mZ = -1000 : GoTo 15045
         mZ = CSng(xyz)    'Wasserzufluss in kg/s
 15045:
         xyz = TextBox29.Text
-        If xyz = "" Then tZ = -1000 : GoTo 15047
+        If Not IsNumeric(xyz) Then tZ = -1000 : GoTo 15047
         tZ = CSng(xyz)    'Wassertemperatur in °C
 15047:
         'Später beim Einsatz im Programm Modul Sicherheitsventile:
@@ -2580,27 +2580,27 @@ coM:
         'Eingabedaten holen:
         'Randbedingungen:
         xyz = TextBox17.Text
-        If xyz = "" Then tH = -1000 : GoTo 16049
+        If Not IsNumeric(xyz) Then tH = -1000 : GoTo 16049
         tH = CSng(xyz)    'Temperatur in °C
 16049:
         xyz = TextBox19.Text
-        If xyz = "" Then AG = -1000 : GoTo 16052
+        If Not IsNumeric(xyz) Then AG = -1000 : GoTo 16052
         AG = CSng(xyz)    'Gesamteintragungsheizfläche in m^2
 16052:
         xyz = TextBox29.Text
-        If xyz = "" Then k1s = -1000 : GoTo 16053
+        If Not IsNumeric(xyz) Then k1s = -1000 : GoTo 16053
         k1s = CSng(xyz)    'Wärmedurchgangskoeffizient k' in W/(m^2 * K)
 16053:
         xyz = TextBox30.Text
-        If xyz = "" Then k2s = -1000 : GoTo 16054
+        If Not IsNumeric(xyz) Then k2s = -1000 : GoTo 16054
         k2s = CSng(xyz)    'Wärmedurchgangskoeffizient k'' in W/(m^2 * K)
 16054:
         xyz = TextBox20.Text
-        If xyz = "" Then mZ = -1000 : GoTo 16055
+        If Not IsNumeric(xyz) Then mZ = -1000 : GoTo 16055
         mZ = CSng(xyz)    'Wasserzufluss in kg/s
 16055:
         xyz = TextBox31.Text
-        If xyz = "" Then tZ = -1000 : GoTo 16056
+        If Not IsNumeric(xyz) Then tZ = -1000 : GoTo 16056
         tZ = CSng(xyz)    'Wassertemperatur in °C
 16056:
         'Später beim Einsatz im Programm Modul Sicherheitsventile:
@@ -2761,39 +2761,39 @@ coM:
         'Eingabedaten holen:
         'Randbedingungen:
         xyz = TextBox17.Text
-        If xyz = "" Then tH = -1000 : GoTo 17057
+        If Not IsNumeric(xyz) Then tH = -1000 : GoTo 17057
         tH = CSng(xyz)    'Temperatur in °C
 17057:
         xyz = TextBox19.Text
-        If xyz = "" Then AG = -1000 : GoTo 17058
+        If Not IsNumeric(xyz) Then AG = -1000 : GoTo 17058
         AG = CSng(xyz)    'Gesamteintragungsheizfläche in m^2
 17058:
         xyz = TextBox29.Text
-        If xyz = "" Then k1s = -1000 : GoTo 17063
+        If Not IsNumeric(xyz) Then k1s = -1000 : GoTo 17063
         k1s = CSng(xyz)    'Wärmedurchgangskoeffizient k' in W/(m^2 * K)
 17063:
         xyz = TextBox30.Text
-        If xyz = "" Then k2s = -1000 : GoTo 17064
+        If Not IsNumeric(xyz) Then k2s = -1000 : GoTo 17064
         k2s = CSng(xyz)    'Wärmedurchgangskoeffizient k'' in W/(m^2 * K)
 17064:
         xyz = TextBox20.Text
-        If xyz = "" Then mZ = -1000 : GoTo 17065
+        If Not IsNumeric(xyz) Then mZ = -1000 : GoTo 17065
         mZ = CSng(xyz)    'Wasserzufluss in kg/s
 17065:
         xyz = TextBox31.Text
-        If xyz = "" Then tZ = -1000 : GoTo 17066
+        If Not IsNumeric(xyz) Then tZ = -1000 : GoTo 17066
         tZ = CSng(xyz)    'Wassertemperatur in °C
 17066:
         xyz = TextBox32.Text
-        If xyz = "" Then mH = -1000 : GoTo 17067
+        If Not IsNumeric(xyz) Then mH = -1000 : GoTo 17067
         mH = CSng(xyz)    'Heizmedienstrom in kg/s
 17067:
         xyz = TextBox33.Text
-        If xyz = "" Then HMED = -1000 : GoTo 17068
+        If Not IsNumeric(xyz) Then HMED = -1000 : GoTo 17068
         HMED = CInt(xyz)    'Art des Heizmediums
 17068:
         xyz = TextBox34.Text
-        If xyz = "" Then cH = -1000 : GoTo 17069
+        If Not IsNumeric(xyz) Then cH = -1000 : GoTo 17069
         cH = CSng(xyz)    'Wärmekapazität des Heizmediums in J/kg*K
 17069:
         'Später beim Einsatz im Programm Modul Sicherheitsventile:

@@ -350,9 +350,9 @@ Partial Public Class Form2
         LADEN_Behaelter()
         xyz = TextBox323.Text
 
-        ' An empty entry maps to -1000, which fails the i > 0 test below. Nothing is cleared, but
-        ' the table is still saved and the form refilled.
-        If xyz = "" Then
+        ' An empty or non-numeric entry maps to -1000, which fails the i > 0 test below. Nothing is
+        ' cleared, but the table is still saved and the form refilled.
+        If Not IsNumeric(xyz) Then
 
             i = -1000
 
@@ -362,9 +362,9 @@ Partial Public Class Form2
 
         End If
 
-        ' Only a positive row number clears a record. Zero and negative entries leave every record
-        ' unchanged.
-        If i > 0 Then
+        ' Only a row number from 1 to 19, the stored rows, clears a record. Other entries leave
+        ' every record unchanged.
+        If i > 0 And i <= 19 Then
 
             ' Deleting empties the row in place: the label becomes "" and every number 0. The row
             ' keeps its slot, so later rows do not move up and their row numbers stay valid.

@@ -55,14 +55,14 @@ Partial Public Class Form5
             TextBox322.Text = ""
             oo = ""
             xyz = TextBox17.Text
-            ' An empty field becomes -1000, which the range checks below reject, so an empty input
-            ' ends with a message instead of a calculation.
-            If xyz = "" Then lZ = -1000 Else lZ = xyz
+            ' An empty or non-numeric field becomes -1000, which the range checks below reject, so
+            ' such an input ends with a message instead of a calculation.
+            If Not IsNumeric(xyz) Then lZ = -1000 Else lZ = xyz
             xyz = TextBox19.Text
-            If xyz = "" Then ZetaZ = -1000 Else ZetaZ = xyz
+            If Not IsNumeric(xyz) Then ZetaZ = -1000 Else ZetaZ = xyz
             xyz = TextBox29.Text
             ' The input is in mm and the calculation works in m, so 50 becomes 0.05.
-            If xyz = "" Then dZ = -1000 Else dZ = CStr(xyz / 1000)
+            If Not IsNumeric(xyz) Then dZ = -1000 Else dZ = CStr(xyz / 1000)
 
             ' -1000 marks "not computed". The maxima wW, wD and wND start there so the first
             ' computed velocity always replaces them, and a value still at -1000 leaves its result
@@ -199,11 +199,11 @@ Partial Public Class Form5
             TextBox322.Text = ""
             oo = ""
             xyz = TextBox17.Text
-            If xyz = "" Then lZ = -1000 Else lZ = xyz
+            If Not IsNumeric(xyz) Then lZ = -1000 Else lZ = xyz
             xyz = TextBox19.Text
-            If xyz = "" Then ZetaZ = -1000 Else ZetaZ = xyz
+            If Not IsNumeric(xyz) Then ZetaZ = -1000 Else ZetaZ = xyz
             xyz = TextBox29.Text
-            If xyz = "" Then dZ = -1000 Else dZ = CStr(xyz / 1000)
+            If Not IsNumeric(xyz) Then dZ = -1000 Else dZ = CStr(xyz / 1000)
 
             DpZ0q = -1000
             DpZq = -1000
@@ -296,7 +296,7 @@ Partial Public Class Form5
             TextBox13.Text = "Rohrrauigkeit im Abblasesystem (Vorschlag: epsA = 0,1) in mm: epsA = "
             xyz = TextBox37.Text
             ' mm to m as above, so 0.1 mm gives 0.0001 m. An empty field or 0 is rejected.
-            If xyz = "" Then epsA = -1000 Else epsA = CStr(xyz / 1000)
+            If Not IsNumeric(xyz) Then epsA = -1000 Else epsA = CStr(xyz / 1000)
             If epsA <= 0 Then
                 oo = "Rohrrauigkeit epsA falsch! (epsA > 0)" : GoTo weiter
             End If
@@ -315,7 +315,7 @@ Partial Public Class Form5
             ' pFG and the result SYS. The labels are rewritten to match.
             TextBox1.Text = "Fremdgegendruck des Abblasesystems (pFG = 0,1 bei Atmosphärendruck, pFG > 0,1 bei SYS = 2 oder SYS = 4) in MPa: pFG = "
             xyz = TextBox17.Text
-            If xyz = "" Then pFG = -1000 Else pFG = xyz
+            If Not IsNumeric(xyz) Then pFG = -1000 Else pFG = xyz
             ' pFG below atmospheric is rejected, and an empty field gives -1000, which is rejected
             ' too.
             If pFG < 0.1 Then oo = "Fremdgegendruch pFG falsch! (pFG >= 0.1) " : GoTo weiter
@@ -363,11 +363,11 @@ Partial Public Class Form5
                 TextBox6.Text = "Rohrinnendurchmesser in mm: dAb = "
                 xyz = TextBox30.Text
 
-                If xyz = "" Then lAb = -1000 Else lAb = xyz
+                If Not IsNumeric(xyz) Then lAb = -1000 Else lAb = xyz
                 xyz = TextBox20.Text
-                If xyz = "" Then ZetaAb = -1000 Else ZetaAb = xyz
+                If Not IsNumeric(xyz) Then ZetaAb = -1000 Else ZetaAb = xyz
                 xyz = TextBox31.Text
-                If xyz = "" Then dAb = -1000 Else dAb = CStr(xyz / 1000)
+                If Not IsNumeric(xyz) Then dAb = -1000 Else dAb = CStr(xyz / 1000)
                 If lAb <= 0 Then oo = "Rohrlänge lAb falsch! (lAb >= 0)" : GoTo weiter
                 If ZetaAb < 0 Then oo = "Widerstandsbeiwert ZetaAb falsch! (ZetaAb >= 0)" : GoTo weiter
                 If dAb < 0 Then oo = "Rohrinnendurchmesser dAb falsch! (dAb >= 0) " : GoTo weiter
@@ -376,7 +376,7 @@ Partial Public Class Form5
             If SYS = 1 Or SYS = 5 Then 'Wasserabblasung
                 TextBox7.Text = "Rohrinnendurchmesser des Wasserfallrohres in mm: dWF = "
                 xyz = TextBox32.Text
-                If xyz = "" Then dWF = -1000 Else dWF = CStr(xyz / 1000)
+                If Not IsNumeric(xyz) Then dWF = -1000 Else dWF = CStr(xyz / 1000)
                 If dWF < 0 Then oo = "Rohrinnendurchmesser dWF falsch! (dWF >= 0) " : GoTo weiter
             End If
             ' Only SYS 5 reads the separate steam line.
@@ -385,11 +385,11 @@ Partial Public Class Form5
                 TextBox9.Text = "Widerstandsbeiwert: ZetaDA = "
                 TextBox10.Text = "Rohrinnendurchmesser in mm: dDA = "
                 xyz = TextBox33.Text
-                If xyz = "" Then lDA = -1000 Else lDA = xyz
+                If Not IsNumeric(xyz) Then lDA = -1000 Else lDA = xyz
                 xyz = TextBox34.Text
-                If xyz = "" Then ZetaDA = -1000 Else ZetaDA = xyz
+                If Not IsNumeric(xyz) Then ZetaDA = -1000 Else ZetaDA = xyz
                 xyz = TextBox35.Text
-                If xyz = "" Then dDA = -1000 Else dDA = CStr(xyz / 1000)
+                If Not IsNumeric(xyz) Then dDA = -1000 Else dDA = CStr(xyz / 1000)
                 If lDA <= 0 Then oo = "Rohrlänge lDA falsch! (lDA >= 0)" : GoTo weiter
                 If ZetaDA < 0 Then oo = "Widerstandsbeiwert ZetaDA falsch! (ZetaDA >= 0)" : GoTo weiter
                 If dDA < 0 Then oo = "Rohrinnendurchmesser dDA falsch! (dDA >= 0) " : GoTo weiter
@@ -498,7 +498,7 @@ Partial Public Class Form5
             TextBox24.Text = "Nachrechnung des Abblasesystems nach Sicherheitsventil SV2:"
             TextBox13.Text = "Rohrrauigkeit im Abblasesystem (Vorschlag: epsA = 0,1) in mm: epsA = "
             xyz = TextBox37.Text
-            If xyz = "" Then epsA = -1000 Else epsA = CStr(xyz / 1000)
+            If Not IsNumeric(xyz) Then epsA = -1000 Else epsA = CStr(xyz / 1000)
             If epsA <= 0 Then oo = "Rohrrauigkeit epsA falsch! (epsA > 0)" : GoTo weiter
 
             i = 0 : WF = 0 : DA = 0 : Ab = 0
@@ -510,7 +510,7 @@ Partial Public Class Form5
             Next
             TextBox1.Text = "Fremdgegendruck des Abblasesystems (pFG = 0,1 bei Atmosphärendruck, pFG > 0,1 bei SYS = 2 oder SYS = 4) in MPa: pFG = "
             xyz = TextBox17.Text
-            If xyz = "" Then pFG = -1000 Else pFG = xyz
+            If Not IsNumeric(xyz) Then pFG = -1000 Else pFG = xyz
             If pFG < 0.1 Then oo = "Fremdgegendruch pFG falsch! (pFG >= 0.1) " : GoTo weiter
             If WF + DA + Ab = 3 Then
                 Ausschrift = "Es sind Wasser, Wasserdampf und Druckmedium abzuführen! erforderlich: SYS = " : SYS = 5
@@ -548,11 +548,11 @@ Partial Public Class Form5
                 TextBox6.Text = "Rohrinnendurchmesser in mm: dAb = "
                 xyz = TextBox30.Text
 
-                If xyz = "" Then lAb = -1000 Else lAb = xyz
+                If Not IsNumeric(xyz) Then lAb = -1000 Else lAb = xyz
                 xyz = TextBox20.Text
-                If xyz = "" Then ZetaAb = -1000 Else ZetaAb = xyz
+                If Not IsNumeric(xyz) Then ZetaAb = -1000 Else ZetaAb = xyz
                 xyz = TextBox31.Text
-                If xyz = "" Then dAb = -1000 Else dAb = CStr(xyz / 1000)
+                If Not IsNumeric(xyz) Then dAb = -1000 Else dAb = CStr(xyz / 1000)
                 If lAb <= 0 Then oo = "Rohrlänge lAb falsch! (lAb >= 0)" : GoTo weiter
                 If ZetaAb < 0 Then oo = "Widerstandsbeiwert ZetaAb falsch! (ZetaAb >= 0)" : GoTo weiter
                 If dAb < 0 Then oo = "Rohrinnendurchmesser dAb falsch! (dAb >= 0) " : GoTo weiter
@@ -560,7 +560,7 @@ Partial Public Class Form5
             If SYS = 1 Or SYS = 5 Then
                 TextBox7.Text = "Rohrinnendurchmesser des Wasserfallrohres in mm: dWF = "
                 xyz = TextBox32.Text
-                If xyz = "" Then dWF = -1000 Else dWF = CStr(xyz / 1000)
+                If Not IsNumeric(xyz) Then dWF = -1000 Else dWF = CStr(xyz / 1000)
                 If dWF < 0 Then oo = "Rohrinnendurchmesser dWF falsch! (dWF >= 0) " : GoTo weiter
             End If
             If SYS = 5 Then
@@ -568,11 +568,11 @@ Partial Public Class Form5
                 TextBox9.Text = "Widerstandsbeiwert: ZetaDA = "
                 TextBox10.Text = "Rohrinnendurchmesser in mm: dDA = "
                 xyz = TextBox33.Text
-                If xyz = "" Then lDA = -1000 Else lDA = xyz
+                If Not IsNumeric(xyz) Then lDA = -1000 Else lDA = xyz
                 xyz = TextBox34.Text
-                If xyz = "" Then ZetaDA = -1000 Else ZetaDA = xyz
+                If Not IsNumeric(xyz) Then ZetaDA = -1000 Else ZetaDA = xyz
                 xyz = TextBox35.Text
-                If xyz = "" Then dDA = -1000 Else dDA = CStr(xyz / 1000)
+                If Not IsNumeric(xyz) Then dDA = -1000 Else dDA = CStr(xyz / 1000)
                 If lDA <= 0 Then oo = "Rohrlänge lDA falsch! (lDA >= 0)" : GoTo weiter
                 If ZetaDA < 0 Then oo = "Widerstandsbeiwert ZetaDA falsch! (ZetaDA >= 0)" : GoTo weiter
                 If dDA < 0 Then oo = "Rohrinnendurchmesser dDA falsch! (dDA >= 0) " : GoTo weiter

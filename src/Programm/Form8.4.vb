@@ -305,8 +305,9 @@ Input_Elemente:
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Sperre = 0
         TextBox18.Text = ""
-        ' Text is converted implicitly to the numeric fields. Non-numeric input throws, and
-        ' Integer fields are rounded.
+        ' Text is converted implicitly to the numeric fields, and Integer fields are rounded.
+        ' Non-numeric input sets Sperre before any conversion.
+        If Not (IsNumeric(TextBox2.Text) And IsNumeric(TextBox3.Text) And IsNumeric(TextBox15.Text) And IsNumeric(TextBox10.Text) And IsNumeric(TextBox16.Text)) Then TextBox18.Text = "Falsche Maßstabseingabe!" : Sperre = 1 : Exit Sub
         tmax = TextBox2.Text : tmin = TextBox3.Text
         Stundemax = TextBox15.Text : Stundemin = TextBox10.Text
         Teilung = TextBox16.Text

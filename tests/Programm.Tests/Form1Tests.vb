@@ -61,6 +61,10 @@ Namespace Programm.Tests
             Assert.True(f.mW1P > 0)
             Assert.Equal(Form4.fo34(f.mW1P), K(f, "TextBox23").Text)
             Assert.True(File.Exists("TPPumpenzufluss.dat"))
+            ' With V = 3 and W < 1 the second pass for the SV1 blow-off pumps against pA1, not pA2.
+            f.V = 3 : f.W = 0.5 : f.SPEICHERUNG_Behaelter()
+            Klick(f, "Button9")
+            Assert.Equal((f.pA1 - f.pP) / f.g / f.rhoW * 1000000, f.HFstern, 1)
             f.Close()
         End Sub
 
@@ -93,6 +97,13 @@ Namespace Programm.Tests
             Eingabe(f, "RadioButton1")
             Klick(f, "Button9")
             Assert.Equal("Druck pRP falsch! (pRP >= 0,1)", K(f, "TextBox130").Text)
+            K(f, "TextBox17").Text = "0,2 MPa"
+            Klick(f, "Button9")
+            Assert.Equal("Druck pRP falsch! (pRP >= 0,1)", K(f, "TextBox130").Text)
+            ' VMAX 0 with a shut-off head above the required head is refused, not searched forever.
+            Eingabe(f, "RadioButton1", "0,2", "1", "20", "0", "", "150", "0", "-0,01", "0", "0")
+            Klick(f, "Button9")
+            Assert.Equal("Max. Pumpenförderstrom VMAX falsch! ", K(f, "TextBox130").Text)
             ' The missing container file reported for H7 is not repeated for the next case.
             File.Delete("TLBehaelter.dat")
             Eingabe(f, "RadioButton12")
@@ -160,6 +171,10 @@ Namespace Programm.Tests
             f.LADEN_Behaelter()
             Assert.Equal("", f.LF(1))
             Assert.Equal("", K(f2, "TextBox31").Text)
+            For Each zeile In {"x", "25"}
+                K(f2, "TextBox323").Text = zeile
+                Klick(f2, "Button3")
+            Next
             Klick(f2, "Button2")
             Assert.True(f2.IsDisposed)
             f.Close()

@@ -42,6 +42,8 @@ Namespace Programm.Tests
             Assert.Equal(0.03, CDbl(C(f, "TextBox39").Text), 6)  'DP_zul = 0,03 (pA1 - 0,1)
             Assert.Equal(1.27, CDbl(C(f, "TextBox40").Text), 2)  'wW = 10 / (1000 · π · 0,1² / 4)
             Assert.True(File.Exists(Ordner & "Zuleitung1.dat"))
+            Klick(f, "Button3", "TextBox17", "10 m")
+            Assert.Equal("Rohrlänge lZ falsch! (lZ >= 0)", C(f, "TextBox322").Text)
             f.Close()
             Dim g = Neu()
             CType(C(g, "RadioButton1"), RadioButton).Checked = True

@@ -31,6 +31,8 @@ Namespace Programm.Tests
             Klick(f, "Button4")
             Klick(f, "Button5", "TextBox10", "-2")
             Assert.Equal("Falsche Maßstabseingabe! (Unterschied <2)", C(f, "TextBox18").Text)
+            Klick(f, "Button5", "TextBox10", "zwei")
+            Assert.Equal("Falsche Maßstabseingabe!", C(f, "TextBox18").Text)
             Klick(f, "Button4")
             Assert.Equal("-12,50", f.fo22(-12.5))
             Klick(f, "Button2")
