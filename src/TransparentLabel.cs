@@ -72,7 +72,7 @@ public class TransparentLabel : System.Windows.Forms.Control
 
         short ii;
         short Start = 0;
-        short Ending = 0;
+        short Ending = -1;
         string StrDisp;
 
         short yPos = 0;

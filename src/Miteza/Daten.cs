@@ -44,9 +44,8 @@ namespace Miteza
 
             SetDefaultWerte();
 
-            // The identifier ends up null after construction. It has to be set through
-            // SetTestKenner before WriteSteuerDat writes, because CopyTo on null throws and sends
-            // that method into its catch path.
+            // The identifier ends up null after construction, as after SetTestKenner(null).
+            // WriteSteuerDat then writes 10 zero bytes in its place.
             myVeltevex700Dat.MwDat.SteuerDat.test_kenner = null;
             // The status bytes start as bit masks with bit 0 set or clear. The Set, Clr and Check
             // methods below work on the same bytes.
@@ -1302,6 +1301,7 @@ namespace Miteza
                 {
                     if (mode == false) //write
                     {
+                        if (mwdat.test_kenner == null) mwdat.test_kenner = new byte[0];
                         // The identifier is copied to index, the start of this block. It is not
                         // copied to size, so it has to be the first field written.
                         mwdat.test_kenner.CopyTo(arr, index);  //10

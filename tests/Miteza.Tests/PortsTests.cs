@@ -48,6 +48,11 @@ public class PortsTests
         Assert.Equal("1.05", MainForm.myDaten.ByteArrayToString(MainForm.myDaten.GetGerVersDat().s_vers));
         Assert.Equal(1, MainForm.myDaten.GetKalibrDat().kalibr_flag);
         Assert.Equal(0.3f, MainForm.myDaten.GetRSLGwDat().gw_rsl);
+        // With no test identifier, as after the start, the control block still takes its 30 bytes.
+        MainForm.myDaten.SetTestKenner(null);
+        SteuerDat steuer = MainForm.myDaten.GetSteuerDat();
+        byte[] block = new byte[40];
+        Assert.Equal(30, MainForm.myDaten.WriteSteuerDat(ref block, 3, ref steuer, false));
     }
 
     [Fact]

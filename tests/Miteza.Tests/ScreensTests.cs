@@ -1,4 +1,5 @@
 using System;
+using System.Drawing;
 using System.Reflection;
 using System.Windows.Forms;
 using Miteza;
@@ -29,6 +30,33 @@ public class ScreensTests
         Assert.Equal("712", eg.GetInputText);
         Klick(Finde(eg, "button_del"));
         Assert.Equal("71", eg.GetInputText);
+    }
+
+    class Zeichner : TransparentLabel
+    {
+        public void Male(Graphics g) { OnPaint(new PaintEventArgs(g, ClientRectangle)); }
+    }
+
+    static Bitmap Bild(Action<Graphics> malen)
+    {
+        Bitmap b = new Bitmap(40, 40);
+        using (Graphics g = Graphics.FromImage(b)) { g.Clear(Color.White); malen(g); }
+        return b;
+    }
+
+    // Transparente Beschriftung: ein Wort breiter als das Feld steht ganz in der ersten Zeile.
+    [Fact]
+    public void LangesWortBleibtGanz()
+    {
+        Form f = new Form();
+        Zeichner l = new Zeichner { Text = "Schutzleiterwiderstand", ForeColor = Color.Black, Width = 40, Height = 40 };
+        f.Controls.Add(l);
+        f.Show();
+        Bitmap ist = Bild(g => { l.Male(g); l.Male(g); });
+        Bitmap soll = Bild(g => g.DrawString(l.Text, l.Font, Brushes.Black, 0, 0));
+        f.Close();
+        for (int x = 0; x < 40; x++)
+            for (int y = 0; y < 40; y++) Assert.Equal(soll.GetPixel(x, y), ist.GetPixel(x, y));
     }
 
     // Landeskennung aus den Herstellerdaten: die gewaehlte Region wird als LCID gespeichert.
